@@ -1,0 +1,60 @@
+Partial Public Class Heads
+	Inherits System.Windows.Forms.Form
+
+
+  Friend WithEvents TAHW As System.Windows.Forms.TextBox
+  Friend WithEvents TAHF As System.Windows.Forms.TextBox
+  Friend WithEvents TBHF As System.Windows.Forms.TextBox
+  Friend WithEvents TBHW As System.Windows.Forms.TextBox
+  Friend WithEvents TCHF As System.Windows.Forms.TextBox
+  Friend WithEvents TCHW As System.Windows.Forms.TextBox
+  Friend WithEvents TDHF As System.Windows.Forms.TextBox
+  Friend WithEvents TDHW As System.Windows.Forms.TextBox
+  Friend WithEvents TEHF As System.Windows.Forms.TextBox
+  Friend WithEvents TEHW As System.Windows.Forms.TextBox
+  Friend WithEvents TFHF As System.Windows.Forms.TextBox
+  Friend WithEvents TFHW As System.Windows.Forms.TextBox
+  Friend WithEvents TGHF As System.Windows.Forms.TextBox
+  Friend WithEvents TGHW As System.Windows.Forms.TextBox
+  Friend WithEvents THHF As System.Windows.Forms.TextBox
+  Friend WithEvents THHW As System.Windows.Forms.TextBox
+  Friend WithEvents TIHF As System.Windows.Forms.TextBox
+  Friend WithEvents TIHW As System.Windows.Forms.TextBox
+  Friend WithEvents TIHT As System.Windows.Forms.TextBox
+  Friend WithEvents THHT As System.Windows.Forms.TextBox
+  Friend WithEvents TGHT As System.Windows.Forms.TextBox
+  Friend WithEvents TFHT As System.Windows.Forms.TextBox
+  Friend WithEvents TEHT As System.Windows.Forms.TextBox
+  Friend WithEvents TDHT As System.Windows.Forms.TextBox
+  Friend WithEvents TCHT As System.Windows.Forms.TextBox
+  Friend WithEvents TBHT As System.Windows.Forms.TextBox
+  Friend WithEvents TAHT As System.Windows.Forms.TextBox
+  Friend WithEvents TXHR As System.Windows.Forms.TextBox
+  Friend WithEvents TmUpdate As System.Windows.Forms.Timer
+  Friend WithEvents pbBralerio As System.Windows.Forms.PictureBox
+  Friend WithEvents pbClose As System.Windows.Forms.PictureBox
+  Friend WithEvents XI_BX As System.Windows.Forms.PictureBox
+  Friend WithEvents XI_AX As System.Windows.Forms.PictureBox
+  Friend WithEvents LANT As System.Windows.Forms.Label
+  Friend WithEvents LBNT As System.Windows.Forms.Label
+  Friend WithEvents LCNT As System.Windows.Forms.Label
+  Friend WithEvents LAH As System.Windows.Forms.Label
+  Friend WithEvents LBH As System.Windows.Forms.Label
+  Friend WithEvents LDH As System.Windows.Forms.Label
+  Friend WithEvents LCH As System.Windows.Forms.Label
+  Friend WithEvents LFH As System.Windows.Forms.Label
+  Friend WithEvents LEH As System.Windows.Forms.Label
+  Friend WithEvents LHH As System.Windows.Forms.Label
+  Friend WithEvents LGH As System.Windows.Forms.Label
+  Friend WithEvents LIH As System.Windows.Forms.Label
+  Friend WithEvents PAHS As System.Windows.Forms.PictureBox
+  Friend WithEvents PBHS As System.Windows.Forms.PictureBox
+  Friend WithEvents PCHS As System.Windows.Forms.PictureBox
+  Friend WithEvents PFHS As System.Windows.Forms.PictureBox
+  Friend WithEvents PEHS As System.Windows.Forms.PictureBox
+  Friend WithEvents PDHS As System.Windows.Forms.PictureBox
+  Friend WithEvents PIHS As System.Windows.Forms.PictureBox
+  Friend WithEvents PHHS As System.Windows.Forms.PictureBox
+  Friend WithEvents PGHS As System.Windows.Forms.PictureBox
+  Friend WithEvents TIRA As System.Windows.Forms.TextBox
+End Class

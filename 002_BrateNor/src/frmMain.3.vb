@@ -1,0 +1,11 @@
+Imports System.Drawing.Text
+Imports System.Math
+Imports DrareLor.DrareLor
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+End Class
