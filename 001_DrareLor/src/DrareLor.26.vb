@@ -89,6 +89,29 @@ Partial Public Class DrareLor
 
 #End Region
 
+#Region "  FolioGrip 'Arrays_Cubes'   "
+
+    Public Sub FolioGrip(ByVal Obj As Object, ByVal e As System.Windows.Forms.PaintEventArgs, Optional ByVal XIGripColor As Pen = Nothing, Optional ByVal XILightColor As Pen = Nothing, Optional ByVal XISmoothly As Boolean = False)
+        'Description...:This draws the size grip of the body in its lower right corner
+        'Usage.........:FolioGrip(Obj, e, GripColorPen, LightColorPen, Smoothly)
+        'Parameters....:Object, Paint Event, dot colour and its light (Nothing takes them from the BackColor)
+        On Error Resume Next
+        If XISmoothly = True Then e.Graphics.SmoothingMode = SmoothingMode.HighQuality
+        Dim BackColor As Color = Obj.BackColor
+        If XIGripColor Is Nothing Then XIGripColor = New Pen(Color.FromArgb(Math.Max(BackColor.R - 60, 0), Math.Max(BackColor.G - 60, 0), Math.Max(BackColor.B - 60, 0)))
+        If XILightColor Is Nothing Then XILightColor = New Pen(Color.FromArgb(Math.Min(BackColor.R + 60, 255), Math.Min(BackColor.G + 60, 255), Math.Min(BackColor.B + 60, 255)))
+        Dim Row, Col As Integer
+        ' Three rows of dots in a triangle, 4 pixels apart, each with its light one pixel below right.
+        For Row = 1 To 3
+            For Col = 1 To Row
+                e.Graphics.FillRectangle(XILightColor.Brush, CInt(Obj.Width) - Col * 4 - 1, CInt(Obj.Height) - (4 - Row) * 4 - 1, 2, 2)
+                e.Graphics.FillRectangle(XIGripColor.Brush, CInt(Obj.Width) - Col * 4 - 2, CInt(Obj.Height) - (4 - Row) * 4 - 2, 2, 2)
+            Next
+        Next
+    End Sub
+
+#End Region
+
 #Region "  BodyShape 'Arrays_Cubes'   "
 
     ''' <summary>

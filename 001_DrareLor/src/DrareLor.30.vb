@@ -7,6 +7,7 @@ Imports System.Security.Cryptography
 Imports System.Text
 Imports System.IO
 Imports Microsoft.Win32
+Imports DrareLor.BeldaNixEnum
 
 Partial Public Class DrareLor
     Inherits System.Windows.Forms.UserControl

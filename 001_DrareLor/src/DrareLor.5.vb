@@ -124,7 +124,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
     Private Function CorrectColorLevels(ByVal ColorLevel As Pen,
                                   ByVal MinLevel As Integer,
                                   ByVal MaxLevel As Integer,
-                                  ByVal PlusLevel As Integer,
+                                  Optional ByVal PlusLevel As Integer = 0,
                                   Optional ByVal OverrideLevel As Boolean = False)
 
         On Error Resume Next

@@ -282,8 +282,6 @@ Partial Class DrareLor
         Me.PerformLayout()
 
     End Sub
-    Private WithEvents BralerioHeads As System.Windows.Forms.PictureBox
-    Private WithEvents TmFocus As System.Windows.Forms.Timer
     Private WithEvents TmScroll As System.Windows.Forms.Timer
     Private WithEvents BralerioEdit As System.Windows.Forms.TextBox
     Private WithEvents BralerioMultiLines As System.Windows.Forms.Label
