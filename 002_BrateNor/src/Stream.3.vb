@@ -1,6 +1,4 @@
 Partial Module Stream
-   Public XI_60TT5 As Integer, XI_61TT5 As Integer, XI_62TT5 As Integer, XI_63TT5 As Integer, XI_64TT5 As Integer, XI_65TT5 As Integer, XI_66TT5 As Integer, XI_67TT5 As Integer, XI_68TT5 As Integer, XI_69TT5 As String, XI_70TT5 As Integer, XI_71TT5 As Integer,
-   XI_01IM1 As Integer
    ''' <summary>
    ''' Copies the editor boxes into the shared values. Each Text is converted to the field's type,
    ''' so a box with text that cannot be converted raises an error. On Error Resume Next then skips

@@ -6,15 +6,6 @@ Imports System.Runtime.InteropServices
 
 Partial Module Stream
 
-    Private Declare Function CreateDC Lib "gdi32" Alias "CreateDCA" (ByVal lpDriverName As String, ByVal lpDeviceName As String, ByVal lpOutput As String, ByVal lpInitData As String) As Integer
-    Private Declare Function CreateCompatibleDC Lib "GDI32" (ByVal hDC As Integer) As Integer
-    Private Declare Function CreateCompatibleBitmap Lib "GDI32" (ByVal hDC As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer) As Integer
-    Private Declare Function GetDeviceCaps Lib "gdi32" (ByVal hdc As Integer, ByVal nIndex As Integer) As Integer
-    Private Declare Function SelectObject Lib "GDI32" (ByVal hDC As Integer, ByVal hObject As Integer) As Integer
-    Private Declare Function BitBlt Lib "GDI32" (ByVal srchDC As Integer, ByVal srcX As Integer, ByVal srcY As Integer, ByVal srcW As Integer, _
-                                                 ByVal srcH As Integer, ByVal desthDC As Integer, ByVal destX As Integer, ByVal destY As Integer, ByVal op As Integer) As Integer
-    Private Declare Function DeleteDC Lib "GDI32" (ByVal hDC As Integer) As Integer
-    Private Declare Function DeleteObject Lib "GDI32" (ByVal hObj As Integer) As Integer
 
     Private Sub OpenProjectFile(ByVal FileName As String, ByVal SetControlName As String, ByVal ProjectCount As Integer)
         On Error Resume Next
