@@ -437,7 +437,7 @@ Public Class About
 
     Private Sub XI_Question(ByVal TITLE As String, ByVal LAMSG As String, ByVal LBMSG As String, ByVal YESPX As String, ByVal NOPX As String, ByVal CANPX As String)
         On Error Resume Next
-        With frmMain.Ask
+        With Ask
             .XI_TITLE = TITLE
             .XI_LAMSG = LAMSG
             .XI_LBMSG = LBMSG

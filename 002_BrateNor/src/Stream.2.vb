@@ -13,22 +13,22 @@ Partial Module Stream
         ' that control unchanged, and the rest of the method still completes.
         On Error Resume Next
 
-        ' TN.Text must match an installed family name exactly as Select Case compares strings;
+        ' XI_14FO1 (the design's font) must match an installed family name exactly as Select Case compares strings;
         ' otherwise the fallback below applies.
         Dim fonts As New Drawing.Text.InstalledFontCollection()
         Dim found As Boolean = False
         For Each ffam As FontFamily In fonts.Families
             Select Case ffam.Name
-                Case frmMain.TN.Text
+                Case XI_14FO1
                     found = True
                     Exit For
             End Select
         Next
-        ' When the font is missing, TN falls back to Arial and the four XI_57FT/XI_58FT values are
-        ' reset to False and 0. When it is found, TN and those values stay as they are.
+        ' When the font is missing, XI_14FO1 falls back to Arial and the four XI_57FT/XI_58FT values are
+        ' reset to False and 0. When it is found, XI_14FO1 and those values stay as they are.
         Select Case found
             Case False
-                frmMain.TN.Text = "Arial"
+                XI_14FO1 = "Arial"
                 XI_57FT3 = False
                 XI_57FT1 = 0
                 XI_58FT3 = False

@@ -1,6 +1,6 @@
 Imports System.IO
 Partial Module Stream
-    Public Sub OpenTemplates(ByVal FileName As String, ByVal Code As String)
+    Public Sub XI_LoadTemplates(ByVal FileName As String, ByVal Code As String)
         ' Any failing statement is skipped and parsing goes on, so a line with too few fields or a
         ' value that will not convert leaves that setting at its previous value instead of
         ' aborting the load.

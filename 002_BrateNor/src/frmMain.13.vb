@@ -20,9 +20,9 @@ Partial Public Class frmMain
         ' leaves LFP unchanged.
         Select Case SharedControl
             Case 1
-                Me.LFP.Text = Languages.LM_69XI0 & " " & Stream.XI_69XI0 & "..."
+                Me.LFP.Text = Languages.XV_69XI0 & " " & Stream.XI_69XI0 & "..."
             Case 2
-                Me.LFP.Text = Languages.LM_69XI0 & " " & Stream.XI_69XI0 & "..."
+                Me.LFP.Text = Languages.XV_69XI0 & " " & Stream.XI_69XI0 & "..."
             Case 3
                 Me.LFP.Text = Languages.LM_55UG0 & " " & Stream.XI_55UG0
         End Select

@@ -687,7 +687,6 @@ Partial Public Class frmMain
                             Case Windows.Forms.Keys.F12
                                 'Do Nothing Here...
                             Case Windows.Forms.Keys.Space
-                            Case Windows.Forms.Keys.Command
                             Case Windows.Forms.Keys.A
                             Case Windows.Forms.Keys.B
                             Case Windows.Forms.Keys.C
@@ -892,7 +891,6 @@ Partial Public Class frmMain
                                 XIListViewBuild.XI_FocusForce = XI_FALSE
                                 XIListViewTemplates.Focus()
                                 XIListViewTemplates.XI_FocusForce = XI_TRUE
-                            Case Windows.Forms.Keys.Command
                             Case Windows.Forms.Keys.A
                             Case Windows.Forms.Keys.B
                             Case Windows.Forms.Keys.C
