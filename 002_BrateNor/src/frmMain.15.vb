@@ -251,6 +251,84 @@ Partial Public Class frmMain
 
     End Sub
 
+    Private Sub ShowBuildOptions()
+        On Error Resume Next
+
+        Select Case plBralerio.Controls(0).Name
+            Case "XIListViewSomething" : Exit Sub
+        End Select
+
+        plBralerio.Controls.Clear()
+        plBralerio.Controls.Add(XIListViewSomething)
+
+        XIListViewSomething.Dock = DockStyle.Fill
+        XIListViewSomething.Visible = True
+        XIListViewSomething.TabIndex = 0
+        XIListViewSomething.Focus()
+        SharedControl = 1
+        CurrentListView = 2
+
+        XIGetPageInfo()
+    End Sub
+
+    Private Sub ShowFontOptions()
+        On Error Resume Next
+
+        Select Case plBralerio.Controls(0).Name
+            Case "XIListViewFont" : Exit Sub
+        End Select
+
+        plBralerio.Controls.Clear()
+        plBralerio.Controls.Add(XIListViewFont)
+
+        XIListViewFont.Dock = DockStyle.Fill
+        XIListViewFont.Visible = True
+        XIListViewFont.TabIndex = 0
+        XIListViewFont.Focus()
+        SharedControl = 4
+        CurrentListView = 6
+
+        XIGetPageInfo()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the font list with the installed font families. Column 2 of each row is the family
+    ''' name, which a double click or Enter hands to SetFont.
+    ''' </summary>
+    Public Sub LoadFontOptions()
+        On Error Resume Next
+        Dim fonts As New Drawing.Text.InstalledFontCollection()
+        With XIListViewFont
+            .XI_RowsClear(False)
+            For Each ffam As FontFamily In fonts.Families
+                .XI_RowsCreate(vbTab & "..." & vbTab & ffam.Name & vbTab & "Windows" & vbTab, "", "-, -, -", FontStyle.Regular, 1, 0, "FileName", 0, "{XRS}{XIB16x16}", 3, "{XITextStyle}", 0, "", False)
+            Next
+            .XI_RowsBuild(SortOrder.None, 0, True)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Reads the header that SaveAsTemplates writes and returns "edition=author=theme=style": the
+    ''' edition is "Professional" for 61BC1=Pro and "Standard" otherwise. A file that can't be
+    ''' read gives an empty string.
+    ''' </summary>
+    Public Function TryTemplatesType(ByVal FileName As String) As String
+        On Error Resume Next
+        Dim Edition As String = "Standard", Author As String = "", Theme As String = "", Style As String = ""
+        Dim SplitString() As String
+        TryTemplatesType = ""
+        For Each sInput As String In File.ReadAllLines(FileName)
+            SplitString = Split(sInput, "=")
+            Select Case SplitString(0)
+                Case "55UG0" : Author = SplitString(1)
+                Case "61BC1" : If SplitString(1) = "Pro" Then Edition = "Professional"
+                Case "56AS8" : Theme = SplitString(1)
+                Case "57AS8" : Style = SplitString(1)
+            End Select
+        Next
+        TryTemplatesType = Edition & "=" & Author & "=" & Theme & "=" & Style
+    End Function
+
     Public Sub LoadTemplates()
         On Error Resume Next
 

@@ -205,6 +205,18 @@ Partial Public Class frmMain
                 ThemeMirandaToolStripMenuItem.Checked = CodeActivate : XI_36AD5 = CodeActivate
         End Select
     End Sub
+    ''' <summary>
+    ''' Before a new colour theme is applied: turns off the Modify Color toggles and the theme
+    ''' extras (Aston, Crazy, Image, Miranda) that lay the design's own colours over a theme, with
+    ''' their menu checks, and selects the colour slot ColorIndex.
+    ''' </summary>
+    Private Sub ResetStreamStyle(ByVal ColorIndex As Integer)
+        On Error Resume Next
+        For Each CodeValues As Integer In New Integer() {6, 7, 8, 9, 10, 13, 17, 20, 21}
+            UndoActivateColor(CodeValues, False)
+        Next
+        XI_COLINDEX = ColorIndex
+    End Sub
     Private Sub TmUndoRelease_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmUndoRelease.Tick
         On Error Resume Next
         TmUndoRelease.Enabled = False

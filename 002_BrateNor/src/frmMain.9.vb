@@ -131,6 +131,14 @@ Partial Public Class frmMain
 
 #Region "   XIListViewSetup   "
 
+	''' <summary>
+	''' The loading screen's "Preview and Build Section" step: sets up the program's lists.
+	''' </summary>
+	Public Sub XI_NewBuild()
+		On Error Resume Next
+		XIListViewSetup()
+	End Sub
+
 	Private Sub XIListViewSetup()
 		' Any failing call is skipped and the rest still run, so one list view that errors does
 		' not stop the others or XIHeadsCreate and XIMenuCreate.
