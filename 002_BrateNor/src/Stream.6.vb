@@ -268,7 +268,7 @@ Partial Module Stream
                         Case "81HA5" : XI_81HA5 = CStr(sPar(0))
                         Case "82HA5" : XI_82HA5 = CStr(sPar(0))
                         Case "83HA5" : XI_83HA5 = CStr(sPar(0))
-                        Case "85HA5" : XI_85HA5 = CStr(sPar(0))
+                        Case "84HA5" : XI_84HA5 = CStr(sPar(0))
                         Case "85HA5" : XI_85HA5 = CStr(sPar(0))
                         Case "86HA5" : XI_86HA5 = CStr(sPar(0))
                         Case "87HA5" : XI_87HA5 = CStr(sPar(0))

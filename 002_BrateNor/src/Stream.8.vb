@@ -7,7 +7,7 @@ Imports System.Runtime.InteropServices
 Partial Module Stream
 
 
-    Private Sub OpenProjectFile(ByVal FileName As String, ByVal SetControlName As String, ByVal ProjectCount As Integer)
+    Friend Sub OpenProjectFile(ByVal FileName As String, ByVal SetControlName As String, ByVal ProjectCount As Integer)
         On Error Resume Next
         If System.IO.File.Exists(FileName) = False Then Exit Sub
         If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\XIBralerioListView.dll") = False Then Exit Sub
