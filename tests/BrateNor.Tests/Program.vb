@@ -1,0 +1,58 @@
+Imports System.Threading
+
+''' <summary>
+''' BrateNor's forms are default instances, one set to a thread, so every test runs its job on one
+''' UI thread, where the program is started once as My.Application starts it: frmMain is shown,
+''' shows the BeldaNix loading screen and fills its lists. The unregistered program opens About
+''' at start; it is closed as a user closes it.
+''' </summary>
+Module Program
+
+    Private Marshal As Control
+
+    ' The program's own default form instances (My.Forms in BrateNor).
+    Public ReadOnly Property AppForms As BrateNor.My.MyProject.MyForms
+        Get
+            Return BrateNor.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Sub OnUiThread(ByVal Job As Action)
+        If Marshal Is Nothing Then
+            Dim Ready As New ManualResetEvent(False)
+            Dim UiThread As New Thread(Sub()
+                                           Marshal = New Control()
+                                           Marshal.CreateControl()
+                                           Ready.Set()
+                                           Application.Run()
+                                       End Sub)
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.IsBackground = True
+            UiThread.Start()
+            Ready.WaitOne()
+            Marshal.Invoke(New Action(AddressOf Start))
+        End If
+        Marshal.Invoke(Job)
+    End Sub
+
+    ' Pumps messages until Done is true or the seconds have passed.
+    Public Function PumpUntil(ByVal Done As Func(Of Boolean), Optional ByVal Seconds As Integer = 60) As Boolean
+        Dim Until As Date = Now.AddSeconds(Seconds)
+        While Not Done() AndAlso Now < Until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Return Done()
+    End Function
+
+    Private Sub Start()
+        Dim CloseAbout As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler CloseAbout.Tick, Sub()
+                                        If AppForms.About.Visible Then AppForms.About.Close()
+                                    End Sub
+        CloseAbout.Start()
+        AppForms.frmMain.Show()
+        PumpUntil(Function() AppForms.frmMain.XIListViewFont.XI_RowsCount > 0 AndAlso Not AppForms.BeldaNix.Visible)
+    End Sub
+
+End Module

@@ -1,0 +1,44 @@
+Imports System.IO
+
+Public Class StartTests
+
+    <Fact>
+    Public Sub StartFillsTheThemeStyleBuildOptionAndFontLists()
+        OnUiThread(Sub()
+                       With AppForms.frmMain
+                           Assert.True(.Visible)
+                           Assert.True(.XIListViewSkins.XI_RowsCount > 100)
+                           Assert.True(.XIListViewStyle.XI_RowsCount > 10)
+                           Assert.True(.XIListViewSomething.XI_RowsCount > 10)
+                           Assert.True(.XIListViewFont.XI_RowsCount > 0)
+                       End With
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SavedDesignOpensAgainWithItsValues()
+        OnUiThread(Sub()
+                       Dim Folder As String = Path.Combine(Path.GetTempPath(), "BrateNorSave")
+                       Directory.CreateDirectory(Folder)
+                       Dim FileName As String = Path.Combine(Folder, "SaveTest.vb")
+                       With AppForms.frmMain
+                           AppForms.Heads.TDHT.Text = "Fourth Head"
+                           BrateNor.Stream.XI_14FO1 = "DejaVu Sans"
+                           BrateNor.Stream.XI_01COL4 = New Pen(Color.FromArgb(10, 20, 30))
+                           BrateNor.Stream.XI_32AD5 = True
+                           .LIX.Text = FileName
+                           .XISaveFileTry()
+                           Assert.True(File.Exists(FileName))
+                           Assert.False(BrateNor.Stream.XI_SaveChange)
+
+                           BrateNor.Stream.XI_84HA5 = "" : BrateNor.Stream.XI_01COL4 = New Pen(Color.Black) : BrateNor.Stream.XI_32AD5 = False
+                           BrateNor.Stream.OpenSubType(FileName, "")
+                           Assert.Equal("Fourth Head", BrateNor.Stream.XI_84HA5)
+                           Assert.Equal("DejaVu Sans", BrateNor.Stream.XI_14FO1)
+                           Assert.Equal(Color.FromArgb(10, 20, 30).ToArgb(), BrateNor.Stream.XI_01COL4.Color.ToArgb())
+                           Assert.True(BrateNor.Stream.XI_32AD5)
+                       End With
+                   End Sub)
+    End Sub
+
+End Class
