@@ -1,5 +1,8 @@
 Imports System.Threading
 
+' One program runs for all the tests, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' BrateNor's forms are default instances, one set to a thread, so every test runs its job on one
 ''' UI thread, where the program is started once as My.Application starts it: frmMain is shown,
@@ -30,6 +33,8 @@ Module Program
             UiThread.IsBackground = True
             UiThread.Start()
             Ready.WaitOne()
+            ' The program's thread ends with the test run, before the run unloads its domain.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Marshal.Invoke(New Action(AddressOf Application.ExitThread))
             Marshal.Invoke(New Action(AddressOf Start))
         End If
         Marshal.Invoke(Job)
