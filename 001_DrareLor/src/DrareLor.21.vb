@@ -106,7 +106,7 @@ Partial Public Class DrareLor
             Case Is = "XIUpArrow"
                 Parent.XIListViewCommand(Me.Name, Nothing, "XIUpArrow", RowData, SelectedItem, XI_RowColumnIndex)
             Case Is = "XIPageSearch"
-                Parent.XIListViewCommand(Me.Name, Nothing, "XIGetText", RowData, SelectedItem, XI_RowColumnIndex)
+                Parent.XIListViewCommand(Me.Name, Nothing, "XIPageSearch", RowData, SelectedItem, XI_RowColumnIndex)
             Case Is = "XIRowUndo"
                 Parent.XIListViewCommand(Me.Name, Nothing, "XIRowUndo", RowData, SelectedItem, External)
             Case Is = "XIPageGoTo"
