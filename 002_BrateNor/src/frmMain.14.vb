@@ -1100,9 +1100,9 @@ Partial Public Class frmMain
                                     Case Windows.Forms.Keys.Delete
                                         'Do Nothing Here...
                                     Case Windows.Forms.Keys.PageDown
-                                        XIListViewFont.XI_Scroll(True)
+                                        XIListViewText.XI_Scroll(True)
                                     Case Windows.Forms.Keys.PageUp
-                                        XIListViewFont.XI_Scroll(False)
+                                        XIListViewText.XI_Scroll(False)
                                     Case Else
                                         'Do Nothing Here...
                                 End Select
