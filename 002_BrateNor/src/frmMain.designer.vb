@@ -2172,7 +2172,6 @@ Partial Class frmMain
         '
         Me.OptionsToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CustomFontsToolStripMenuItem, Me.SearchToolStripMenuItem, Me.BuildOptionsToolStripMenuItem, Me.RecentFilesToolStripMenuItem, Me.XITemplatesToolStripMenuItem, Me.VariableTextToolStripMenuItem, Me.CustomColorsToolStripMenuItem, Me.HeadOptionsToolStripMenuItem, Me.XICommunicateToolStripMenuItem})
         Me.OptionsToolStripMenuItem1.Name = "OptionsToolStripMenuItem1"
-        Me.OptionsToolStripMenuItem1.ShortcutKeys = System.Windows.Forms.Keys.F3
         Me.OptionsToolStripMenuItem1.Size = New System.Drawing.Size(61, 20)
         Me.OptionsToolStripMenuItem1.Text = "Options"
         '
