@@ -1,3 +1,6 @@
+' Windows Forms under Mono takes one thread at a time, so the test classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The control reports each user action to its host form's XIListViewCommand, under the name of
 ''' the action.
