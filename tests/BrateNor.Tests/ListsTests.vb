@@ -1,10 +1,6 @@
 Imports System.IO
 Imports System.Reflection
 
-' The program runs on one UI thread that the first test starts, so the test classes run one after
-' another.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The side labels and the hidden main menu show their lists in plBralerio; the search panel
 ''' finds rows in the lists it names, and its box also takes the hidden preview commands.
