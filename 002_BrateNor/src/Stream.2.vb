@@ -55,6 +55,7 @@ Partial Module Stream
         frmMain.TKE.Text = XI_70TT5
         frmMain.TLE.Text = XI_71TT5
         frmMain.TLM.Text = XI_01IM1
+        frmMain.XI_Elevation.Value = XI_33EV8 : frmMain.plBuild.Height = frmMain.XI_Elevation.Value
         frmMain.StylePushBassy(True)
         Heads.TAHW.Text = XI_81HA3
         Heads.TBHW.Text = XI_82HA3
