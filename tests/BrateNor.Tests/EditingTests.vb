@@ -88,7 +88,7 @@ Public Class EditingTests
     Public Sub BuildOptionListSetsFlagsAndValuesCopiesTheCodeAndUndoes()
         OnUiThread(Sub()
                        Dim Main = OpenDesign()
-                       GetType(frmMain).GetMethod("ShowBuildOptions", Hidden).Invoke(Main, Nothing)
+                       Main.BuildOptionsToolStripMenuItem.PerformClick()
                        Dim Options = Main.XIListViewSomething
                        Dim Before As Boolean = Stream.XI_24DS1
                        SelectRow(Options, "24DS1", 4)
