@@ -387,8 +387,9 @@ Partial Module Stream
                 End Select
         End Select
 
-        ' This is reached only after the file is closed and the edition check has passed.
-        GetNewSettings()
+        ' This is reached only after the file is closed and the edition check has passed. The
+        ' template is shown as OpenSubType shows a loaded file.
+        frmMain.GetStreamColors() : GetNewSettings() : ShowSettings()
 
         'clear Undo Base
         frmMain.XIUndoKey = 10000
