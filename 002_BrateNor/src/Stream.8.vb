@@ -326,6 +326,9 @@ Partial Module Stream
             Case True
                 AddSplit = Split(Environment.CommandLine, """ ")
                 XI_CoordinateFile = System.IO.Path.GetFullPath(AddSplit(1))
+            Case False 'Mono quotes no path without spaces: the file follows the first space
+                AddSplit = Split(Environment.CommandLine, " ", 2)
+                XI_CoordinateFile = System.IO.Path.GetFullPath(AddSplit(1))
         End Select
 
         Select Case XI_CoordinateFile
