@@ -1,0 +1,227 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' The file jobs, each reached as the user reaches it: its header label, its shortcut key on the
+''' hidden main menu and its tray item. The Save Project question and the file dialogs a job opens
+''' are answered by a timer, as the user answers them. The jobs pump messages while a question or a
+''' dialog is open, so no other test may run at the same time.
+''' </summary>
+<Collection("FileJobs")>
+Public Class FileTests
+
+    Private Shared ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "BrateNorFiles")).FullName
+    Private Shared Asked As Integer
+
+    ' A label's click, a shortcut key as the form gets it, or a menu item's click.
+    Private Shared Sub Use(ByVal Way As Object)
+        Select Case True
+            Case TypeOf Way Is Label
+                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Way, {EventArgs.Empty})
+            Case TypeOf Way Is Keys
+                Dim Msg As Message = Message.Create(AppForms.frmMain.Handle, &H100, New IntPtr(CInt(Way And Keys.KeyCode)), IntPtr.Zero)
+                GetType(Form).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(AppForms.frmMain, {Msg, Way})
+            Case Else
+                Way.PerformClick()
+        End Select
+    End Sub
+
+    ' Answers every Save Project question with the named button (YESMSG, NOMSG or CANMSG) and
+    ' every file dialog with the next of the given files, then runs the job.
+    Private Shared Sub Answered(ByVal Choice As String, ByVal Job As Action, ParamArray Files() As String)
+        Dim Answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        Dim NextFile As Integer = 0
+        AddHandler Answer.Tick, Sub()
+                                    With AppForms.Ask
+                                        If .Visible AndAlso .Opacity = 1 AndAlso .XI_YESMSG + .XI_NOMSG + .XI_CANMSG = 0 Then
+                                            Asked += 1
+                                            Use(.Controls.Find(Choice, True)(0))
+                                        End If
+                                    End With
+                                    For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        Dim Name = All(Dialog).OfType(Of ComboBox).FirstOrDefault(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown)
+                                        Dim Ok = All(Dialog).OfType(Of Button).FirstOrDefault(Function(B) B.Text = "Open" OrElse B.Text = "Save")
+                                        If Name IsNot Nothing AndAlso Ok IsNot Nothing AndAlso NextFile < Files.Length Then
+                                            Name.Text = Files(NextFile) : NextFile += 1
+                                            Ok.PerformClick()
+                                        End If
+                                    Next
+                                End Sub
+        Answer.Start()
+        Job()
+        PumpUntil(Function() Not AppForms.Ask.Visible, 5)
+        Answer.Dispose()
+    End Sub
+
+    ' Start ends with About, which a timer shows after the loading screen; the jobs wait for it.
+    Private Shared Sub Started()
+        With AppForms.frmMain
+            PumpUntil(Function() Not .TmLoad.Enabled AndAlso Not .TmAcrobatic.Enabled AndAlso Not AppForms.About.Visible, 30)
+        End With
+    End Sub
+
+    Private Shared Function All(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(All(C)))
+    End Function
+
+    <Fact>
+    Public Sub NewAsksFirstThenStartsFromTheDefaultTemplate()
+        OnUiThread(Sub()
+                       Started()
+                       With AppForms.frmMain
+                           Dim DefaultStyle = File.ReadAllLines(BrateNor.Stream.XI_TemplatesPath & "Default.xi").First(Function(L) L.StartsWith("57AS8=")).Substring(6)
+                           Asked = 0
+                           For Each Way In New Object() {.LAM, Keys.Control Or Keys.N, .NewToolStripMenuItem2}
+                               BrateNor.Stream.XI_57AS8 = "Changed" : BrateNor.Stream.XI_SaveChange = True
+                               Answered("NOMSG", Sub() Use(Way))
+                               Assert.Equal(DefaultStyle, BrateNor.Stream.XI_57AS8)
+                               Assert.False(BrateNor.Stream.XI_SaveChange)
+                               Assert.EndsWith("Default.xi", .LIX.Text)
+                           Next
+                           Assert.Equal(3, Asked)
+                       End With
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenAsksFirstThenReadsAControlSourceATemplateAndADirectTemplate()
+        OnUiThread(Sub()
+                       Started()
+                       With AppForms.frmMain
+                           Dim Styles = {"CubeLine", "CubeStone", "GridCast"}
+                           Dim Files = {Path.Combine(Folder, "OpenTest.vb"), Path.Combine(Folder, "OpenTest.xi"), Path.Combine(Folder, "OpenTest.xc")}
+                           BrateNor.Stream.XI_57AS8 = Styles(0) : .LIX.Text = Files(0) : .XISaveFileTry()
+                           BrateNor.Stream.XI_57AS8 = Styles(1) : BrateNor.Stream.SaveAsTemplates(Files(1), "Templates")
+                           BrateNor.Stream.XI_57AS8 = Styles(2) : BrateNor.Stream.SaveAsTemplates(Files(2), "Direct")
+                           ' Cancel leaves before the open dialog.
+                           Asked = 0 : BrateNor.Stream.XI_57AS8 = "Changed" : BrateNor.Stream.XI_SaveChange = True
+                           Answered("CANMSG", Sub() Use(.LBM))
+                           Assert.Equal(1, Asked)
+                           Assert.Equal("Changed", BrateNor.Stream.XI_57AS8)
+                           BrateNor.Stream.XI_SaveChange = False
+                           Dim Ways = New Object() {.LBM, Keys.Control Or Keys.O, .OpenToolStripMenuItem1}
+                           ' A control source file opens only once the design before it is built (XI_ReleaseBuild).
+                           For I = 0 To 2
+                               BrateNor.Stream.XI_57AS8 = "Changed"
+                               PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
+                               Answered("NOMSG", Sub() Use(Ways(I)), Files(I))
+                               Assert.Equal(Styles(I), BrateNor.Stream.XI_57AS8)
+                           Next
+                       End With
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheControlSourceThatOpensAgainWithItsHeadsAndColours()
+        OnUiThread(Sub()
+                       Started()
+                       With AppForms.frmMain
+                           Dim FileName = Path.Combine(Folder, "SaveJobs.vb")
+                           Dim Ways = New Object() {.LCM, Keys.Control Or Keys.S, .SaveToolStripMenuItem1}
+                           For I = 0 To 2
+                               File.Delete(FileName)
+                               AppForms.Heads.TDHT.Text = "Head " & I
+                               BrateNor.Stream.XI_01COL4 = New Pen(Color.FromArgb(40, 50, 60))
+                               .LIX.Text = FileName : BrateNor.Stream.XI_SaveChange = True
+                               Use(Ways(I))
+                               Assert.True(File.Exists(FileName))
+                               Assert.False(BrateNor.Stream.XI_SaveChange)
+                               BrateNor.Stream.XI_84HA5 = "" : BrateNor.Stream.XI_01COL4 = New Pen(Color.Black)
+                               PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
+                               .XIOpenFile(FileName)
+                               Assert.Equal("Head " & I, BrateNor.Stream.XI_84HA5)
+                               Assert.Equal(Color.FromArgb(40, 50, 60).ToArgb(), BrateNor.Stream.XI_01COL4.Color.ToArgb())
+                           Next
+                       End With
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsTemplateIsShownInTheTemplatesListAndOpensFromIt()
+        OnUiThread(Sub()
+                       Started()
+                       With AppForms.frmMain
+                           Dim FileName = Path.Combine(Application.StartupPath, "Templates", "SaveAsTest.xi")
+                           File.Delete(FileName)
+                           BrateNor.Stream.XI_57AS8 = "CubeStone"
+                           Answered("NOMSG", Sub() Use(.LDM), FileName)
+                           Use(Keys.Control Or Keys.T)
+                           Assert.Same(.XIListViewTemplates, .plBralerio.Controls(0))
+                           Dim Row = Enumerable.Range(1, .XIListViewTemplates.XI_RowsCount).Select(Function(I) CStr(.XIListViewTemplates.XI_RowTextGet(I))).Single(Function(R) R.Contains("SaveAsTest.xi"))
+                           BrateNor.Stream.XI_57AS8 = "Changed"
+                           PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
+                           .XIListViewCommand("XIListViewTemplates", Nothing, "XIDoubleClick", Row, 1, "")
+                           Assert.Equal("CubeStone", BrateNor.Stream.XI_57AS8)
+                           File.Delete(FileName) : .LoadTemplates() : .XIListViewTemplates.Visible = True
+                       End With
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsDirectTemplateWritesAnEncryptedFileTheControlReads()
+        OnUiThread(Sub()
+                       Started()
+                       With AppForms.frmMain
+                           Dim Files = {Path.Combine(Folder, "KeyTest.xc"), Path.Combine(Folder, "TrayTest.xc")}
+                           Array.ForEach(Files, AddressOf File.Delete)
+                           BrateNor.Stream.XI_14UC0 = False
+                           Answered("NOMSG", Sub() Use(Keys.Control Or Keys.Shift Or Keys.S), Files(0))
+                           Answered("NOMSG", Sub() Use(.SaveAsToolStripMenuItem1), Files(1))
+                           BrateNor.Stream.XI_14UC0 = True
+                           For Each FileName In Files
+                               Assert.False(File.ReadAllText(FileName).Contains("BrateNor - Templates"))
+                               Dim Host As New Form
+                               Dim List As New DrareLor.DrareLor
+                               Host.Controls.Add(List)
+                               List.XI_DirectBuildLoad(FileName)
+                               Assert.False(List.XI_PageCyklus)
+                               Host.Dispose()
+                           Next
+                       End With
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RecentFilesKeyShowsTheListWhoseEntryOpensAndIsDeleted()
+        OnUiThread(Sub()
+                       Started()
+                       With AppForms.frmMain
+                           Dim FileName = Path.Combine(Folder, "RecentTest.vb")
+                           BrateNor.Stream.XI_57AS8 = "CubeLine" : .LIX.Text = FileName : .XISaveFileTry()
+                           Use(Keys.Control Or Keys.R)
+                           Assert.Same(.XIListViewRecent, .plBralerio.Controls(0))
+                           Dim Row = Enumerable.Range(1, .XIListViewRecent.XI_RowsCount).Select(Function(I) CStr(.XIListViewRecent.XI_RowTextGet(I))).Single(Function(R) R.Contains(FileName))
+                           BrateNor.Stream.XI_57AS8 = "Changed"
+                           PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
+                           .XIListViewCommand("XIListViewRecent", Nothing, "XIDoubleClick", Row, 1, "")
+                           Assert.Equal("CubeLine", BrateNor.Stream.XI_57AS8)
+                           PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
+                           .XIListViewCommand("XIListViewRecent", New PreviewKeyDownEventArgs(Keys.Delete), "", Row, 1, "")
+                           Assert.False(BrateNor.Stream.ColRecent.Contains(FileName))
+                       End With
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitWithAnUnsavedChangeAsksFirstAndCancelKeepsTheProgram()
+        OnUiThread(Sub()
+                       Started()
+                       With AppForms.frmMain
+                           Asked = 0
+                           For Each Way In New Object() {Keys.Control Or Keys.Q, .ExitToolStripMenuItem1}
+                               BrateNor.Stream.XI_SaveChange = True
+                               Answered("CANMSG", Sub() Use(Way))
+                           Next
+                           Assert.Equal(2, Asked)
+                           Assert.True(.Visible)
+                           Assert.False(.XIListViewRecent.IsDisposed)
+                           BrateNor.Stream.XI_SaveChange = False
+                       End With
+                   End Sub)
+    End Sub
+
+End Class
+
+<CollectionDefinition("FileJobs", DisableParallelization:=True)>
+Public Class FileJobs
+End Class
