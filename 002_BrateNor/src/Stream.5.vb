@@ -388,8 +388,8 @@ Partial Module Stream
         End Select
 
         ' This is reached only after the file is closed and the edition check has passed. The
-        ' design is then shown as OpenSubType shows an opened file.
-        GetNewSettings() : ShowSettings()
+        ' template is shown as OpenSubType shows a loaded file.
+        frmMain.GetStreamColors() : GetNewSettings() : ShowSettings()
 
         'clear Undo Base
         frmMain.XIUndoKey = 10000
