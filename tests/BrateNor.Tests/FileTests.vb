@@ -5,9 +5,8 @@ Imports System.Reflection
 ''' The file jobs, each reached as the user reaches it: its header label, its shortcut key on the
 ''' hidden main menu and its tray item. The Save Project question and the file dialogs a job opens
 ''' are answered by a timer, as the user answers them. The jobs pump messages while a question or a
-''' dialog is open, so no other test may run at the same time.
+''' dialog is open; the tests run one at a time (Program.vb).
 ''' </summary>
-<Collection("FileJobs")>
 Public Class FileTests
 
     Private Shared ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "BrateNorFiles")).FullName
@@ -220,8 +219,4 @@ Public Class FileTests
                    End Sub)
     End Sub
 
-End Class
-
-<CollectionDefinition("FileJobs", DisableParallelization:=True)>
-Public Class FileJobs
 End Class
