@@ -22,6 +22,10 @@ Public Class HeadsTests
                                    Failure = ex
                                End Try
                                ClickOn(AppForms.Heads.CANMSG)
+                               If Not PumpUntil(Function() Not AppForms.Heads.Visible, 5) Then
+                                   Failure = New Exception("Close left Heads open.")
+                                   AppForms.Heads.Close()
+                               End If
                            End Sub
         T.Start()
         Open()
