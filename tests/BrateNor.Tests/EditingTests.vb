@@ -173,6 +173,7 @@ Public Class EditingTests
                        Main.XI_Elevation.Value = Main.XI_Elevation.Minimum
                        GetType(TrackBar).GetMethod("OnScroll", Hidden).Invoke(Main.XI_Elevation, {EventArgs.Empty})
                        Stream.OpenSubType(Main.LIX.Text, "")
+                       PumpUntil(Function() Not Main.TmBuild.Enabled)
                        Assert.Equal(Height, Main.XI_Elevation.Value)
                        Assert.Equal(Height, Main.plBuild.Height)
                    End Sub)

@@ -32,6 +32,7 @@ Public Class StartTests
                            Assert.False(BrateNor.Stream.XI_SaveChange)
 
                            BrateNor.Stream.XI_84HA5 = "" : BrateNor.Stream.XI_01COL4 = New Pen(Color.Black) : BrateNor.Stream.XI_32AD5 = False
+                           PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild)
                            BrateNor.Stream.OpenSubType(FileName, "")
                            Assert.Equal("Fourth Head", BrateNor.Stream.XI_84HA5)
                            Assert.Equal("DejaVu Sans", BrateNor.Stream.XI_14FO1)
