@@ -293,6 +293,7 @@ Partial Public Class frmMain
         FontSegoeUI = IO.File.Exists(XIResource & "segoeui.ttf")
         XICheckAlready = CheckAlreadyRunning()
         XI_CheckWorkingArea()
+        BeldaNixColor()
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
         XIAppTitle = "BrateNor"
         XIAppSource = Application.StartupPath & "\" & "BrateNor.exe"
