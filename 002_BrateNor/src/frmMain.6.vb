@@ -89,7 +89,8 @@ Partial Public Class frmMain
     End Sub
     ''' <summary>
     ''' Applies the old value (field 2) of the newest undo entry. With Code 0 the entry then moves
-    ''' to redo. Any other code leaves it in place.
+    ''' to redo. Any other code leaves it in place, and Code 1 (a redo) applies the new value
+    ''' (field 3) instead.
     ''' </summary>
     Private Sub XIUndoUsing(ByVal Code As Integer)
         Dim XIStreamArray() As String, XIStreamString As String
@@ -103,6 +104,9 @@ Partial Public Class frmMain
         XIUndoCount = XIUndoBase.Count
         XIStreamString = XIUndoBase.Item(XIUndoCount)
         XIStreamArray = Split(XIStreamString, vbTab)
+        Select Case Code
+            Case 1 : XIStreamArray(2) = XIStreamArray(3)
+        End Select
         Select Case XIStreamArray(1)
             Case "COL_RED"
                 ' Field 4 holds the color index, so the slider change is applied to that slot.
