@@ -1,6 +1,10 @@
 Imports System.IO
 Imports System.Reflection
 
+' All tests share one program on one UI thread: test classes run one after another, not side by
+' side (two classes starting it at once made two UI threads).
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The colour panel's jobs on an opened design: swatches, dropping a colour on a swatch, the
 ''' Miranda toggle, the Smooth Column pair, Undo and Redo, Custom Colors and the panel's paint.
@@ -12,6 +16,9 @@ Public Class ColorTests
     ' Saves a design whose theme is Custom (1) and opens it as a user opens a control source file.
     Private Shared Sub OpenDesign()
         With AppForms.frmMain
+            ' The start's last timer (About and the stock file download) runs out first, so it
+            ' doesn't fall on the runner's unloading at the end.
+            PumpUntil(Function() Not .TmLoad.Enabled AndAlso Not .TmAcrobatic.Enabled, 30)
             If .plBuild.Visible AndAlso Not .XIIndependent Then Exit Sub
             Dim Folder As String = Path.Combine(Path.GetTempPath(), "BrateNorColors")
             Directory.CreateDirectory(Folder)
@@ -30,6 +37,12 @@ Public Class ColorTests
     ' Lets the undo timer run out, so the next job records its own undo entry.
     Private Shared Sub UndoReleased()
         PumpUntil(Function() Not AppForms.frmMain.TmUndoRelease.Enabled, 5)
+    End Sub
+
+    ' Lets the paints and timers a job leaves behind run out before the next job, or before the
+    ' runner unloads the tests, which under Mono can stall on a UI thread still painting.
+    Private Shared Sub Settle()
+        PumpUntil(Function() False, 1)
     End Sub
 
     Private Shared Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal Args As EventArgs)
@@ -66,6 +79,7 @@ Public Class ColorTests
                            ' A theme's swatch belongs to its theme, COL_CUSTOM06A-09A to their toggles.
                            Assert.True(BrateNor.Stream.XI_32AD5 And BrateNor.Stream.XI_33AD5 And BrateNor.Stream.XI_31AD5 And BrateNor.Stream.XI_36AD5)
                            Assert.True(.ApplicationBackColorToolStripMenuItem.Checked And .NewGridColorToolStripMenuItem.Checked)
+                           Settle()
                        End With
                    End Sub)
     End Sub
@@ -83,6 +97,7 @@ Public Class ColorTests
                            Assert.Equal(Colour.ToArgb(), BrateNor.Stream.XI_02COL4.Color.ToArgb())
                            ' Slot 2 is the head text of the Custom theme.
                            Assert.Equal(Colour.ToArgb(), .XIListViewBuild.XI_ColorHeadText.Color.ToArgb())
+                           Settle()
                        End With
                    End Sub)
     End Sub
@@ -100,6 +115,7 @@ Public Class ColorTests
                            .ThemeMirandaToolStripMenuItem.PerformClick()
                            Assert.Equal(WasOn, BrateNor.Stream.XI_36AD5)
                            Assert.Equal(WasOn, .ThemeMirandaToolStripMenuItem.Checked)
+                           Settle()
                        End With
                    End Sub)
     End Sub
@@ -118,6 +134,7 @@ Public Class ColorTests
                            .SmallColorSpreadToolStripMenuItem.PerformClick()
                            Assert.True(BrateNor.Stream.XI_22DS1 And .SmallColorSpreadToolStripMenuItem.Checked)
                            Assert.False(BrateNor.Stream.XI_23DS1 Or .SmoothColorMotionToolStripMenuItem.Checked)
+                           Settle()
                        End With
                    End Sub)
     End Sub
@@ -144,6 +161,7 @@ Public Class ColorTests
                            Assert.True(Asked)
                            Assert.False(BrateNor.Stream.XI_23DS1 Or .SmoothColorMotionToolStripMenuItem.Checked)
                            Assert.True(BrateNor.Stream.XI_22DS1 And .SmallColorSpreadToolStripMenuItem.Checked)
+                           Settle()
                        End With
                    End Sub)
     End Sub
@@ -168,6 +186,7 @@ Public Class ColorTests
                            Keys.Invoke(AppForms.frmMain, {KeyDown, Windows.Forms.Keys.Control Or Windows.Forms.Keys.Y})
                            Assert.Equal(Colour.ToArgb(), .COL_CUSTOM03A.BackColor.ToArgb())
                            Assert.Equal(Colour.ToArgb(), BrateNor.Stream.XI_03COL4.Color.ToArgb())
+                           Settle()
                        End With
                    End Sub)
     End Sub
@@ -182,6 +201,7 @@ Public Class ColorTests
                                .ThemeMirandaToolStripMenuItem.PerformClick()
                            Next
                            Assert.Equal(30, .XIUndoBase.Count)
+                           Settle()
                        End With
                    End Sub)
     End Sub
@@ -202,6 +222,7 @@ Public Class ColorTests
                            .CustomColorsToolStripMenuItem.PerformClick()
                            Answer.Stop()
                            Assert.True(Shown)
+                           Settle()
                        End With
                    End Sub)
     End Sub
@@ -215,6 +236,7 @@ Public Class ColorTests
                                GetType(PictureBox).GetMethod("OnPaint", Hidden).Invoke(.pbColors, {New PaintEventArgs(Painter, .pbColors.ClientRectangle)})
                            End Using
                            Assert.NotNull(.pbColors.Region)
+                           Settle()
                        End With
                    End Sub)
     End Sub
@@ -237,6 +259,7 @@ Public Class ColorTests
                            Assert.Equal(Rows, .XIListViewBuild.XI_ColorRows.Color.ToArgb())
                            Assert.False(.ApplicationBackColorToolStripMenuItem.Checked Or .NewRowHighlightToolStripMenuItem.Checked)
                            .XIListViewCommand("XIListViewSkins", Nothing, "XIDoubleClick", "1", 1, 0)
+                           Settle()
                        End With
                    End Sub)
     End Sub
