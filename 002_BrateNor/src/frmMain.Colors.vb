@@ -156,7 +156,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Small Color Spread (undo code 1) and Smooth Color Motion (undo code 5) turn each other off
-    ''' through UndoActivateColor.
+    ''' through UndoActivateColor. They are no colour slots, so the swatches keep their colours.
     ''' </summary>
     Private Sub SmallColorSpreadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SmallColorSpreadToolStripMenuItem.Click
         On Error Resume Next
@@ -167,16 +167,13 @@ Partial Public Class frmMain
         Select Case SmallColorSpreadToolStripMenuItem.Checked
             Case True
                 UndoActivateColor(1, False)
-                XI_COLINDEX = 0
                 VN_Usage = "EnableColor"
             Case False
                 UndoActivateColor(1, True)
-                XI_COLINDEX = 1
                 VN_Usage = "DisableColor"
         End Select
 
         XIUndoCreate(VN_Usage, LO_Usage, GetColorFrom(1), 1)
-        XI_ColorPlate()
         XIPreviewBuildUpdate()
     End Sub
     Private Sub SmoothColorMotionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SmoothColorMotionToolStripMenuItem.Click
@@ -188,7 +185,6 @@ Partial Public Class frmMain
         Select Case SmoothColorMotionToolStripMenuItem.Checked
             Case True
                 UndoActivateColor(5, False)
-                XI_COLINDEX = 0
                 VN_Usage = "EnableColor"
             Case False
                 ' XISetBuildCode turns 23DS1 on, or leaves it off where the licence bars it, and
@@ -198,12 +194,10 @@ Partial Public Class frmMain
                     Case False : Exit Sub
                 End Select
                 UndoActivateColor(5, True)
-                XI_COLINDEX = 5
                 VN_Usage = "DisableColor"
         End Select
 
         XIUndoCreate(VN_Usage, LO_Usage, GetColorFrom(5), 5)
-        XI_ColorPlate()
         XIPreviewBuildUpdate()
     End Sub
 

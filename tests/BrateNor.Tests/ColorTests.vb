@@ -128,12 +128,14 @@ Public Class ColorTests
                            ' The unregistered program is no Standard licence, so Smooth Color Motion turns on.
                            BrateNor.Stream.XI_22DS1 = True : .SmallColorSpreadToolStripMenuItem.Checked = True
                            BrateNor.Stream.XI_23DS1 = False : .SmoothColorMotionToolStripMenuItem.Checked = False
+                           Dim Kept As Integer = .COL_CUSTOM05A.BackColor.ToArgb()
                            .SmoothColorMotionToolStripMenuItem.PerformClick()
                            Assert.True(BrateNor.Stream.XI_23DS1 And .SmoothColorMotionToolStripMenuItem.Checked)
                            Assert.False(BrateNor.Stream.XI_22DS1 Or .SmallColorSpreadToolStripMenuItem.Checked)
                            .SmallColorSpreadToolStripMenuItem.PerformClick()
                            Assert.True(BrateNor.Stream.XI_22DS1 And .SmallColorSpreadToolStripMenuItem.Checked)
                            Assert.False(BrateNor.Stream.XI_23DS1 Or .SmoothColorMotionToolStripMenuItem.Checked)
+                           Assert.Equal(Kept, .COL_CUSTOM05A.BackColor.ToArgb())
                            Settle()
                        End With
                    End Sub)
