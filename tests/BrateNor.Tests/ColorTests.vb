@@ -24,9 +24,6 @@ Public Class ColorTests
             Directory.CreateDirectory(Folder)
             Dim FileName As String = Path.Combine(Folder, "ColorTest.vb")
             BrateNor.Stream.XI_56AS8 = "1"
-            BrateNor.Stream.XI_02COL4 = New Pen(Color.FromArgb(250, 250, 250))
-            BrateNor.Stream.XI_03COL4 = New Pen(Color.FromArgb(40, 40, 40))
-            BrateNor.Stream.XI_10COL4 = New Pen(Color.FromArgb(150, 90, 140))
             .LIX.Text = FileName
             .XISaveFileTry()
             BrateNor.Stream.OpenSubType(FileName, "")
