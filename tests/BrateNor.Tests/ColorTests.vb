@@ -1,10 +1,6 @@
 Imports System.IO
 Imports System.Reflection
 
-' All tests share one program on one UI thread: test classes run one after another, not side by
-' side (two classes starting it at once made two UI threads).
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The colour panel's jobs on an opened design: swatches, dropping a colour on a swatch, the
 ''' Miranda toggle, the Smooth Column pair, Undo and Redo, Custom Colors and the panel's paint.
