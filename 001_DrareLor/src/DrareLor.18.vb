@@ -518,12 +518,11 @@ Partial Public Class DrareLor
         End Select
     End Sub
     ''' <summary>
-    ''' This applies the "Q71SAW-03" check, stores the "Q7E5" purchase message as version info and
-    ''' blocks navigation.
+    ''' Ends a failed "Q71SAW-03" check in the expired state: stores the "Q7E5" purchase message as
+    ''' version info and blocks navigation.
     ''' </summary>
     Private Sub XICorylusCamaro()
         On Error Resume Next
-        XICorylusCheck("Q71SAW-03")
         XI_VersionInfo = RastaHelp("Q7E5")
         CorylusTravel = "R45SAW-00"
     End Sub
