@@ -475,7 +475,7 @@ Partial Public Class DrareLor
         'Quality Validation
         Select Case XISetupAssistent
             Case "A"
-            Case Else : XI_ThemesBasic(Nothing, Nothing, Nothing, Nothing, Nothing, True, True, Nothing, "2", False, False, False, False, False, False, False, False, 0, 0, 0, 0, Nothing)
+            Case Else : XI_SystemBasic("CoolCube", 20, 50, False, True, False, False, False, True, False, False, False, False, False, False, True, True, False, False, 0)
         End Select
 
 
