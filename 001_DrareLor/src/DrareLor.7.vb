@@ -219,8 +219,9 @@ Disti:
                     Case Is > ColumnColl.Count - 1 : XIHeadIndex = ColumnColl.Count
                 End Select
                 Select Case XIHeadIndex
-                    ' A negative column skips sorting and only reloads the current page.
-                    Case Is < 0 : GoTo NoSort
+                    ' A column below 1 names no column: sorting is skipped and only the current
+                    ' page is reloaded.
+                    Case Is < 1 : GoTo NoSort
                 End Select
                 Select Case SortRows
                     Case System.Windows.Forms.SortOrder.None : GoTo NoSort
