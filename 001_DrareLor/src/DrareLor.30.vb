@@ -187,14 +187,14 @@ Partial Public Class DrareLor
 
                 Select Case I
                     Case 1 : .XI_HeadsCreate(.XI_HeadStatic, XI_81HA3, H01_Text, XI_14FO1, XI_80HA1, XI_80HS1, XI_80HA2, XI_80HA7, XI_80HA8, XI_81HA4, XI_80HA9, FileName)
-                    Case 2 : .XI_HeadsCreate(.XI_HeadStatic, XI_81HA3, H02_Text, XI_14FO1, XI_81HA1, XI_81HS1, XI_81HA2, XI_81HA7, XI_81HA8, XI_81HA4, XI_81HA9, FileName)
-                    Case 3 : .XI_HeadsCreate(.XI_HeadStatic, XI_82HA3, H03_Text, XI_14FO1, XI_82HA1, XI_82HS1, XI_82HA2, XI_82HA7, XI_82HA8, XI_82HA4, XI_82HA9, FileName)
-                    Case 4 : .XI_HeadsCreate(.XI_HeadStatic, XI_83HA3, H04_Text, XI_14FO1, XI_83HA1, XI_83HS1, XI_83HA2, XI_83HA7, XI_83HA8, XI_83HA4, XI_83HA9, FileName)
-                    Case 5 : .XI_HeadsCreate(.XI_HeadStatic, XI_84HA3, H05_Text, XI_14FO1, XI_84HA1, XI_84HS1, XI_84HA2, XI_84HA7, XI_84HA8, XI_84HA4, XI_84HA9, FileName)
-                    Case 6 : .XI_HeadsCreate(.XI_HeadStatic, XI_85HA3, H06_Text, XI_14FO1, XI_85HA1, XI_85HS1, XI_85HA2, XI_85HA7, XI_85HA8, XI_85HA4, XI_85HA9, FileName)
-                    Case 7 : .XI_HeadsCreate(.XI_HeadStatic, XI_86HA3, H07_Text, XI_14FO1, XI_86HA1, XI_86HS1, XI_86HA2, XI_86HA7, XI_86HA8, XI_86HA4, XI_86HA9, FileName)
-                    Case 8 : .XI_HeadsCreate(.XI_HeadStatic, XI_87HA3, H08_Text, XI_14FO1, XI_87HA1, XI_87HS1, XI_87HA2, XI_87HA7, XI_87HA8, XI_87HA4, XI_87HA9, FileName)
-                    Case 9 : .XI_HeadsCreate(.XI_HeadStatic, XI_88HA3, H09_Text, XI_14FO1, XI_88HA1, XI_88HS1, XI_88HA2, XI_88HA7, XI_88HA8, XI_88HA4, XI_88HA9, FileName)
+                    Case 2 : .XI_HeadsCreate(.XI_HeadStatic, XI_82HA3, H02_Text, XI_14FO1, XI_81HA1, XI_81HS1, XI_81HA2, XI_81HA7, XI_81HA8, XI_82HA4, XI_81HA9, FileName)
+                    Case 3 : .XI_HeadsCreate(.XI_HeadStatic, XI_83HA3, H03_Text, XI_14FO1, XI_82HA1, XI_82HS1, XI_82HA2, XI_82HA7, XI_82HA8, XI_83HA4, XI_82HA9, FileName)
+                    Case 4 : .XI_HeadsCreate(.XI_HeadStatic, XI_84HA3, H04_Text, XI_14FO1, XI_83HA1, XI_83HS1, XI_83HA2, XI_83HA7, XI_83HA8, XI_84HA4, XI_83HA9, FileName)
+                    Case 5 : .XI_HeadsCreate(.XI_HeadStatic, XI_85HA3, H05_Text, XI_14FO1, XI_84HA1, XI_84HS1, XI_84HA2, XI_84HA7, XI_84HA8, XI_85HA4, XI_84HA9, FileName)
+                    Case 6 : .XI_HeadsCreate(.XI_HeadStatic, XI_86HA3, H06_Text, XI_14FO1, XI_85HA1, XI_85HS1, XI_85HA2, XI_85HA7, XI_85HA8, XI_86HA4, XI_85HA9, FileName)
+                    Case 7 : .XI_HeadsCreate(.XI_HeadStatic, XI_87HA3, H07_Text, XI_14FO1, XI_86HA1, XI_86HS1, XI_86HA2, XI_86HA7, XI_86HA8, XI_87HA4, XI_86HA9, FileName)
+                    Case 8 : .XI_HeadsCreate(.XI_HeadStatic, XI_88HA3, H08_Text, XI_14FO1, XI_87HA1, XI_87HS1, XI_87HA2, XI_87HA7, XI_87HA8, XI_88HA4, XI_87HA9, FileName)
+                    Case 9 : .XI_HeadsCreate(.XI_HeadStatic, XI_89HA3, H09_Text, XI_14FO1, XI_88HA1, XI_88HS1, XI_88HA2, XI_88HA7, XI_88HA8, XI_89HA4, XI_88HA9, FileName)
                 End Select
             Next
 
