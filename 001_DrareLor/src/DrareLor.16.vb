@@ -506,7 +506,7 @@ Partial Public Class DrareLor
         ' 20 and SelectedIndex 3 give 62, so the row top is 42.
         Dim tmVisible As Integer = XI_DrawHeight * SelectedIndex + 2
 
-        Select Case XI_PlusMinus
+        Select Case XI_DrawMode
             Case "CoolCube"
                 Select Case XI_PlusMinus
                     Case 19
