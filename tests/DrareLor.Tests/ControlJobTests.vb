@@ -78,6 +78,31 @@ Public Class ControlJobTests
         Host.Close()
     End Sub
 
+    ''' <summary>
+    ''' Layout.xc was written by BrateNor's Save as .xc (Stream.SaveAsTemplates with "Direct") for three
+    ''' heads 120, 90 and 60 wide with margins 4, 6 and 8, in the custom theme with back colour
+    ''' 60, 80, 100 and head text 230, 220, 200. These are the heads and colours BrateNor's preview
+    ''' showed for it.
+    ''' </summary>
+    <Fact>
+    Public Sub ALayoutFileFromBrateNorLoadsWithTheHeadsAndColoursItShowed()
+        Dim Host As New ListHost
+        Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
+        Host.Controls.Add(List)
+        Host.Show()
+        List.XI_DirectBuildLoad(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "Layout.xc"))
+        ' Mono keeps the wait cursor the load sets until it is set again, and DoEvents does nothing meanwhile.
+        Cursor.Current = Nothing
+        Dim Heads = CType(GetType(DrareLor.DrareLor).GetField("ColumnColl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(List), Collection)
+        ' Left, width and margin of each head.
+        Assert.Equal({"0 120 4", "120 90 6", "210 60 8"}, Heads.Cast(Of String).Select(Function(Head) String.Join(" ", Split(Head, vbTab).Where(Function(F, I) I = 1 OrElse I = 2 OrElse I = 10))))
+        Assert.Equal("Custom", List.XI_ThemesName)
+        Assert.Equal(Color.FromArgb(50, 70, 90).ToArgb(), List.XI_ColorGround.Color.ToArgb())
+        Assert.Equal(Color.FromArgb(230, 220, 200).ToArgb(), List.XI_ColorHeadText.Color.ToArgb())
+        Assert.Equal(Color.FromArgb(240, 242, 244).ToArgb(), List.XI_ColorRowText.Color.ToArgb())
+        Host.Close()
+    End Sub
+
     <Fact>
     Public Sub FileDroppedOnAListWithFileDropOnIsReportedToTheHost()
         Dim Host As New ListHost
