@@ -1,8 +1,5 @@
 Imports System.Reflection
 
-' Every test drives forms on its own thread; run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' A host form as a program that uses the control is one: the control reports a user's action by
 ''' calling the public XIListViewCommand of the form it sits on, which records it and, for dropped
