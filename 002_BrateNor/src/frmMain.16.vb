@@ -183,8 +183,8 @@ Partial Public Class frmMain
     'Access status monitoring system...
     Private Sub LMV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LMV.Click
         On Error Resume Next
-        ' The notes file is opened in Notepad from the Settings folder beside the executable.
-        System.Diagnostics.Process.Start("notepad.exe", System.Windows.Forms.Application.StartupPath & "\Settings\Communicate.txt")
+        ' The notes file beside the executable is opened in Notepad, quoted so its path arrives whole.
+        System.Diagnostics.Process.Start("notepad.exe", """" & System.Windows.Forms.Application.StartupPath & "\Settings\Communicate.txt""")
     End Sub
 
     Private Sub LMV_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LMV.MouseLeave
