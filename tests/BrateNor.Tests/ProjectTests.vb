@@ -2,10 +2,6 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Runtime.InteropServices
 
-' All test classes share the one program started on one UI thread (Program.vb), so they run one
-' after another, not side by side.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The jobs that hand over to other programs: Open Project, View Project file, View Control file
 ''' and the build keys after them, Properties, Help, About and XI Communicate, reached as the form
