@@ -1,9 +1,6 @@
 Imports System.IO
 Imports System.Reflection
 
-' All tests share the one program on one UI thread (Program.vb), so test classes run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The start checks against the stand-in update server (stubs/UpdateServer, started by .ci/run):
 ''' each test places the file it serves, then raises the timer's Tick as the program's start does.
