@@ -35,6 +35,12 @@ Module Program
             Ready.WaitOne()
             ' The program's thread ends with the test run, before the run unloads its domain.
             AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Marshal.Invoke(New Action(AddressOf Application.ExitThread))
+            ' Once dialogs have been shown on that thread, the runtime often fails to stop it when the
+            ' run ends and the runner never exits: it is ended here first.
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                                Marshal.BeginInvoke(New Action(AddressOf Application.ExitThread))
+                                                                UiThread.Join(5000)
+                                                            End Sub
             Marshal.Invoke(New Action(AddressOf Start))
         End If
         Marshal.Invoke(Job)

@@ -10,21 +10,6 @@ Public Class UpdateTests
     Private Shared ReadOnly Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
     Private Shared ReadOnly Served As String = FindServed()
 
-    ' Once dialogs have been shown on the program's UI thread, the runtime often fails to stop that
-    ' thread when the run ends, and the runner never exits: the thread is ended here first.
-    Shared Sub New()
-        Dim Ui As System.Threading.Thread = Nothing
-        Dim Main As Form = Nothing
-        OnUiThread(Sub()
-                       Ui = System.Threading.Thread.CurrentThread
-                       Main = AppForms.frmMain
-                   End Sub)
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
-                                                            Main.BeginInvoke(New Action(AddressOf Application.ExitThread))
-                                                            Ui.Join(5000)
-                                                        End Sub
-    End Sub
-
     Private Shared Function FindServed() As String
         Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until Directory.Exists(Path.Combine(Folder, "stubs/UpdateServer/www/updates"))
