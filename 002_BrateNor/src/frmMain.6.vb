@@ -400,22 +400,9 @@ Partial Public Class frmMain
         ' The last three characters, in upper case, decide the file type, so ".vb", ".xi" and
         ' ".xc" match in any case. An empty or other path falls through to the default templates.
         Select Case Strings.Right(UCase(XI_CoordinateFile), 3)
-            Case UCase(".vb")
+            Case UCase(".vb"), UCase(".xi"), UCase(".xc")
+                ' TmLoad_Tick opens the design once the loading screen has finished, as Open does.
                 XIIndependent = False
-                Application.DoEvents()
-                XI_TryVisualBasicFile = True
-                OpenSubType(XI_CoordinateFile, "")
-                Application.DoEvents()
-            Case UCase(".xi")
-                XIIndependent = False
-                Application.DoEvents()
-                XI_LoadTemplates(XI_CoordinateFile, "Templates")
-                Application.DoEvents()
-            Case UCase(".xc")
-                XIIndependent = False
-                Application.DoEvents()
-                XI_LoadTemplates(XI_CoordinateFile, "Direct")
-                Application.DoEvents()
             Case Else
                 XIIndependent = True
                 Application.DoEvents()
@@ -433,6 +420,21 @@ Partial Public Class frmMain
         TmLoad.Enabled = False
         Cursor.Current = Cursors.Default
         If XIIndependent = True Then ShowTemplates()
+        Select Case Strings.Right(UCase(XI_CoordinateFile), 3)
+            Case UCase(".vb")
+                Application.DoEvents()
+                XI_TryVisualBasicFile = True
+                OpenSubType(XI_CoordinateFile, "")
+                Application.DoEvents()
+            Case UCase(".xi")
+                Application.DoEvents()
+                XI_LoadTemplates(XI_CoordinateFile, "Templates")
+                Application.DoEvents()
+            Case UCase(".xc")
+                Application.DoEvents()
+                XI_LoadTemplates(XI_CoordinateFile, "Direct")
+                Application.DoEvents()
+        End Select
         ' Alternates between maximized and normal on each call and records the new state in
         ' XIWindows.
         Select Case XIWindows

@@ -56,6 +56,23 @@ Module Program
         Return Done()
     End Function
 
+    ''' <summary>
+    ''' Run as "BrateNor.Tests.exe Design", the program starts as My.Application starts it from its own
+    ''' command line. Once its start has ended (the unregistered program shows About), the theme of the
+    ''' design in hand is written out and the process ends.
+    ''' </summary>
+    <STAThread>
+    Public Sub Main(ByVal Args As String())
+        Dim Report As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Report.Tick, Sub()
+                                    If Not AppForms.About.Visible Then Exit Sub
+                                    Console.WriteLine(BrateNor.Stream.XI_56AS8)
+                                    Environment.Exit(0)
+                                End Sub
+        Report.Start()
+        BrateNor.My.MyProject.Application.Run(Args)
+    End Sub
+
     Private Sub Start()
         Dim CloseAbout As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler CloseAbout.Tick, Sub()

@@ -42,4 +42,25 @@ Public Class StartTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DesignGivenOnTheCommandLineKeepsItsOwnTheme()
+        OnUiThread(Sub()
+                       Dim Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "BrateNorStart")).FullName
+                       Dim Files = {Path.Combine(Folder, "Theme.vb"), Path.Combine(Folder, "Theme.xi"), Path.Combine(Folder, "Theme.xc")}
+                       PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild)
+                       BrateNor.Stream.XI_56AS8 = "5"
+                       AppForms.frmMain.LIX.Text = Files(0) : AppForms.frmMain.XISaveFileTry()
+                       BrateNor.Stream.SaveAsTemplates(Files(1), "Templates")
+                       BrateNor.Stream.SaveAsTemplates(Files(2), "Direct")
+                       ' Each design starts the program from its command line (Program.Main).
+                       For Each Given As String In Files
+                           Dim Run As New ProcessStartInfo("mono", New Uri(GetType(StartTests).Assembly.CodeBase).LocalPath & " " & Given) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                           Using Started As Process = Process.Start(Run)
+                               If Not Started.WaitForExit(120000) Then Started.Kill()
+                               Assert.Equal("5", Started.StandardOutput.ReadToEnd().Trim())
+                           End Using
+                       Next
+                   End Sub)
+    End Sub
+
 End Class
