@@ -257,13 +257,14 @@ Partial Public Class DrareLor
                 File.Delete(XITempFile)
         End Select
 
+        Dim fsEncrypted As FileStream = Nothing, fsOutput As FileStream = Nothing
         Try
             Dim X As New UnicodeEncoding
             Dim Key() As Byte = X.GetBytes(sPassword.PadRight(8, "*"c))
 
             Dim B As Integer
-            Dim fsEncrypted As New FileStream(FileName, FileMode.Open)
-            Dim fsOutput As New FileStream(XITempFile, FileMode.Create)
+            fsEncrypted = New FileStream(FileName, FileMode.Open)
+            fsOutput = New FileStream(XITempFile, FileMode.Create)
 
             Dim Algorithm As New RijndaelManaged()
             Dim desDecrypt As New CryptoStream(fsEncrypted, Algorithm.CreateDecryptor(Key, Key), CryptoStreamMode.Read)
@@ -277,6 +278,9 @@ Partial Public Class DrareLor
             fsEncrypted.Close()
             Exit Sub
         Catch ex As Exception
+            ' A failed decrypt leaves no XITempFile, so the caller's File.Exists check answers.
+            fsOutput?.Close() : fsEncrypted?.Close()
+            File.Delete(XITempFile)
         End Try
     End Sub
 

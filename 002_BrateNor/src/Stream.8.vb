@@ -283,6 +283,9 @@ Partial Module Stream
             oCryptoStream.Close()
             oFileStream.Close()
         Catch
+            ' A failed decrypt leaves no XITempFile, so the caller's File.Exists check answers.
+            oDestStream?.Close() : oFileStream?.Close()
+            File.Delete(XITempFile)
         End Try
     End Sub
 

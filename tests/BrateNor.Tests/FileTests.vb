@@ -111,6 +111,32 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub OpenOfAFileThatIsNoDirectTemplateSaysSoAndKeepsTheDesign()
+        OnUiThread(Sub()
+                       Started()
+                       Dim Bogus = Path.Combine(Folder, "bogus.xc")
+                       File.WriteAllText(Bogus, "bogus!")
+                       ' The program's message box is read and closed as the user closes it.
+                       Dim Said As New List(Of String)
+                       Dim Answer As New System.Windows.Forms.Timer With {.Interval = 100}
+                       AddHandler Answer.Tick, Sub()
+                                                   For Each Open As Form In Application.OpenForms
+                                                       If Open.GetType().Name.Contains("MessageBox") Then
+                                                           Said.Add(CStr(Open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Open)))
+                                                           Open.Close() : Exit For
+                                                       End If
+                                                   Next
+                                               End Sub
+                       Answer.Start()
+                       BrateNor.Stream.XI_57AS8 = "Kept" : BrateNor.Stream.XI_SaveChange = False
+                       Answered("NOMSG", Sub() Use(AppForms.frmMain.LBM), Bogus)
+                       Answer.Dispose()
+                       Assert.Equal({"Err: Can't open Direct XIBuild file..."}, Said)
+                       Assert.Equal("Kept", BrateNor.Stream.XI_57AS8)
+                   End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesTheControlSourceThatOpensAgainWithItsHeadsAndColours()
         OnUiThread(Sub()
                        Started()

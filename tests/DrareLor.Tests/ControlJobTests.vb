@@ -101,6 +101,22 @@ Public Class ControlJobTests
     End Sub
 
     <Fact>
+    Public Sub AFileThatIsNoLayoutReturnsWithTheListUnchanged()
+        Dim Host As New ListHost
+        Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
+        Host.Controls.Add(List)
+        Host.Show()
+        List.XI_DirectBuildLoad(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "Layout.xc"))
+        Dim Bogus As String = IO.Path.Combine(IO.Path.GetTempPath(), "bogus.xc")
+        IO.File.WriteAllText(Bogus, "bogus!")
+        List.XI_DirectBuildLoad(Bogus)
+        Cursor.Current = Nothing
+        Assert.Equal("Custom", List.XI_ThemesName)
+        Assert.Equal(Color.FromArgb(50, 70, 90).ToArgb(), List.XI_ColorGround.Color.ToArgb())
+        Host.Close()
+    End Sub
+
+    <Fact>
     Public Sub FileDroppedOnAListWithFileDropOnIsReportedToTheHost()
         Dim Host As New ListHost
         Dim List = Host.AddList("Files", DockStyle.Fill, Fruits, FileDrop:=True)
