@@ -10,7 +10,7 @@ Partial Module Stream
     Friend Sub OpenProjectFile(ByVal FileName As String, ByVal SetControlName As String, ByVal ProjectCount As Integer)
         On Error Resume Next
         If System.IO.File.Exists(FileName) = False Then Exit Sub
-        If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\XIBralerioListView.dll") = False Then Exit Sub
+        If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\DrareLor.dll") = False Then Exit Sub
 
         Dim MyFile1 As String
         Dim FileRead As String
@@ -156,7 +156,7 @@ Partial Module Stream
                     Case True
                         System.IO.File.Delete(DirectoryPath & "\XIBralerio\DrareLor\DrareLor.dll")
                 End Select
-                System.IO.File.Copy(System.Windows.Forms.Application.StartupPath & "\XIBralerioListView.dll", DirectoryPath & "\XIBralerio\DrareLor\DrareLor.dll")
+                System.IO.File.Copy(System.Windows.Forms.Application.StartupPath & "\DrareLor.dll", DirectoryPath & "\XIBralerio\DrareLor\DrareLor.dll")
                 Select Case System.IO.File.Exists(DirectoryPath & "\XIBralerio\DrareLor\DrareLor.dll")
                     Case False
                         MsgShowText = MsgBox("Err XI0145: Missing ActiveX - DrareLor.dll file in Directory:" & vbCrLf & DirectoryPath & "\XIBralerio\DrareLor\" & vbCrLf & vbCrLf & "Without the ActiveX file your Visual Studio Project shows errors." & vbCrLf & "Try a manuel copy of DrareLor.dll to Directory...", MsgBoxStyle.Exclamation, "BrateNor...")

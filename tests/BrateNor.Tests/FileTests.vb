@@ -59,6 +59,24 @@ Public Class FileTests
         End With
     End Sub
 
+    ' Runs the job and gives the text of each message box it showed, each closed as the user closes it.
+    Private Shared Function Messages(ByVal Job As Action) As List(Of String)
+        Dim Said As New List(Of String)
+        Dim Answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Answer.Tick, Sub()
+                                    For Each Open As Form In Application.OpenForms
+                                        If Open.GetType().Name.Contains("MessageBox") Then
+                                            Said.Add(CStr(Open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Open)))
+                                            Open.Close() : Exit For
+                                        End If
+                                    Next
+                                End Sub
+        Answer.Start()
+        Job()
+        Answer.Dispose()
+        Return Said
+    End Function
+
     Private Shared Function All(ByVal Parent As Control) As IEnumerable(Of Control)
         Return Parent.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(All(C)))
     End Function
@@ -116,22 +134,8 @@ Public Class FileTests
                        Started()
                        Dim Bogus = Path.Combine(Folder, "bogus.xc")
                        File.WriteAllText(Bogus, "bogus!")
-                       ' The program's message box is read and closed as the user closes it.
-                       Dim Said As New List(Of String)
-                       Dim Answer As New System.Windows.Forms.Timer With {.Interval = 100}
-                       AddHandler Answer.Tick, Sub()
-                                                   For Each Open As Form In Application.OpenForms
-                                                       If Open.GetType().Name.Contains("MessageBox") Then
-                                                           Said.Add(CStr(Open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Open)))
-                                                           Open.Close() : Exit For
-                                                       End If
-                                                   Next
-                                               End Sub
-                       Answer.Start()
                        BrateNor.Stream.XI_57AS8 = "Kept" : BrateNor.Stream.XI_SaveChange = False
-                       Answered("NOMSG", Sub() Use(AppForms.frmMain.LBM), Bogus)
-                       Answer.Dispose()
-                       Assert.Equal({"Err: Can't open Direct XIBuild file..."}, Said)
+                       Assert.Equal({"Err: Can't open Direct XIBuild file..."}, Messages(Sub() Answered("NOMSG", Sub() Use(AppForms.frmMain.LBM), Bogus)))
                        Assert.Equal("Kept", BrateNor.Stream.XI_57AS8)
                    End Sub)
     End Sub
@@ -158,6 +162,33 @@ Public Class FileTests
                                Assert.Equal(Color.FromArgb(40, 50, 60).ToArgb(), BrateNor.Stream.XI_01COL4.Color.ToArgb())
                            Next
                        End With
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveIntoAProjectFolderAddsTheControlToItsProjectFile()
+        OnUiThread(Sub()
+                       Started()
+                       Dim Project = Path.Combine(Folder, "MyApp")
+                       If Directory.Exists(Project) Then Directory.Delete(Project, True)
+                       Directory.CreateDirectory(Project)
+                       File.WriteAllLines(Path.Combine(Project, "MyApp.vbproj"), {"<Project>", "  <ItemGroup>", "    <Reference Include=""System"" />", "  </ItemGroup>", "  <ItemGroup>", "    <Compile Include=""Form1.vb"">", "    </Compile>", "  </ItemGroup>", "</Project>"})
+                       For Each Box In {AppForms.Options.CH_IntegratedActiveX, AppForms.Options.CH_IntegratedControls, AppForms.Options.CH_AlwaysActiveXCopy, AppForms.Options.CH_AlwaysIconCopy, AppForms.Options.CH_AlwaysImageCopy}
+                           Box.Checked = True
+                       Next
+                       AppForms.frmMain.LIX.Text = Path.Combine(Project, "MyList.vb")
+                       Assert.Empty(Messages(AddressOf AppForms.frmMain.XISaveFileTry))
+                       Dim Written = File.ReadAllText(Path.Combine(Project, "MyApp.vbproj"))
+                       Assert.Contains("<HintPath>.\XIBralerio\DrareLor\DrareLor.dll</HintPath>", Written)
+                       Assert.Contains("<Compile Include=""MyList.Designer.vb"">", Written)
+                       Assert.Contains("<Compile Include=""MyList.vb"">", Written)
+                       Assert.True(File.Exists(Path.Combine(Project, "XIBralerio", "DrareLor", "DrareLor.dll")))
+                       For Each Copied In {"Debug/BeldaNix/Preview.png", "Debug/BeldaNix/XIN16x16.ico", "Release/BeldaNix/Preview.png", "Release/BeldaNix/XIQ16x16.ico"}
+                           Assert.True(File.Exists(Path.Combine(Project, "bin", Copied)), Copied)
+                       Next
+                       ' A folder with two project files gets the program's refusal.
+                       File.WriteAllText(Path.Combine(Project, "Other.vbproj"), "<Project>")
+                       Assert.Equal({BrateNor.Languages.ER_45EE3}, Messages(AddressOf AppForms.frmMain.XISaveFileTry))
                    End Sub)
     End Sub
 
