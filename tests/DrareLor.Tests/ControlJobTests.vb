@@ -18,6 +18,14 @@ Public Class ListHost
         End Select
     End Sub
 
+    ' A list with no set-up yet, filling the shown host.
+    Public Function AddEmptyList() As DrareLor.DrareLor
+        Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
+        Controls.Add(List)
+        Show()
+        Return List
+    End Function
+
     ' A list set up in the four steps: one head, rows 20 pixels high, three to a page.
     Public Function AddList(ByVal Name As String, ByVal Dock As DockStyle, ByVal Rows() As String, Optional ByVal Style As String = "CoolCube",
                             Optional ByVal RowDrop As Boolean = False, Optional ByVal FileDrop As Boolean = False,
@@ -75,6 +83,8 @@ Public Class ControlJobTests
         Host.Close()
     End Sub
 
+    Private Shared ReadOnly LayoutFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "Layout.xc")
+
     ''' <summary>
     ''' Layout.xc was written by BrateNor's Save as .xc (Stream.SaveAsTemplates with "Direct") for three
     ''' heads 120, 90 and 60 wide with margins 4, 6 and 8, in the custom theme with back colour
@@ -84,10 +94,8 @@ Public Class ControlJobTests
     <Fact>
     Public Sub ALayoutFileFromBrateNorLoadsWithTheHeadsAndColoursItShowed()
         Dim Host As New ListHost
-        Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
-        Host.Controls.Add(List)
-        Host.Show()
-        List.XI_DirectBuildLoad(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "Layout.xc"))
+        Dim List = Host.AddEmptyList()
+        List.XI_DirectBuildLoad(LayoutFile)
         ' Mono keeps the wait cursor the load sets until it is set again, and DoEvents does nothing meanwhile.
         Cursor.Current = Nothing
         Dim Heads = CType(GetType(DrareLor.DrareLor).GetField("ColumnColl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(List), Collection)
@@ -103,10 +111,8 @@ Public Class ControlJobTests
     <Fact>
     Public Sub AFileThatIsNoLayoutReturnsWithTheListUnchanged()
         Dim Host As New ListHost
-        Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
-        Host.Controls.Add(List)
-        Host.Show()
-        List.XI_DirectBuildLoad(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "Layout.xc"))
+        Dim List = Host.AddEmptyList()
+        List.XI_DirectBuildLoad(LayoutFile)
         Dim Bogus As String = IO.Path.Combine(IO.Path.GetTempPath(), "bogus.xc")
         IO.File.WriteAllText(Bogus, "bogus!")
         List.XI_DirectBuildLoad(Bogus)

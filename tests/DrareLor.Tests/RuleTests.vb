@@ -52,9 +52,7 @@ Public Class RuleTests
     <Fact>
     Public Sub RowsBuiltBeforeTheHeadsAreBuiltStayUndrawn()
         Dim Host As New ListHost
-        Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
-        Host.Controls.Add(List)
-        Host.Show()
+        Dim List = Host.AddEmptyList()
         List.XI_ThemesBasic()
         List.XI_SystemBasic("CoolCube", 20, 3)
         List.XI_HeadsCreate(0, 200, "Fruit")
@@ -72,9 +70,7 @@ Public Class RuleTests
     <Fact>
     Public Sub HeadsBuiltWithoutASystemSetUpFinishItAndKeepTheTheme()
         Dim Host As New ListHost
-        Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
-        Host.Controls.Add(List)
-        Host.Show()
+        Dim List = Host.AddEmptyList()
         List.XI_ThemesBasic(ColorThemes:="3")
         Dim Theme As String = List.XI_ThemesName
         List.XI_HeadsBuild()
@@ -94,9 +90,7 @@ Public Class RuleTests
     <Fact>
     Public Sub RowsPerPageAreCappedAtFiftyUnlessOverridden()
         Dim Host As New ListHost
-        Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
-        Host.Controls.Add(List)
-        Host.Show()
+        Dim List = Host.AddEmptyList()
         For Each Override As Boolean In {False, True}
             List.XI_OverrideShows = Override
             List.XI_ThemesBasic()
