@@ -12,9 +12,6 @@ Public Class ColorTests
     ' Saves a design whose theme is Custom (1) and opens it as a user opens a control source file.
     Private Shared Sub OpenDesign()
         With AppForms.frmMain
-            ' The start's last timer (About and the stock file download) runs out first, so it
-            ' doesn't fall on the runner's unloading at the end.
-            PumpUntil(Function() Not .TmLoad.Enabled AndAlso Not .TmAcrobatic.Enabled, 30)
             If .plBuild.Visible AndAlso Not .XIIndependent Then Exit Sub
             Dim Folder As String = Path.Combine(Path.GetTempPath(), "BrateNorColors")
             Directory.CreateDirectory(Folder)

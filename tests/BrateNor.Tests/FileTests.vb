@@ -52,13 +52,6 @@ Public Class FileTests
         Answer.Dispose()
     End Sub
 
-    ' Start ends with About, which a timer shows after the loading screen; the jobs wait for it.
-    Private Shared Sub Started()
-        With AppForms.frmMain
-            PumpUntil(Function() Not .TmLoad.Enabled AndAlso Not .TmAcrobatic.Enabled AndAlso Not AppForms.About.Visible, 30)
-        End With
-    End Sub
-
     ' Runs the job and gives the text of each message box it showed, each closed as the user closes it.
     Private Shared Function Messages(ByVal Job As Action) As List(Of String)
         Dim Said As New List(Of String)
@@ -84,7 +77,6 @@ Public Class FileTests
     <Fact>
     Public Sub NewAsksFirstThenStartsFromTheDefaultTemplate()
         OnUiThread(Sub()
-                       Started()
                        With AppForms.frmMain
                            Dim DefaultStyle = File.ReadAllLines(BrateNor.Stream.XI_TemplatesPath & "Default.xi").First(Function(L) L.StartsWith("57AS8=")).Substring(6)
                            Asked = 0
@@ -103,7 +95,6 @@ Public Class FileTests
     <Fact>
     Public Sub OpenAsksFirstThenReadsAControlSourceATemplateAndADirectTemplate()
         OnUiThread(Sub()
-                       Started()
                        With AppForms.frmMain
                            Dim Styles = {"CubeLine", "CubeStone", "GridCast"}
                            Dim Files = {Path.Combine(Folder, "OpenTest.vb"), Path.Combine(Folder, "OpenTest.xi"), Path.Combine(Folder, "OpenTest.xc")}
@@ -131,7 +122,6 @@ Public Class FileTests
     <Fact>
     Public Sub OpenOfAFileThatIsNoDirectTemplateSaysSoAndKeepsTheDesign()
         OnUiThread(Sub()
-                       Started()
                        Dim Bogus = Path.Combine(Folder, "bogus.xc")
                        File.WriteAllText(Bogus, "bogus!")
                        BrateNor.Stream.XI_57AS8 = "Kept" : BrateNor.Stream.XI_SaveChange = False
@@ -143,7 +133,6 @@ Public Class FileTests
     <Fact>
     Public Sub SaveWritesTheControlSourceThatOpensAgainWithItsHeadsAndColours()
         OnUiThread(Sub()
-                       Started()
                        With AppForms.frmMain
                            Dim FileName = Path.Combine(Folder, "SaveJobs.vb")
                            Dim Ways = New Object() {.LCM, Keys.Control Or Keys.S, .SaveToolStripMenuItem1}
@@ -168,7 +157,6 @@ Public Class FileTests
     <Fact>
     Public Sub SaveIntoAProjectFolderAddsTheControlToItsProjectFile()
         OnUiThread(Sub()
-                       Started()
                        Dim Project = Path.Combine(Folder, "MyApp")
                        If Directory.Exists(Project) Then Directory.Delete(Project, True)
                        Directory.CreateDirectory(Project)
@@ -195,7 +183,6 @@ Public Class FileTests
     <Fact>
     Public Sub SaveAsTemplateIsShownInTheTemplatesListAndOpensFromIt()
         OnUiThread(Sub()
-                       Started()
                        With AppForms.frmMain
                            Dim FileName = Path.Combine(Application.StartupPath, "Templates", "SaveAsTest.xi")
                            File.Delete(FileName)
@@ -216,7 +203,6 @@ Public Class FileTests
     <Fact>
     Public Sub SaveAsDirectTemplateWritesAnEncryptedFileTheControlReads()
         OnUiThread(Sub()
-                       Started()
                        With AppForms.frmMain
                            Dim Files = {Path.Combine(Folder, "KeyTest.xc"), Path.Combine(Folder, "TrayTest.xc")}
                            Array.ForEach(Files, AddressOf File.Delete)
@@ -240,7 +226,6 @@ Public Class FileTests
     <Fact>
     Public Sub RecentFilesKeyShowsTheListWhoseEntryOpensAndIsDeleted()
         OnUiThread(Sub()
-                       Started()
                        With AppForms.frmMain
                            Dim FileName = Path.Combine(Folder, "RecentTest.vb")
                            BrateNor.Stream.XI_57AS8 = "CubeLine" : .LIX.Text = FileName : .XISaveFileTry()
@@ -261,7 +246,6 @@ Public Class FileTests
     <Fact>
     Public Sub ExitWithAnUnsavedChangeAsksFirstAndCancelKeepsTheProgram()
         OnUiThread(Sub()
-                       Started()
                        With AppForms.frmMain
                            Asked = 0
                            For Each Way In New Object() {Keys.Control Or Keys.Q, .ExitToolStripMenuItem1}

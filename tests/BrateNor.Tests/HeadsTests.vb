@@ -7,11 +7,8 @@ Public Class HeadsTests
     End Sub
 
     ' Opens Heads as Open does, runs Job while it is shown, then closes it with its Close label.
-    ' The start-up timers, which show About and fade windows with the one fade Heads also uses,
-    ' are let finish first.
     Private Shared Sub WithHeadsOpen(ByVal Open As Action, ByVal Job As Action)
         Dim Failure As Exception = Nothing
-        PumpUntil(Function() Not AppForms.frmMain.TmLoad.Enabled AndAlso Not AppForms.frmMain.TmAcrobatic.Enabled AndAlso Not AppForms.About.Visible)
         Dim T As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler T.Tick, Sub()
                                If Not AppForms.Heads.Visible Then Exit Sub

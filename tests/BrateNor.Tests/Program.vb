@@ -43,7 +43,15 @@ Module Program
                                                             End Sub
             Marshal.Invoke(New Action(AddressOf Start))
         End If
+        Marshal.Invoke(New Action(AddressOf Quiet))
         Marshal.Invoke(Job)
+    End Sub
+
+    ' Each job starts once the start's timers (About and the stock file download) are done and no
+    ' About is shown: About fades with the one fade that the job's dialogs use, and the timers
+    ' must not fall on the runner's unloading at the end.
+    Private Sub Quiet()
+        PumpUntil(Function() Not AppForms.frmMain.TmLoad.Enabled AndAlso Not AppForms.frmMain.TmAcrobatic.Enabled AndAlso Not AppForms.About.Visible, 30)
     End Sub
 
     ' Pumps messages until Done is true or the seconds have passed.

@@ -18,14 +18,13 @@ Public Class UpdateTests
         Return Path.Combine(Folder, "stubs/UpdateServer/www/updates")
     End Function
 
-    ' Raises the timer's Tick once the start timers are done; an Ask the job opens is answered No
+    ' Raises the timer's Tick; an Ask the job opens is answered No
     ' and its title and first message returned ("" when none was shown).
     Private Shared Function Tick(ByVal Timer As System.Windows.Forms.Timer) As String
         Dim Asked As String = ""
-        PumpUntil(Function() Not AppForms.frmMain.TmLoad.Enabled AndAlso Not AppForms.frmMain.TmAcrobatic.Enabled)
         Dim Answer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler Answer.Tick, Sub()
-                                    If AppForms.Ask.Visible AndAlso Asked = "" Then
+                                    If AppForms.Ask.Visible AndAlso AppForms.Ask.Opacity = 1 AndAlso Asked = "" Then
                                         Asked = AppForms.Ask.Text & vbLf & AppForms.Ask.LAMSG.Text
                                         GetType(Control).GetMethod("OnClick", Hidden).Invoke(AppForms.Ask.NOMSG, {EventArgs.Empty})
                                     End If
