@@ -31,12 +31,10 @@ Public Class FileTests
         Dim Answer As New System.Windows.Forms.Timer With {.Interval = 100}
         Dim NextFile As Integer = 0
         AddHandler Answer.Tick, Sub()
-                                    With AppForms.Ask
-                                        If .Visible AndAlso .Opacity = 1 AndAlso .XI_YESMSG + .XI_NOMSG + .XI_CANMSG = 0 Then
-                                            Asked += 1
-                                            Use(.Controls.Find(Choice, True)(0))
-                                        End If
-                                    End With
+                                    If AskWaiting() Then
+                                        Asked += 1
+                                        Use(AppForms.Ask.Controls.Find(Choice, True)(0))
+                                    End If
                                     For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         Dim Name = All(Dialog).OfType(Of ComboBox).FirstOrDefault(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown)
                                         Dim Ok = All(Dialog).OfType(Of Button).FirstOrDefault(Function(B) B.Text = "Open" OrElse B.Text = "Save")

@@ -140,7 +140,7 @@ Public Class ListsTests
                        Dim Said As String = Nothing
                        Dim Answer As New System.Windows.Forms.Timer With {.Interval = 200}
                        AddHandler Answer.Tick, Sub()
-                                                   If AppForms.Ask.Visible AndAlso AppForms.Ask.Opacity = 1 AndAlso Said Is Nothing Then
+                                                   If AskWaiting() Then
                                                        Said = AppForms.Ask.XI_LBMSG
                                                        Click(AppForms.Ask.NOMSG)
                                                    End If

@@ -54,6 +54,14 @@ Module Program
         PumpUntil(Function() Not AppForms.frmMain.TmLoad.Enabled AndAlso Not AppForms.frmMain.TmAcrobatic.Enabled AndAlso Not AppForms.About.Visible, 30)
     End Sub
 
+    ' An Ask that has faded in and is not answered yet: a user answers it then, and once. All
+    ' windows share one fade, so a click while it runs may leave the Ask half faded.
+    Public Function AskWaiting() As Boolean
+        With AppForms.Ask
+            Return .Visible AndAlso .Opacity = 1 AndAlso .XI_YESMSG + .XI_NOMSG + .XI_CANMSG = 0
+        End With
+    End Function
+
     ' Pumps messages until Done is true or the seconds have passed.
     Public Function PumpUntil(ByVal Done As Func(Of Boolean), Optional ByVal Seconds As Integer = 60) As Boolean
         Dim Until As Date = Now.AddSeconds(Seconds)

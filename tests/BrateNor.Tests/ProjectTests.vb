@@ -60,8 +60,7 @@ Public Class ProjectTests
                        Dim Project As String = NewFile("Open.vbproj")
                        BrateNor.Stream.XI_SaveChange = True
                        WithAnswer(Sub()
-                                      ' No once the question has faded in, as a user answers it.
-                                      If AppForms.Ask.Visible AndAlso AppForms.Ask.Opacity = 1 AndAlso AppForms.Ask.XI_NOMSG = 0 Then GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(AppForms.Ask.NOMSG, {EventArgs.Empty})
+                                      If AskWaiting() Then GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(AppForms.Ask.NOMSG, {EventArgs.Empty})
                                       ' The file dialog: its name box and its Open button.
                                       For Each Dialog As Form In Application.OpenForms
                                           Dim Name As Control = Find(Dialog, Function(c) c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)

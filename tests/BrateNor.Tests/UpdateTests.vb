@@ -24,7 +24,7 @@ Public Class UpdateTests
         Dim Asked As String = ""
         Dim Answer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler Answer.Tick, Sub()
-                                    If AppForms.Ask.Visible AndAlso AppForms.Ask.Opacity = 1 AndAlso Asked = "" Then
+                                    If AskWaiting() Then
                                         Asked = AppForms.Ask.Text & vbLf & AppForms.Ask.LAMSG.Text
                                         GetType(Control).GetMethod("OnClick", Hidden).Invoke(AppForms.Ask.NOMSG, {EventArgs.Empty})
                                     End If
