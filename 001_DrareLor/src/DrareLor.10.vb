@@ -83,6 +83,8 @@ Partial Public Class DrareLor
                 End Select
 Invisible:
                 '''''''''''''''''''''''''''''''''''''''''''Font Style Generate
+                Dim OldOptionalFont As Font = OptionalFontStyle
+                Dim OldSecondaryFont As Font = SecondaryFontStyle
                 Select Case SpliTechnique(2)
                     Case "0"
                         OptionalFontStyle = New Font(RowFont.Name, RowFontSize, FontStyle.Regular, GraphicsUnit.Point)
@@ -93,6 +95,8 @@ Invisible:
                         OptionalFontStyle = New Font(RowFont.Name, RowFontSize, CType(SpliTechnique(2), FontStyle), GraphicsUnit.Point)
                         SecondaryFontStyle = New Font(RowFont.Name, 8.25, CType(SpliTechnique(2), FontStyle), GraphicsUnit.Point)
                 End Select
+                If OldOptionalFont IsNot Nothing AndAlso OldOptionalFont IsNot OptionalFontStyle Then OldOptionalFont.Dispose()
+                If OldSecondaryFont IsNot Nothing AndAlso OldSecondaryFont IsNot SecondaryFontStyle Then OldSecondaryFont.Dispose()
                 '''''''''''''''''''''''''''''''''''''''''''Font Allignment Generate
                 Select Case SpliTechnique(3)
                     Case "0"
@@ -136,7 +140,9 @@ Invisible:
                 Select Case MultiStyle
                     ' The second line is 20 darker per channel. A channel under 20 makes FromArgb
                     ' throw, so the line is skipped and the previous pen stays.
-                    Case True : SecondaryFontColor = New Pen(Color.FromArgb(OptionalFontColor.Color.R - 20, OptionalFontColor.Color.G - 20, OptionalFontColor.Color.B - 20))
+                    Case True : Dim OldSecondaryPen As Pen = SecondaryFontColor
+                        SecondaryFontColor = New Pen(Color.FromArgb(OptionalFontColor.Color.R - 20, OptionalFontColor.Color.G - 20, OptionalFontColor.Color.B - 20))
+                        If OldSecondaryPen IsNot Nothing AndAlso OldSecondaryPen IsNot SecondaryFontColor Then OldSecondaryPen.Dispose()
                         Select Case ColumnColl.Count
                             ' This holds whenever ColumnIndex is positive. Second-line texts
                             ' follow the visible columns in the tab list: with 3 columns, column 2
@@ -194,6 +200,7 @@ Invisible:
                 ' A style code applies only to column SpliTechnique(10). It replaces the field 2
                 ' font with one style, and/or the field 3 alignment. One style and one alignment
                 ' can combine; two styles cannot.
+                Dim RowStyleFont As Font = OptionalFontStyle
                 Select Case SpliTechnique(9)
                     Case "{NRCD}"
                     Case Else
@@ -255,6 +262,7 @@ Invisible:
                                 OptionalTextAlignment = XI_SpecialAlignment Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis
                         End Select
                 End Select
+                If RowStyleFont IsNot Nothing AndAlso RowStyleFont IsNot OptionalFontStyle Then RowStyleFont.Dispose()
                 ' This counts every cell that reaches this point, whatever Code is.
                 DrawRowsCount = DrawRowsCount + 1
                 ' Any other Code draws no text, but check box, image and icon have already been
@@ -429,6 +437,7 @@ Invisible:
                                             Dim RatingRectangle As New Rectangle(XI_DynamicZero + 7 + XI_PlusMinus + XI_RatingWidth * Index + Index, XI_DrawHeight + ShowHere + XI_RatingHHS - 2, XI_RatingWidth - 1, XI_RatigxHigh - 0)
                                             Dim RatingBackGround As New Drawing2D.LinearGradientBrush(RatingRectangle, Color.FromArgb(XI_ColorRating.Color.R - 5, XI_ColorRating.Color.G - 5, XI_ColorRating.Color.B - 5), Color.FromArgb(XI_ColorRating.Color.R - 35, XI_ColorRating.Color.G - 35, XI_ColorRating.Color.B - 35), Drawing2D.LinearGradientMode.Vertical)
                                             e.Graphics.FillRectangle(RatingBackGround, RatingRectangle)
+                                            If RatingBackGround IsNot Nothing Then RatingBackGround.Dispose()
                                             e.Graphics.DrawRectangle(RatingAliasPen, RatingRectangle)
                                             RatingRectangle = New Rectangle(XI_DynamicZero + 8 + XI_PlusMinus + XI_RatingWidth * Index + Index, XI_DrawHeight + ShowHere + XI_RatingHHS - 1, XI_RatingWidth - 3, XI_RatigxHigh - 2)
                                             e.Graphics.DrawRectangle(XI_ColorRating, RatingRectangle)
@@ -440,12 +449,14 @@ Invisible:
                                                     Dim RatingRectangle As New Rectangle(XI_DynamicZero + 7 + XI_PlusMinus + XI_RatingWidth * Index + Index, XI_DrawHeight + ShowHere + XI_RatingHHS - 2, XI_RatingWidth - 1, XI_RatigxHigh - 0)
                                                     Dim RatingBackGround As New Drawing2D.LinearGradientBrush(RatingRectangle, Color.FromArgb(XI_ColorRating.Color.R + 5, XI_ColorRating.Color.G + 5, XI_ColorRating.Color.B + 5), Color.FromArgb(XI_ColorRating.Color.R - 5, XI_ColorRating.Color.G - 5, XI_ColorRating.Color.B - 5), Drawing2D.LinearGradientMode.Vertical)
                                                     e.Graphics.FillRectangle(RatingBackGround, RatingRectangle)
+                                                    If RatingBackGround IsNot Nothing Then RatingBackGround.Dispose()
                                                     e.Graphics.DrawRectangle(RatingAliasPen, RatingRectangle)
                                                     RatingRectangle = New Rectangle(XI_DynamicZero + 8 + XI_PlusMinus + XI_RatingWidth * Index + Index, XI_DrawHeight + ShowHere + XI_RatingHHS - 1, XI_RatingWidth - 3, XI_RatigxHigh - 2)
                                                     e.Graphics.DrawRectangle(XI_ColorRating, RatingRectangle)
                                             End Select
                                     End Select
                                 Next
+                                If RatingAliasPen IsNot Nothing Then RatingAliasPen.Dispose()
                         End Select
                 End Select
         End Select
