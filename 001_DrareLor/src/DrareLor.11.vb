@@ -30,7 +30,7 @@ Partial Public Class DrareLor
         Select Case XI_DrawHeight - XI_OverrideRowSpacing
             Case 16
                 ' At height 16 the icon is reloaded from the file at 14 px and placed at Top + 1.
-                XIIcon = New Icon(FileName, 14, 14)
+                XI_ReplaceDisposable(XIIcon, New Icon(FileName, 14, 14))
                 XI_PlusMinus = 19
                 e.Graphics.DrawIcon(XIIcon, Left + 6, Top + 1)
             Case 20
@@ -55,6 +55,7 @@ Partial Public Class DrareLor
                 XI_PlusMinus = 19
                 e.Graphics.DrawIcon(XIIcon, Left + 5, Top + 3)
         End Select
+        XIIcon.Dispose()
 
     End Sub
 
@@ -114,6 +115,7 @@ Partial Public Class DrareLor
                     Case True
                 End Select
                 e.Graphics.DrawImage(XIBitmap, XILeft + 5, XITop + 5, XIImgWidth - 1, XI_DrawHeight - 9 - XI_OverrideRowSpacing)
+                XIBitmap.Dispose()
         End Select
 
     End Sub
@@ -191,14 +193,14 @@ Partial Public Class DrareLor
                     Case False
                         ' The square frame is 25 darker than the row colour, or than the wave
                         ' colour when selected. The four short lines cut the corners diagonally.
-                        CheckFrameColor = New Pen(Color.FromArgb(CheckGetRowColor.Color.R - 25, CheckGetRowColor.Color.G - 25, CheckGetRowColor.Color.B - 25), 1)
+                        XI_ReplaceDisposable(CheckFrameColor, New Pen(Color.FromArgb(CheckGetRowColor.Color.R - 25, CheckGetRowColor.Color.G - 25, CheckGetRowColor.Color.B - 25), 1))
                         e.Graphics.DrawRectangle(CheckFrameColor, Left + 7, XITopMargin, XIIconWidth, XIIconWidth)
                         e.Graphics.DrawLine(CheckCornColor, Left + 7, XITopMargin, Left + 9, XITopMargin + 2)
                         e.Graphics.DrawLine(CheckCornColor, Left + XIIconWidth + 5, XITopMargin + 2, Left + XIIconWidth + 7, XITopMargin)
                         e.Graphics.DrawLine(CheckCornColor, Left + 7, XITopMargin + XIIconWidth, Left + 9, XITopMargin + XIIconWidth - 2)
                         e.Graphics.DrawLine(CheckCornColor, Left + XIIconWidth + 5, XITopMargin + XIIconWidth - 2, Left + XIIconWidth + 7, XITopMargin + XIIconWidth)
                     Case True
-                        CheckFrameColor = New Pen(Color.FromArgb(CheckWaveColor.Color.R - 25, CheckWaveColor.Color.G - 25, CheckWaveColor.Color.B - 25), 1)
+                        XI_ReplaceDisposable(CheckFrameColor, New Pen(Color.FromArgb(CheckWaveColor.Color.R - 25, CheckWaveColor.Color.G - 25, CheckWaveColor.Color.B - 25), 1))
                         e.Graphics.DrawRectangle(CheckFrameColor, Left + 7, XITopMargin, XIIconWidth, XIIconWidth)
                         e.Graphics.DrawLine(CheckCornColor, Left + 7, XITopMargin, Left + 9, XITopMargin + 2)
                         e.Graphics.DrawLine(CheckCornColor, Left + XIIconWidth + 5, XITopMargin + 2, Left + XIIconWidth + 7, XITopMargin)
@@ -216,10 +218,10 @@ Partial Public Class DrareLor
                 DrawCheckGradient(Obj, e, "FillEllipse", Left + 6, XITopMargin - 1, XIIconWidth + 2, XIIconWidth + 2, XI_ColorTone, LinearGradientMode.ForwardDiagonal)
                 Select Case Selected
                     Case False
-                        CheckFrameColor = New Pen(Color.FromArgb(CheckGetRowColor.Color.R - 17, CheckGetRowColor.Color.G - 17, CheckGetRowColor.Color.B - 17), 1)
+                        XI_ReplaceDisposable(CheckFrameColor, New Pen(Color.FromArgb(CheckGetRowColor.Color.R - 17, CheckGetRowColor.Color.G - 17, CheckGetRowColor.Color.B - 17), 1))
                         e.Graphics.DrawEllipse(CheckFrameColor, Left + 6, XITopMargin - 1, XIIconWidth + 2, XIIconWidth + 2)
                     Case True
-                        CheckSelectedColor = New Pen(Color.FromArgb(CheckWaveColor.Color.R - 17, CheckWaveColor.Color.G - 17, CheckWaveColor.Color.B - 17), 1)
+                        XI_ReplaceDisposable(CheckSelectedColor, New Pen(Color.FromArgb(CheckWaveColor.Color.R - 17, CheckWaveColor.Color.G - 17, CheckWaveColor.Color.B - 17), 1))
                         e.Graphics.DrawEllipse(CheckSelectedColor, Left + 6, XITopMargin - 1, XIIconWidth + 2, XIIconWidth + 2)
                 End Select
         End Select
@@ -257,7 +259,7 @@ Partial Public Class DrareLor
             Case "2"
                 XIColor = New Pen(Color.FromArgb(230, 230, 230), 1)
         End Select
-        CheckInColor = New Pen(Color.FromArgb(XILineColor.Color.R + 20, XILineColor.Color.G + 20, XILineColor.Color.B + 20), 1)
+        XI_ReplaceDisposable(CheckInColor, New Pen(Color.FromArgb(XILineColor.Color.R + 20, XILineColor.Color.G + 20, XILineColor.Color.B + 20), 1))
         Dim PDRectangle As New Rectangle(Left, Top, Width, Height)
         ' Whichever pen gets a substitute grey, 100 and 230 keep these offsets in range, from 76
         ' up to 252.
@@ -268,6 +270,7 @@ Partial Public Class DrareLor
             Case "FillEllipse"
                 e.Graphics.FillEllipse(PDGradientBrush, PDRectangle)
         End Select
+        PDGradientBrush.Dispose()
 
     End Sub
 
@@ -275,16 +278,17 @@ Partial Public Class DrareLor
         On Error Resume Next
 
         Dim PDRectangle As New Rectangle(Left, Top, Width, Height)
-        ' Color.FromArgb throws for a component outside 0 to 255. A back colour component above
-        ' 250 or below 15 therefore leaves the brush unset, and nothing is filled. Example: 200
+        ' Color.FromArgb throws for a component outside 0 to 255. Components are therefore held
+        ' within 0 to 255, so a back colour above 250 or below 15 still fills. Example: 200
         ' gives a gradient from 205 to 185.
-        Dim PDGradientBrush As New LinearGradientBrush(PDRectangle, Color.FromArgb(BackColor.Color.R + 5, BackColor.Color.G + 5, BackColor.Color.B + 5), Color.FromArgb(BackColor.Color.R - 15, BackColor.Color.G - 15, BackColor.Color.B - 15), LinearGradient)
+        Dim PDGradientBrush As New LinearGradientBrush(PDRectangle, Color.FromArgb(Math.Min(BackColor.Color.R + 5, 255), Math.Min(BackColor.Color.G + 5, 255), Math.Min(BackColor.Color.B + 5, 255)), Color.FromArgb(Math.Max(BackColor.Color.R - 15, 0), Math.Max(BackColor.Color.G - 15, 0), Math.Max(BackColor.Color.B - 15, 0)), LinearGradient)
         Select Case Code
             Case "FillRectangle"
                 e.Graphics.FillRectangle(PDGradientBrush, PDRectangle)
             Case "FillEllipse"
                 e.Graphics.FillEllipse(PDGradientBrush, PDRectangle)
         End Select
+        PDGradientBrush.Dispose()
 
     End Sub
 
@@ -321,7 +325,11 @@ Partial Public Class DrareLor
         Select Case IO.File.Exists(ImgFileName)
             Case True
                 BralerioItems.BackgroundImageLayout = ImgSizeMode
-                BralerioItems.BackgroundImage = System.Drawing.Bitmap.FromFile(ImgFileName)
+                Dim XIOldImage As Image = BralerioItems.BackgroundImage
+                Dim XIFileImage As Image = System.Drawing.Bitmap.FromFile(ImgFileName)
+                BralerioItems.BackgroundImage = New Bitmap(XIFileImage)
+                XIFileImage.Dispose()
+                If XIOldImage IsNot Nothing AndAlso XIOldImage IsNot BralerioItems.BackgroundImage Then XIOldImage.Dispose()
         End Select
         Select Case XIActivateImage
             Case False
@@ -329,13 +337,14 @@ Partial Public Class DrareLor
                 BralerioItems.BackgroundImage = Nothing
         End Select
 
-        ' This assigns the same Pen object, not a copy, so the dash cap and style set below for a
-        ' spread grid also change XI_ColorGrid. Likewise XI_ColorImageHighLight shares
-        ' XI_ColorHighlight until a custom highlight replaces it.
+        ' This assigns the same Pen object, not a copy. A spread grid takes a copy before its dash
+        ' cap and style are set below, so XI_ColorGrid keeps its own style. XI_ColorImageHighLight
+        ' shares XI_ColorHighlight until a custom highlight replaces it.
         XI_ColorImageGrid = XI_ColorGrid
         XI_ColorImageHighLight = XI_ColorHighlight
         Select Case XIGridSpread
             Case True
+                XI_ColorImageGrid = CType(XI_ColorGrid.Clone(), Pen)
                 XI_ColorImageGrid.DashCap = DashCap.Triangle
                 XI_ColorImageGrid.DashStyle = DashStyle.Dash
         End Select
@@ -397,7 +406,7 @@ Partial Public Class DrareLor
 
         Select Case XIBound
             Case False
-                PDGradientBrush = New LinearGradientBrush(PDRectangle, Color.FromArgb(XIBackColor.Color.R, XIBackColor.Color.G, XIBackColor.Color.B), Color.FromArgb(XIBackColor.Color.R, XIBackColor.Color.G, XIBackColor.Color.B), LinearGradient)
+                XI_ReplaceDisposable(PDGradientBrush, New LinearGradientBrush(PDRectangle, Color.FromArgb(XIBackColor.Color.R, XIBackColor.Color.G, XIBackColor.Color.B), Color.FromArgb(XIBackColor.Color.R, XIBackColor.Color.G, XIBackColor.Color.B), LinearGradient))
             Case True
                 Select Case XIHead
                     Case False
@@ -405,9 +414,9 @@ Partial Public Class DrareLor
                         ' XI_OverrideRowGradient below it. With 200 and 20 that is 208 to 180. A
                         ' component above 247 makes FromArgb throw, and the flat brush from above
                         ' stays.
-                        PDGradientBrush = New LinearGradientBrush(PDRectangle, Color.FromArgb(XIBackColor.Color.R + 8, XIBackColor.Color.G + 8, XIBackColor.Color.B + 8), Color.FromArgb(XIBackColor.Color.R - XI_OverrideRowGradient, XIBackColor.Color.G - XI_OverrideRowGradient, XIBackColor.Color.B - XI_OverrideRowGradient), LinearGradient)
+                        XI_ReplaceDisposable(PDGradientBrush, New LinearGradientBrush(PDRectangle, Color.FromArgb(XIBackColor.Color.R + 8, XIBackColor.Color.G + 8, XIBackColor.Color.B + 8), Color.FromArgb(XIBackColor.Color.R - XI_OverrideRowGradient, XIBackColor.Color.G - XI_OverrideRowGradient, XIBackColor.Color.B - XI_OverrideRowGradient), LinearGradient))
                     Case True
-                        PDGradientBrush = New LinearGradientBrush(PDRectangle, Color.FromArgb(XIBackColor.Color.R + 2, XIBackColor.Color.G + 2, XIBackColor.Color.B + 2), Color.FromArgb(XIBackColor.Color.R - XI_OverrideHeadGradient, XIBackColor.Color.G - XI_OverrideHeadGradient, XIBackColor.Color.B - XI_OverrideHeadGradient), LinearGradient)
+                        XI_ReplaceDisposable(PDGradientBrush, New LinearGradientBrush(PDRectangle, Color.FromArgb(XIBackColor.Color.R + 2, XIBackColor.Color.G + 2, XIBackColor.Color.B + 2), Color.FromArgb(XIBackColor.Color.R - XI_OverrideHeadGradient, XIBackColor.Color.G - XI_OverrideHeadGradient, XIBackColor.Color.B - XI_OverrideHeadGradient), LinearGradient))
                 End Select
         End Select
 
@@ -446,7 +455,7 @@ Partial Public Class DrareLor
                                         ' tall.
                                         Dim XI_Height As Integer = XIHeight / 2 - 1
                                         PDRectangle = New Rectangle(XILeft, 2, XIWidth, 1)
-                                        PDGradientBrush = New LinearGradientBrush(PDRectangle, Color.FromArgb(XIBackColor.Color.R - 12, XIBackColor.Color.G - 12, XIBackColor.Color.B - 12), Color.FromArgb(XIBackColor.Color.R + 2, XIBackColor.Color.G + 2, XIBackColor.Color.B + 2), LinearGradient)
+                                        XI_ReplaceDisposable(PDGradientBrush, New LinearGradientBrush(PDRectangle, Color.FromArgb(XIBackColor.Color.R - 12, XIBackColor.Color.G - 12, XIBackColor.Color.B - 12), Color.FromArgb(XIBackColor.Color.R + 2, XIBackColor.Color.G + 2, XIBackColor.Color.B + 2), LinearGradient))
                                         e.Graphics.FillRectangle(PDGradientBrush, XILeft, XI_Height + 1, XIWidth, XIHeight - XI_Height - 3)
                                 End Select
 
@@ -456,7 +465,14 @@ Partial Public Class DrareLor
             Case "FillEllipse"
                 e.Graphics.FillEllipse(PDGradientBrush, PDRectangle)
         End Select
+        PDGradientBrush.Dispose()
 
+    End Sub
+
+    Private Sub XI_ReplaceDisposable(Of T As {Class, IDisposable})(ByRef Target As T, ByVal NewValue As T)
+        Dim XIOld As T = Target
+        Target = NewValue
+        If XIOld IsNot Nothing AndAlso XIOld IsNot NewValue Then XIOld.Dispose()
     End Sub
 
     Private Sub TmMotion_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmMotion.Tick
