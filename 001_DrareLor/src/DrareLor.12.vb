@@ -202,6 +202,7 @@ Partial Public Class DrareLor
         ' banding below swaps it for XIShadowalphacolor on shaded rows, so those modes show ground
         ' + 2 against ground + 4 rather than the shaded back colour.
         XIshadowColorAlternate = New Pen(Color.FromArgb(CType(XI_ColorGround.Color.R, Integer) + 2, CType(XI_ColorGround.Color.G, Integer) + 2, CType(XI_ColorGround.Color.B, Integer) + 2))
+        Dim GroundAlternate As Pen = XIshadowColorAlternate
         XIShadowcolor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 5, CType(XIBackColor.Color.G, Integer) - 5, CType(XIBackColor.Color.B, Integer) - 5))
         XIShadowalphacolor = New Pen(Color.FromArgb(CType(XI_ColorGround.Color.R, Integer) + 4, CType(XI_ColorGround.Color.G, Integer) + 4, CType(XI_ColorGround.Color.B, Integer) + 4))
         XISelectedColor = New Pen(Color.FromArgb(CType(XI_ColorGrid.Color.R, Integer) - 25, CType(XI_ColorGrid.Color.G, Integer) - 25, CType(XI_ColorGrid.Color.B, Integer) - 25))
@@ -1808,6 +1809,7 @@ Partial Public Class DrareLor
                         InGridStyle = True
                         CheckGetRowColor.Color = XIBackColor.Color
                 End Select
+                ClubWaves.Dispose()
             Case "TopicsWaves"
                 Dim MoneyWaveGrid As Pen
                 MoneyWaveGrid = New Pen(Color.FromArgb(CType(XI_ColorGrid.Color.R, Byte), CType(XI_ColorGrid.Color.G, Byte), CType(XI_ColorGrid.Color.B, Byte)), 2)
@@ -1848,6 +1850,7 @@ Partial Public Class DrareLor
                         InGridStyle = True
                         CheckGetRowColor.Color = IconColor.Color
                 End Select
+                MoneyWaveGrid.Dispose()
             ' Unselected cells fill the middle with XI_ColorGround and put caps Height + 6 wide in
             ' the back colour at each end. Selected cells lay an XIAreaColor band inset 8 and
             ' Width - 18 wide, then a back colour band inset 16 in the edit column while
@@ -2237,10 +2240,25 @@ Partial Public Class DrareLor
                         End Select
                 End Select
         End Select
+        ' Pens built in this call are released here unless a field still holds them.
+        DisposeLocalPen(CompactWrite)
+        DisposeLocalPen(IconColor)
+        DisposeLocalPen(GroundAlternate)
+        DisposeLocalPen(XIShadowcolor)
+        DisposeLocalPen(XIShadowalphacolor)
+        DisposeLocalPen(XISelectedColor)
+        DisposeLocalPen(XIAreaColor)
+        DisposeLocalPen(XIGridColor)
+        DisposeLocalPen(XINormalLine)
         ' The event arguments are disposed at the end of every call, so the caller should not draw
         ' through e after this returns.
         e.Dispose()
 
+    End Sub
+
+    Private Sub DisposeLocalPen(ByVal LocalPen As Pen)
+        If LocalPen Is Nothing OrElse LocalPen Is CheckCornColor OrElse LocalPen Is CheckWaveColor Then Exit Sub
+        LocalPen.Dispose()
     End Sub
 #End Region
 
