@@ -585,6 +585,7 @@ Partial Public Class DrareLor
 
         ' Every panel below copies this BackColor, so this line must stay before them.
         Me.BackColor = BeldaNixLoadingThemePen1.Color
+        BeldaNixLoadingThemePen1.Dispose()
 
         Me.BralerioHeads.BackColor = Me.BackColor
         Me.BralerioItems.BackColor = Me.BackColor
