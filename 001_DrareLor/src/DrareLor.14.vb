@@ -66,6 +66,7 @@ Partial Public Class DrareLor
                 End Select
                 ' Width - 1 and Height - 1 keep the 1-pixel border inside the control.
                 e.Graphics.DrawRectangle(XIPenBasic, 0, 0, sender.Width - 1, sender.Height - 1)
+                XIPenBasic.Dispose()
                 TextRenderer.DrawText(e.Graphics, vbCrLf & "               DrareLor - BeldaNix Software Solutions..." & vbCrLf & vbCrLf & "               Ver: " & XI_VersionUpdate & vbCrLf & vbCrLf & vbCrLf & "Instruction for Manuel Use:" & vbCrLf & vbCrLf & "1: Setup BeldaNix Color Themes with (.XI_ThemesBasic)" & vbCrLf & "2: Setup BeldaNix Style with (.XI_SystemBasic)" & vbCrLf & "3: Make some Heads with (.XI_HeadsClear .XI_HeadsCreate .XI_HeadsBuild)" & vbCrLf & "4: Make some Rows with (.XI_RowsClear .XI_RowsCreate .XI_RowsBuild)" & vbCrLf & vbCrLf & "Type: " & XI_VersionType & vbCrLf & "License Code: " & XI_VersionCode & vbCrLf & vbCrLf & "We hope you will enjoy this release from BeldaNix..." & vbCrLf & vbCrLf & "www.listview-vendor.example" & vbCrLf & "info@listview-vendor.example" & vbCrLf & "" & XI_VersionTech & "." & vbCrLf & vbCrLf & "" & XI_VersionNord & "", CoreFont, New Rectangle(10, 1, (Me.Width - 20), (Me.Height - 20)), CoreFontColor.Color, CoreTextAlignment)
         End Select
         '-----------------------------------------------------------------------------------------------------
@@ -182,7 +183,7 @@ Partial Public Class DrareLor
         End Select
         ' The row is rebuilt from all 13 fields with only field 4 replaced, so Spilted must hold
         ' indexes 0 to 12.
-        SetItem = Spilted(0) & vbTab & "-{XIG}-" & Spilted(1) & "-{XIG}-" & Spilted(2) & "-{XIG}-" & Spilted(3) & "-{XIG}-" & CheckBox & "-{XIG}-" & Spilted(5) & "-{XIG}-" & Spilted(6) & "-{XIG}-" & Spilted(7) & "-{XIG}-" & Spilted(8) & "-{XIG}-" & Spilted(9) & "-{XIG}-" & Spilted(10) & "-{XIG}-" & Spilted(11) & "-{XIG}-" & Spilted(12)
+        SetItem = Spilted(0) & "-{XIG}-" & Spilted(1) & "-{XIG}-" & Spilted(2) & "-{XIG}-" & Spilted(3) & "-{XIG}-" & CheckBox & "-{XIG}-" & Spilted(5) & "-{XIG}-" & Spilted(6) & "-{XIG}-" & Spilted(7) & "-{XIG}-" & Spilted(8) & "-{XIG}-" & Spilted(9) & "-{XIG}-" & Spilted(10) & "-{XIG}-" & Spilted(11) & "-{XIG}-" & Spilted(12)
         Select Case RowItem.Contains("{NRCB}")
             Case False
                 ' Rows are matched by their full encoded text, so with duplicate rows only the
@@ -203,8 +204,16 @@ Partial Public Class DrareLor
                             Exit For
                     End Select
                 Next RowFind
-                RowColl.Remove(RowIndex)
-                RowColl.Add(SetItem, , RowIndex)
+                ' As above, the page's last row is appended instead. This is decided before the
+                ' removal, so an Index past the page's rows is left to fail as before.
+                Select Case RowIndex
+                    Case RowColl.Count
+                        RowColl.Remove(RowIndex)
+                        RowColl.Add(SetItem)
+                    Case Else
+                        RowColl.Remove(RowIndex)
+                        RowColl.Add(SetItem, , RowIndex)
+                End Select
                 XI_Redraw(False, True)
         End Select
         Select Case CheckBox
@@ -305,7 +314,7 @@ Partial Public Class DrareLor
         TmFocus.Enabled = True
         Exit Function
 ProcesSkip:
-        XI_RowSelected = xIndex
+        XI_RowSelected = Index
         TmFocus.Interval = 10
         TmFocus.Enabled = True
     End Function
