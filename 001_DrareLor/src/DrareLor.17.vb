@@ -183,6 +183,7 @@ Partial Public Class DrareLor
                         ' XI_RowSelected are tested. A backward search set XI_RowSelected to 0
                         ' above, so it tests from the first row.
                         Case Is > XI_RowSelected
+                            StringA = ""
                             Select Case HeadIndex
                                 Case "All"
                                     StringA = LCase(SubSplit(0))
@@ -241,10 +242,12 @@ Partial Public Class DrareLor
             Case True
                 'Yeld Project, Return Page & Row
                 Select Case Increment
-                    ' The page changes only when the match is at or past row XI_RowsShows. An
-                    ' earlier match leaves the current page as it is.
+                    ' The page changes when the match is at or past row XI_RowsShows. An earlier
+                    ' match leaves the current page as it is, except in a backward search.
                     Case Is >= XI_RowsShows
                         XI_PageGoTo(PageCount)
+                    Case Else
+                        If Not ForwardSearch Then XI_PageGoTo(PageCount)
                 End Select
                 ' RetrunPoint is the row within its page, counted from 1, so SelectedIndex is
                 ' never 0 or -1 here.
@@ -384,6 +387,7 @@ Partial Public Class DrareLor
                         ControlDrawMode(sender, e, 0, 0, sender.Width, sender.Height, ThemeColor, "Yes")
                 End Select
         End Select
+        If ThemeColor IsNot Nothing Then ThemeColor.Dispose()
 
     End Sub
 
@@ -407,6 +411,7 @@ Partial Public Class DrareLor
                         ControlDrawMode(sender, e, 0, 0, sender.Width, sender.Height, ThemeColor, "Yes")
                 End Select
         End Select
+        If ThemeColor IsNot Nothing Then ThemeColor.Dispose()
     End Sub
     ''' <summary>
     ''' Same colour choice as BralerioConInoA_Paint.
@@ -427,6 +432,7 @@ Partial Public Class DrareLor
                         ControlDrawMode(sender, e, 0, 0, sender.Width, sender.Height, ThemeColor, "Yes")
                 End Select
         End Select
+        If ThemeColor IsNot Nothing Then ThemeColor.Dispose()
     End Sub
 
     ''' <summary>
@@ -448,6 +454,7 @@ Partial Public Class DrareLor
                         ControlDrawMode(sender, e, 0, 0, sender.Width, sender.Height, ThemeColor, "Yes")
                 End Select
         End Select
+        If ThemeColor IsNot Nothing Then ThemeColor.Dispose()
     End Sub
     ''' <summary>
     ''' Records which page arrow the mouse is over, or none on leave, and starts TmSensitive with
@@ -486,6 +493,7 @@ Partial Public Class DrareLor
             ' The hover colour is XI_ColorMarrow lightened by 10 on each channel, so each channel
             ' must be 245 or less.
             Dim BackColorB As New Pen(Color.FromArgb(XI_ColorMarrow.Color.R + 10, XI_ColorMarrow.Color.G + 10, XI_ColorMarrow.Color.B + 10))
+            BackColorA.Dispose()
             Select Case MouseSlideName
                 Case sender.Name
                     BackColorA = BackColorB
@@ -509,6 +517,7 @@ Partial Public Class DrareLor
             ' The same glyph is drawn twice, 4 pixels apart, to form a double arrow.
             .DrawString(Chr(139), ControlFontSize, XI_ColorHeadText.Brush, 5, ControlFontTop)
             .DrawString(Chr(139), ControlFontSize, XI_ColorHeadText.Brush, 9, ControlFontTop)
+            If BackColorB IsNot Nothing Then BackColorB.Dispose()
         End With
     End Sub
     Private Sub BralerioConPaeB_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BralerioConPaeB.MouseLeave
