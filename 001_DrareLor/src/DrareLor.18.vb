@@ -9,11 +9,12 @@ Partial Public Class DrareLor
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         Dim BralerioConPaeGradient As Pen = New Pen(Color.FromArgb(236, 236, 236))
         ' The hover colour raises each channel of XI_ColorMarrow by 10, so (200, 100, 50) becomes
-        ' (210, 110, 60). Every channel must be 245 or less for the result to be a valid colour.
-        Dim PaeGradientSaw As Pen = New Pen(Color.FromArgb(XI_ColorMarrow.Color.R + 10, XI_ColorMarrow.Color.G + 10, XI_ColorMarrow.Color.B + 10))
+        ' (210, 110, 60). A channel above 245 is capped at 255.
+        Dim PaeGradientSaw As Pen = New Pen(Color.FromArgb(Math.Min(XI_ColorMarrow.Color.R + 10, 255), Math.Min(XI_ColorMarrow.Color.G + 10, 255), Math.Min(XI_ColorMarrow.Color.B + 10, 255)))
 
         ' The button whose name matches MouseSlideName is the one under the mouse, and it is drawn
         ' in the lighter hover colour. The other buttons use XI_ColorMarrow.
+        BralerioConPaeGradient.Dispose()
         Select Case MouseSlideName
             Case CType(sender, Object).Name
                 BralerioConPaeGradient = PaeGradientSaw
@@ -24,14 +25,19 @@ Partial Public Class DrareLor
         Select Case XI_ControlFade
             Case False
                 e.Graphics.DrawEllipse(XI_ColorTone, 1, 1, 21, 21)
-                e.Graphics.FillEllipse(BralerioConPaeGradient.Brush, 1, 1, 21, 21)
+                Using FillBrush As Brush = BralerioConPaeGradient.Brush
+                    e.Graphics.FillEllipse(FillBrush, 1, 1, 21, 21)
+                End Using
             Case 1
                 e.Graphics.DrawEllipse(XI_ColorTone, 1, 1, 21, 21)
                 DrawControlGradient(sender, e, "FillEllipse", 1, 1, 21, 21, BralerioConPaeGradient, LinearGradientMode.ForwardDiagonal, False)
                 e.Graphics.DrawEllipse(XI_ColorMatrices, 1, 1, 21, 21)
                 DrawControlGradient(sender, e, "FillEllipse", 2, 2, 19, 19, BralerioConPaeGradient, LinearGradientMode.ForwardDiagonal, False)
         End Select
-        e.Graphics.DrawString(Chr(139), ControlFontSize, XI_ColorHeadText.Brush, 7, ControlFontTop)
+        PaeGradientSaw.Dispose()
+        Using TextBrush As Brush = XI_ColorHeadText.Brush
+            e.Graphics.DrawString(Chr(139), ControlFontSize, TextBrush, 7, ControlFontTop)
+        End Using
     End Sub
     Private Sub BralerioConPaeD_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BralerioConPaeD.MouseLeave
         On Error Resume Next
@@ -45,8 +51,9 @@ Partial Public Class DrareLor
         On Error Resume Next
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         Dim BralerioConPaeGradient As Pen = New Pen(Color.FromArgb(236, 236, 236))
-        Dim PaeGradientSaw As Pen = New Pen(Color.FromArgb(XI_ColorMarrow.Color.R + 10, XI_ColorMarrow.Color.G + 10, XI_ColorMarrow.Color.B + 10))
+        Dim PaeGradientSaw As Pen = New Pen(Color.FromArgb(Math.Min(XI_ColorMarrow.Color.R + 10, 255), Math.Min(XI_ColorMarrow.Color.G + 10, 255), Math.Min(XI_ColorMarrow.Color.B + 10, 255)))
 
+        BralerioConPaeGradient.Dispose()
         Select Case MouseSlideName
             Case CType(sender, Object).Name
                 BralerioConPaeGradient = PaeGradientSaw
@@ -57,17 +64,22 @@ Partial Public Class DrareLor
         Select Case XI_ControlFade
             Case False
                 e.Graphics.DrawEllipse(XI_ColorTone, 1, 1, 21, 21)
-                e.Graphics.FillEllipse(BralerioConPaeGradient.Brush, 1, 1, 21, 21)
+                Using FillBrush As Brush = BralerioConPaeGradient.Brush
+                    e.Graphics.FillEllipse(FillBrush, 1, 1, 21, 21)
+                End Using
             Case 1
                 e.Graphics.DrawEllipse(XI_ColorTone, 1, 1, 21, 21)
                 DrawControlGradient(sender, e, "FillEllipse", 1, 1, 21, 21, BralerioConPaeGradient, LinearGradientMode.Vertical, False)
                 e.Graphics.DrawEllipse(XI_ColorMatrices, 1, 1, 21, 21)
                 DrawControlGradient(sender, e, "FillEllipse", 2, 2, 19, 19, BralerioConPaeGradient, LinearGradientMode.BackwardDiagonal, False)
         End Select
+        PaeGradientSaw.Dispose()
         ' The same glyph is drawn twice, 4 pixels apart, so this button looks different from the
         ' single-glyph next button.
-        e.Graphics.DrawString(Chr(155), ControlFontSize, XI_ColorHeadText.Brush, 6, ControlFontTop)
-        e.Graphics.DrawString(Chr(155), ControlFontSize, XI_ColorHeadText.Brush, 10, ControlFontTop)
+        Using TextBrush As Brush = XI_ColorHeadText.Brush
+            e.Graphics.DrawString(Chr(155), ControlFontSize, TextBrush, 6, ControlFontTop)
+            e.Graphics.DrawString(Chr(155), ControlFontSize, TextBrush, 10, ControlFontTop)
+        End Using
     End Sub
     Private Sub BralerioConPaeC_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BralerioConPaeC.MouseLeave
         On Error Resume Next
@@ -81,8 +93,9 @@ Partial Public Class DrareLor
         On Error Resume Next
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         Dim BralerioConPaeGradient As Pen = New Pen(Color.FromArgb(236, 236, 236))
-        Dim PaeGradientSaw As Pen = New Pen(Color.FromArgb(XI_ColorMarrow.Color.R + 10, XI_ColorMarrow.Color.G + 10, XI_ColorMarrow.Color.B + 10))
+        Dim PaeGradientSaw As Pen = New Pen(Color.FromArgb(Math.Min(XI_ColorMarrow.Color.R + 10, 255), Math.Min(XI_ColorMarrow.Color.G + 10, 255), Math.Min(XI_ColorMarrow.Color.B + 10, 255)))
 
+        BralerioConPaeGradient.Dispose()
         Select Case MouseSlideName
             Case CType(sender, Object).Name
                 BralerioConPaeGradient = PaeGradientSaw
@@ -93,14 +106,19 @@ Partial Public Class DrareLor
         Select Case XI_ControlFade
             Case False
                 e.Graphics.DrawEllipse(XI_ColorTone, 1, 1, 21, 21)
-                e.Graphics.FillEllipse(BralerioConPaeGradient.Brush, 1, 1, 21, 21)
+                Using FillBrush As Brush = BralerioConPaeGradient.Brush
+                    e.Graphics.FillEllipse(FillBrush, 1, 1, 21, 21)
+                End Using
             Case 1
                 e.Graphics.DrawEllipse(XI_ColorTone, 1, 1, 21, 21)
                 DrawControlGradient(sender, e, "FillEllipse", 1, 1, 21, 21, BralerioConPaeGradient, LinearGradientMode.Vertical, False)
                 e.Graphics.DrawEllipse(XI_ColorMatrices, 1, 1, 21, 21)
                 DrawControlGradient(sender, e, "FillEllipse", 2, 2, 19, 19, BralerioConPaeGradient, LinearGradientMode.BackwardDiagonal, False)
         End Select
-        e.Graphics.DrawString(Chr(155), ControlFontSize, XI_ColorHeadText.Brush, 8, ControlFontTop)
+        PaeGradientSaw.Dispose()
+        Using TextBrush As Brush = XI_ColorHeadText.Brush
+            e.Graphics.DrawString(Chr(155), ControlFontSize, TextBrush, 8, ControlFontTop)
+        End Using
     End Sub
     Private Sub BralerioConPaeB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BralerioConPaeB.Click
         On Error Resume Next
@@ -139,7 +157,7 @@ Partial Public Class DrareLor
         ' Page is 1-based, and values past either end go to the first or last page. With
         ' XI_RowsShows at 20, Page 3 gives PageCurrent 2 and ShowFrom 40, which is rows 41 to 60.
         Select Case Page
-            Case Is < 0
+            Case Is < 1
                 XI_PageGoFirst()
                 Exit Sub
             Case Is > PageCount
