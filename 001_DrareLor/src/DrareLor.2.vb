@@ -95,9 +95,16 @@ Partial Public Class DrareLor
       Case "R45SAW-00"
         Exit Sub
     End Select
-    ' The 1-based row number under the mouse is stored, not the caption of that row.
+    ' The 1-based row number under the mouse is stored, not the caption of that row; the caption
+    ' is looked up below so that a separator row is passed over.
     MenuText = MenuMouseMove
-    Select Case MenuText
+    Dim RowCaption As String = ""
+    Dim RowIndex As Integer = 0
+    For Each MenuRow As Object In MenuColl
+      RowIndex += 1
+      If RowIndex = MenuMouseMove Then RowCaption = Split(MenuRow.ToString, vbTab)(0)
+    Next
+    Select Case RowCaption
       Case "-"
       Case Else
         ' The menu is hidden first, then the click is passed on through TmSensitive 150 ms later
@@ -159,7 +166,9 @@ Partial Public Class DrareLor
         Case Else
           Select Case MenuMouseMove
             Case OverRate
-              e.Graphics.FillRectangle(ColorFrameCurv.Brush, 29, OverTop - 1, sender.Width - 35, MenuItemHeight - 0)
+              Dim RowBrush As Brush = ColorFrameCurv.Brush
+              e.Graphics.FillRectangle(RowBrush, 29, OverTop - 1, sender.Width - 35, MenuItemHeight - 0)
+              RowBrush.Dispose()
               e.Graphics.DrawRectangle(XI_ColorDark, 29, OverTop - 1, sender.Width - 35, MenuItemHeight - 0)
           End Select
           TextRenderer.DrawText(e.Graphics, MenuBuffer(0), MenuFont, New Rectangle(32, OverTop, sender.Width - 38, MenuItemHeight), XI_ColorRowText.Color, MenuTextAlignment)
@@ -178,12 +187,17 @@ Partial Public Class DrareLor
                   Dim SystemKey = Replace(MenuBuffer(1), "}", "")
                   BralerioIcon = XI_ResourceSystem.GetObject(SystemKey)
               End Select
-              e.Graphics.DrawImage(BralerioIcon.ToBitmap, 5, OverTop + 1, 16, 16)
+              Dim IconBitmap As Bitmap = BralerioIcon.ToBitmap
+              e.Graphics.DrawImage(IconBitmap, 5, OverTop + 1, 16, 16)
+              IconBitmap.Dispose()
+              BralerioIcon.Dispose()
           End Select
       End Select
     Next
     e.Graphics.DrawRectangle(XI_ColorBright, 1, 1, sender.Width - 3, sender.Height - 3)
     e.Graphics.DrawRectangle(XI_ColorStrong, 0, 0, sender.Width - 1, sender.Height - 1)
+    MLGrade.Dispose()
+    ColorFrameCurv.Dispose()
   End Sub
   Private Sub XI_MenuShow(ByVal Show As Boolean)
     On Error Resume Next
