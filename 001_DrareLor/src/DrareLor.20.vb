@@ -214,10 +214,11 @@ Partial Public Class DrareLor
 										GoTo SuperError
 								End Select
 								XI_RowTrack((SelectedIndex), (True))
+								If TmSensitive.Enabled Then Exit Sub
 						End Select
 				End Select
 		End Select
-' Every path ends here, so a stray tick finds "None" and does nothing.
+' Every path that queues nothing ends here, so a stray tick finds "None" and does nothing.
 SuperError:
 		SensitiveCode = "None"
 	End Sub
