@@ -118,15 +118,16 @@ Partial Public Class DrareLor
         Obj.Region = New Region(XBPart)
         XBPart.Dispose()
 
-        ' The default border is the back colour lightened by 4 per channel, so (240,240,240)
+        ' The default border is the back colour lightened by 4 per channel, up to 255, so (240,240,240)
         ' becomes (244,244,244).
-        Dim RGBShadow As Pen = New Pen(Color.FromArgb(Obj.BackColor.R + 4, Obj.BackColor.G + 4, Obj.BackColor.B + 4), XIShadowWidth)
+        Dim RGBShadow As Pen = New Pen(Color.FromArgb(Math.Min(CInt(Obj.BackColor.R) + 4, 255), Math.Min(CInt(Obj.BackColor.G) + 4, 255), Math.Min(CInt(Obj.BackColor.B) + 4, 255)), XIShadowWidth)
         Dim RGBCode As String = ""
         RGBCode = XIShadowColor.Color.R & ", " & XIShadowColor.Color.G & ", " & XIShadowColor.Color.B
         Select Case RGBCode
             Case ""
             Case Else
                 ' Only the RGB channels of the given pen are kept, so its alpha is dropped.
+                RGBShadow.Dispose()
                 RGBShadow = New Pen(Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
         End Select
 
@@ -152,6 +153,7 @@ Partial Public Class DrareLor
                 e.Graphics.DrawPath(RGBShadow, YBPart)
                 YBPart.Dispose()
         End Select
+        RGBShadow.Dispose()
 
     End Sub
 End Class
