@@ -47,7 +47,9 @@ Partial Public Class DrareLor
             Case Else
                 ' A given pen supplies only its RGB; its alpha and width are dropped in favour of
                 ' XIShadowWidth.
+                Dim BasePen As Pen = Pen
                 Pen = New Pen(Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
+                If Pen IsNot BasePen Then BasePen.Dispose()
         End Select
 
         Dim X As Integer = Obj.Width - 0
@@ -73,6 +75,7 @@ Partial Public Class DrareLor
                 e.Graphics.DrawPath(Pen, GpaShadow)
                 GpaShadow.Dispose()
         End Select
+        Pen.Dispose()
 
     End Sub
 
