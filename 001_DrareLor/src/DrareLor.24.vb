@@ -62,6 +62,7 @@ Partial Public Class DrareLor
                 'Nada
             Case Else
                 ' Only R, G and B are copied, so the given pen's alpha and width are not used.
+                objPen.Dispose()
                 objPen = New Pen(Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
         End Select
 
@@ -87,6 +88,7 @@ Partial Public Class DrareLor
                 e.Graphics.DrawPath(objPen, graphPathShadow)
                 graphPathShadow.Dispose()
         End Select
+        objPen.Dispose()
     End Sub
 
     Public Sub BodySoft(ByVal Obj As Object, ByVal e As System.Windows.Forms.PaintEventArgs, Optional ByVal XICurveSize As Integer = 45, Optional ByVal XIShadowColor As Pen = Nothing, Optional ByVal XIShadowWidth As Integer = 3, Optional ByVal XISmoothly As Boolean = False, Optional ByVal XIShadow As Boolean = True)
@@ -126,6 +128,7 @@ Partial Public Class DrareLor
             Case Is = ""
                 'Nada
             Case Else
+                objPen.Dispose()
                 objPen = New Pen(Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
         End Select
 
@@ -148,6 +151,7 @@ Partial Public Class DrareLor
                 e.Graphics.DrawPath(objPen, graphPathShadow)
                 graphPathShadow.Dispose()
         End Select
+        objPen.Dispose()
     End Sub
 
 End Class
