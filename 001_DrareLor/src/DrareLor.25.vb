@@ -44,7 +44,10 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 		Dim shadowPEN As New Pen(Color.FromArgb(Obj.BackColor.R + 4, Obj.BackColor.G + 4, Obj.BackColor.B + 4), XIShadowWidth)
 		Select Case XIShadowColor.Color.R & ", " & XIShadowColor.Color.G & ", " & XIShadowColor.Color.B
 			Case ""
-			Case Else : shadowPEN = New Pen(Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
+			Case Else
+				Dim basePEN As Pen = shadowPEN
+				shadowPEN = New Pen(Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
+				If shadowPEN IsNot basePEN Then basePEN.Dispose()
 		End Select
 
 		Dim PointTRx As Integer = Obj.Width - 0
@@ -66,6 +69,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 				e.Graphics.DrawPath(shadowPEN, GP1)
 				GP1.Dispose()
 		End Select
+		shadowPEN.Dispose()
 	End Sub
 
 
@@ -97,7 +101,10 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 		Dim shadowPEN As New Pen(Color.FromArgb(Obj.BackColor.R + 4, Obj.BackColor.G + 4, Obj.BackColor.B + 4), XIShadowWidth)
 		Select Case XIShadowColor.Color.R & ", " & XIShadowColor.Color.G & ", " & XIShadowColor.Color.B
 			Case ""
-			Case Else : shadowPEN = New Pen(Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
+			Case Else
+				Dim basePEN As Pen = shadowPEN
+				shadowPEN = New Pen(Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
+				If shadowPEN IsNot basePEN Then basePEN.Dispose()
 		End Select
 
 		Dim PointTRx As Integer = Obj.Width - 0
@@ -117,6 +124,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 				e.Graphics.DrawPath(shadowPEN, GP1)
 				GP1.Dispose()
 		End Select
+		shadowPEN.Dispose()
 	End Sub
 
 #End Region
