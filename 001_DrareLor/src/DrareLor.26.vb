@@ -36,8 +36,8 @@ Partial Public Class DrareLor
         ' line, so the sides need no AddLine.
         gPath.AddArc(New Rectangle(0, 0, RTLC, RTLC), LTLC, RBRC)
         gPath.AddArc(New Rectangle(CInt(Obj.Width - RTLC), 0, RTLC, RTLC + 13), -RBRC, RBRC)
-        gPath.AddArc(New Rectangle(CInt(Obj.Width - RTLC), CInt(Obj.Height - 0), RTLC, RTLC), 0, RBRC)
-        gPath.AddArc(New Rectangle(0, CInt(Obj.Height - 0), RTLC - 0, RTLC), RBRC, RBRC)
+        gPath.AddArc(New Rectangle(CInt(Obj.Width - RTLC), CInt(Obj.Height - RTLC), RTLC, RTLC), 0, RBRC)
+        gPath.AddArc(New Rectangle(0, CInt(Obj.Height - RTLC), RTLC - 0, RTLC), RBRC, RBRC)
         gPath.CloseFigure()
         ' The Region clips the control to this outline, so nothing outside it is painted or
         ' receives mouse input.
@@ -63,6 +63,7 @@ Partial Public Class DrareLor
             Case Else
                 ' Only R, G and B are copied, so the border is always opaque, whatever the alpha
                 ' of the given pen.
+                Pen3.Dispose()
                 Pen3 = New System.Drawing.Pen(System.Drawing.Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
         End Select
 
@@ -79,6 +80,7 @@ Partial Public Class DrareLor
                 e.Graphics.DrawPath(Pen3, gPath1)
                 gPath1.Dispose()
         End Select
+        Pen3.Dispose()
 
         Select Case XIBodyGrip
             Case True
@@ -149,6 +151,7 @@ Partial Public Class DrareLor
         Select Case myColor
             Case "" ' nesklada tam XIShadowColor hodnotu nedotici
             Case Else
+                Pen3.Dispose()
                 Pen3 = New System.Drawing.Pen(System.Drawing.Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
         End Select
 
@@ -168,6 +171,7 @@ Partial Public Class DrareLor
                 e.Graphics.DrawPath(Pen3, gPath1)
                 gPath1.Dispose()
         End Select
+        Pen3.Dispose()
 
     End Sub
 
@@ -192,6 +196,7 @@ Partial Public Class DrareLor
         Select Case myColor
             Case "" ' nesklada tam XIShadowColor hodnotu nedotici
             Case Else
+                Pen0.Dispose()
                 Pen0 = New System.Drawing.Pen(System.Drawing.Color.FromArgb(XIShadowColor.Color.R, XIShadowColor.Color.G, XIShadowColor.Color.B), XIShadowWidth)
         End Select
         Select Case XIShadow
@@ -205,6 +210,7 @@ Partial Public Class DrareLor
                 e.Graphics.DrawPath(Pen0, gPath1)
                 gPath1.Dispose()
         End Select
+        Pen0.Dispose()
 
     End Sub
 
