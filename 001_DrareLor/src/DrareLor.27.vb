@@ -33,26 +33,24 @@ Partial Public Class DrareLor
         Dim the_rect As Rectangle
         Dim GradientBrush2 As System.Drawing.Drawing2D.LinearGradientBrush
         'Assign color spectrum's
-        RedDifference = XIBackColor.Color.R - 25
-        GreenDifference = XIBackColor.Color.G - 25
-        BlueDifference = XIBackColor.Color.B - 25
+        RedDifference = Math.Max(XIBackColor.Color.R - 25, 0)
+        GreenDifference = Math.Max(XIBackColor.Color.G - 25, 0)
+        BlueDifference = Math.Max(XIBackColor.Color.B - 25, 0)
         RedDifference2 = XIBackColor.Color.R + 0
         GreenDifference2 = XIBackColor.Color.G + 0
         BlueDifference2 = XIBackColor.Color.B + 0
         CtrlHeight = 22
         ' 22 / 2 gives 11, the cap radius used to place the middle fill and the edge lines.
         Radius = (CtrlHeight / 2)
-        ' A frame colour channel above 253 makes Color.FromArgb throw, so FrameColor stays unset
-        ' and no outline is drawn.
-        FrameColor = New Pen(Color.FromArgb(XIFrameColor.Color.R + 2, XIFrameColor.Color.G + 2, XIFrameColor.Color.B + 2), 2)
+        ' Each frame colour channel is lifted by 2 and held at 255 at most.
+        FrameColor = New Pen(Color.FromArgb(Math.Min(XIFrameColor.Color.R + 2, 255), Math.Min(XIFrameColor.Color.G + 2, 255), Math.Min(XIFrameColor.Color.B + 2, 255)), 2)
         'Smooth off keen edges
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         If XIFlatStyle = False Then
             ' The gradient varies only with y, so this brush, sized on the left cap, also serves
             ' the right cap and the middle.
             the_rect = New Rectangle(0, 0, CtrlHeight, Obj.Height - 1)
-            ' A back colour channel below 25 makes Color.FromArgb throw. With On Error Resume Next
-            ' the brush then stays Nothing and the gradient fills are skipped.
+            ' The darker channels are held at 0 at least, so both gradient colours stay valid.
             GradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(the_rect, Color.FromArgb(RedDifference2, GreenDifference2, BlueDifference2), Color.FromArgb(RedDifference, GreenDifference, BlueDifference), LinearGradientMode.Vertical)
             GradientBrush2 = New System.Drawing.Drawing2D.LinearGradientBrush(the_rect, Color.FromArgb(RedDifference, GreenDifference, BlueDifference), Color.FromArgb(RedDifference2, GreenDifference2, BlueDifference2), LinearGradientMode.Vertical)
             Select Case XIEffect
@@ -61,6 +59,7 @@ Partial Public Class DrareLor
                 Case True
                     ' Reassigning keeps the darker-top gradient for the right cap and the middle
                     ' as well.
+                    GradientBrush.Dispose()
                     GradientBrush = GradientBrush2
                     e.Graphics.FillEllipse(GradientBrush, the_rect)
             End Select
@@ -102,6 +101,9 @@ Partial Public Class DrareLor
         'draw the button text
         TextRenderer.DrawText(e.Graphics, Obj.Text, Obj.Font, _
         New Rectangle(0, 1, Obj.Width, Obj.Height - 2), CType(Obj.ForeColor, Color), ButtonFont)
+        FrameColor.Dispose()
+        If GradientBrush IsNot Nothing Then GradientBrush.Dispose()
+        If GradientBrush2 IsNot Nothing Then GradientBrush2.Dispose()
     End Sub
 
 
@@ -124,9 +126,8 @@ Partial Public Class DrareLor
         Dim FramePen As Pen
         BarLenght = 7
         BarHeigth = 22
-        ' A frame colour channel above 253 makes Color.FromArgb throw, so FramePen stays unset and
-        ' the ellipse borders are skipped.
-        FramePen = New Pen(Color.FromArgb(XIFrameColor.Color.R + 2, XIFrameColor.Color.G + 2, XIFrameColor.Color.B + 2))
+        ' Each frame colour channel is lifted by 2 and held at 255 at most.
+        FramePen = New Pen(Color.FromArgb(Math.Min(XIFrameColor.Color.R + 2, 255), Math.Min(XIFrameColor.Color.G + 2, 255), Math.Min(XIFrameColor.Color.B + 2, 255)))
         'Smooth off the edges
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         'Left frame
@@ -140,6 +141,7 @@ Partial Public Class DrareLor
         'Top frame
         e.Graphics.FillRectangle(XIFrameColor.Brush, XILeft, XITop - 4, XIWidth - 1, XIHeight + BarLenght)
         e.Graphics.FillRectangle(XIBackColor.Brush, XILeft - 1, XITop - 2, XIWidth + 1, XIHeight + 3)
+        FramePen.Dispose()
     End Sub
 
     ''' <summary>
@@ -161,6 +163,7 @@ Partial Public Class DrareLor
     ByVal the_brush As Brush, ByVal txt As String, ByVal x As Integer, _
     ByVal y As Integer, ByVal angle_degrees As Single, ByVal y_scale As Single)
         On Error Resume Next
+        Dim OldTransform As System.Drawing.Drawing2D.Matrix = gr.Transform
         ' Translate to move the point (x, y) to the origin.
         gr.TranslateTransform(-x, -y, _
             System.Drawing.Drawing2D.MatrixOrder.Append)
@@ -191,6 +194,8 @@ Partial Public Class DrareLor
         ' Draw the resulting text.
         gr.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAliasGridFit
         gr.DrawString(txt, the_font, the_brush, x, y)
+        gr.Transform = OldTransform
+        OldTransform.Dispose()
     End Sub
 
     Public Sub FolioTextStyle(ByVal Obj As Object, ByVal e As System.Windows.Forms.PaintEventArgs, ByVal XIText As String, ByVal XILeft As Integer, ByVal XITop _
@@ -204,13 +209,16 @@ Partial Public Class DrareLor
         Dim YIFont As New Font(XIFontName, XIFontSize, XIFontStyle, GraphicsUnit.Point)
         ' XIScale is an Integer, so only whole scales reach FolioTextAngle. A scale of 1 with an
         ' angle between -90 and 90 leaves the text unchanged, and 0 flattens it to a line.
-        FolioTextAngle(e.Graphics, YIFont, Brushes.Black, XIText, XILeft, XITop, XIAngle, XIScale)
+        Dim YIBrush As Brush = XIFontColor.Brush
+        FolioTextAngle(e.Graphics, YIFont, YIBrush, XIText, XILeft, XITop, XIAngle, XIScale)
+        YIBrush.Dispose()
+        YIFont.Dispose()
     End Sub
 
     ''' <summary>
     ''' After the 270 degree turn about the bottom left corner, the x axis points up and the y axis
     ''' points right. XITop is therefore passed as x, the distance up, and XILeft as y, the distance
-    ''' right. The transform stays on e.Graphics after return.
+    ''' right. The transform of e.Graphics is put back before return.
     ''' </summary>
     Public Sub FolioTextWall(ByVal Obj As Object, ByVal e As System.Windows.Forms.PaintEventArgs, ByVal XIText As String, ByVal XILeft As Integer, ByVal XITop _
                              As Integer, ByVal XIFontName As String, ByVal XIFontSize As Integer, ByVal XIFontStyle As Drawing.FontStyle, _
@@ -225,12 +233,16 @@ Partial Public Class DrareLor
         Dim YIHeight As Single
         YIWidth = Obj.Width - 2
         YIHeight = Obj.Height - 2
+        Dim OldTransform As System.Drawing.Drawing2D.Matrix = e.Graphics.Transform
         'translate the origin of the graphics to the bottom left corner
         e.Graphics.TranslateTransform(0.0F, YIHeight)
         'rotate
         e.Graphics.RotateTransform(270.0F)
         'write the text on the rotated surface
         e.Graphics.DrawString(XIText, YIFont, XIFontColor.Brush, XITop, XILeft)
+        e.Graphics.Transform = OldTransform
+        OldTransform.Dispose()
+        YIFont.Dispose()
     End Sub
 
     Public Sub FolioText(ByVal Obj As Object, ByVal e As System.Windows.Forms.PaintEventArgs, ByVal XIText As String, ByVal XILeft As Integer, ByVal XITop _
@@ -252,6 +264,7 @@ Partial Public Class DrareLor
         'draw text
         TextRenderer.DrawText(e.Graphics, XIText, YIFont, _
         New Rectangle(XILeft, XITop, Obj.Width - 2, Obj.Height - 2), XIFontColor.Color, FontFormat)
+        YIFont.Dispose()
 
     End Sub
 
