@@ -235,9 +235,9 @@ Partial Public Class DrareLor
 
         Select Case XIThemeIndex
 
-            Case Is < 0
+            Case Is < 1
 
-                ' Negative positions fall back to item 1, "Custom". For example, -3 returns
+                ' Zero and negative positions fall back to item 1, "Custom". For example, -3 returns
                 ' "Custom".
                 Return CollThemesName.Item(1)
 
