@@ -47,11 +47,13 @@ Partial Public Class DrareLor
 
             gradientRect = New Rectangle(reflectionRect.X, reflectionRect.Y, reflectionRect.Width, CInt(reflectionRect.Height * Reflectivity / 255.0))
             gr.DrawImage(reflection, gradientRect)
+            reflection.Dispose()
 
             ' The fade runs downward from BackColor at alpha 255 - Reflectivity to solid
             ' BackColor, so a higher Reflectivity shows more of the reflection.
             brush = New LinearGradientBrush(gradientRect, Color.FromArgb(255 - Reflectivity, BackColor), BackColor, 90.0F, False)
             gr.FillRectangle(brush, gradientRect)
+            brush.Dispose()
         End Using
 
         MatrixReflection = bmp
