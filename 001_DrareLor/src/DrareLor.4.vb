@@ -41,11 +41,11 @@ Partial Public Class DrareLor
         Dim XIChooseStart As Boolean = BralerioTeck.Visible
         If XIChooseStart = True Then BralerioTeck.Visible = False
         ' A string whose value is from 1 to 9999 is treated as a theme number and resolved through
-        ' XI_ThemesGet. Case Else uses the string itself as the theme name.
+        ' XI_ThemesGet. Case Else uses the string itself as the theme name, or Default when it is
+        ' empty.
         Select Case Val(ColorThemes)
             Case Val(1) To Val(9999) : XIThemesCase = XI_ThemesGet(ColorThemes, True)
-            Case Is = "" : XIThemesCase = "Default"
-            Case Else : XIThemesCase = ColorThemes
+            Case Else : If ColorThemes = "" Then XIThemesCase = "Default" Else XIThemesCase = ColorThemes
         End Select
         ' A theme index above the registered count resets the theme to Default, whichever branch
         ' resolved the name above.
@@ -1193,6 +1193,7 @@ Partial Public Class DrareLor
         Me.BackColor = DrareLor.Color
         ' Last step, after the control's own back color has been set.
         XI_UpdateBoardColor()
+        If XIChooseStart = True Then BralerioTeck.Visible = True
     End Sub
 
 
