@@ -365,7 +365,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
         Dim MirandaBackColor As String = XIRowBackColor.Color.R.ToString & ", " & XIRowBackColor.Color.G.ToString & ", " & XIRowBackColor.Color.B.ToString
         Select Case MirandaBackColor
             Case ""
-                XIRowBackColor = XI_ColorRows
+                XI_ColorMiranda = XI_ColorRows
             Case Else
                 XI_ColorMiranda = XIRowBackColor
         End Select
@@ -464,11 +464,10 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
                 XI_ColorRowUplight = XIUplightColor
         End Select
 
-        ' This method sets the flag but never clears it. Passing False leaves an earlier True in
-        ' place.
+        ' This method sets the flag from the activate value. Passing False clears an earlier True.
         Select Case XIActivateUplight
             Case False
-                'Rien
+                XI_RowUplightColor = False
             Case True
                 XI_RowUplightColor = True
         End Select
@@ -552,7 +551,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 
         Select Case CrazyHighLight
             Case ""
-                RowsHighlightColor = XIRowHighLight
+                RowsHighlightColor = XI_ColorHighlight
             Case Else
                 RowsHighlightColor = XIRowHighLight
         End Select
@@ -567,8 +566,8 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 
         'Color A
         Dim ColorLevelBack As New Pen(System.Drawing.Color.FromArgb(0, 0, 0), 1)
-        ' The level checks use the colours passed in, not the XI_ColorRows fallbacks chosen above.
-        ColorLevelBack.Color = XIRowBackColorOne.Color
+        ' The level checks use the colours chosen above, including the XI_ColorRows fallbacks.
+        ColorLevelBack.Color = XI_Color_A_Crash.Color
 
         'ColorLevel Is to far Dark
         Dim ConvBack As String = CorrectColorLevels(ColorLevelBack, XIMinLevel, XIMaxLevel, 0)
@@ -582,7 +581,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 
         'Color B
         Dim ColorLevelText As New Pen(System.Drawing.Color.FromArgb(0, 0, 0), 1)
-        ColorLevelText.Color = XIRowBackColorTwo.Color
+        ColorLevelText.Color = XI_Color_B_Crash.Color
 
         'ColorLevel Is to far Dark
         Dim ConvText As String = CorrectColorLevels(ColorLevelText, XIMinLevel, XIMaxLevel, 0)
@@ -596,7 +595,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 
         'Color C
         Dim ColorLevelHighLight As New Pen(System.Drawing.Color.FromArgb(0, 0, 0), 1)
-        ColorLevelHighLight.Color = XIRowBackColorTree.Color
+        ColorLevelHighLight.Color = XI_Color_C_Crash.Color
 
         'ColorLevel Is to far Dark
         Dim ConvHighLight As String = CorrectColorLevels(ColorLevelHighLight, XIMinLevel, XIMaxLevel, 0)
@@ -610,7 +609,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 
         'Color HighLight
         Dim ColorLevelHighLightTwo As New Pen(System.Drawing.Color.FromArgb(0, 0, 0), 1)
-        ColorLevelHighLightTwo.Color = XIRowHighLight.Color
+        ColorLevelHighLightTwo.Color = RowsHighlightColor.Color
 
         'ColorLevel Is to far Dark
         Dim ConvHighLightTwo As String = CorrectColorLevels(ColorLevelHighLightTwo, XIMinLevel, XIMaxLevel, 0)
@@ -740,9 +739,9 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
         'Return The Name
         Dim HeaderList() As String = Split(CollStyleName.Item(Index), vbTab)
 
-        ' A negative index, or one above the count, returns the error text instead of a name.
+        ' An index below 1, or one above the count, returns the error text instead of a name.
         Select Case Index
-            Case Is < 0
+            Case Is < 1
                 Return "Err: Not Defined XI Style."
             Case Is > CollStyleName.Count
                 Return "Err: Not Defined XI Style."
