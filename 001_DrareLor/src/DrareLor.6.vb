@@ -354,9 +354,12 @@ Partial Public Class DrareLor
 
         ' These are shared fields, so the font and row size of the last column created apply to
         ' all rows.
+        Dim OldRowFont As Font = RowFont : Dim OldOptionalFont As Font = OptionalFontStyle
         RowFont = New Font(XIFontName, XIRowFontSize, FontStyle.Regular, GraphicsUnit.Point)
+        If OldRowFont IsNot Nothing AndAlso OldRowFont IsNot RowFont Then OldRowFont.Dispose()
         'OptionalFontStyle
         OptionalFontStyle = New Font(XIFontName, XIRowFontSize, FontStyle.Regular, GraphicsUnit.Point)
+        If OldOptionalFont IsNot Nothing AndAlso OldOptionalFont IsNot OptionalFontStyle Then OldOptionalFont.Dispose()
         XI_SpecialFontName = XIFontName
 
 
