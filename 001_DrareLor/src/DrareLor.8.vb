@@ -100,7 +100,7 @@ Partial Public Class DrareLor
         BralerioConInoA.Left = 0
         BralerioConInoB.Left = 0 + BralerioConInoA.Width + 5
         BralerioConInoD.Left = BralerioControl.Width - BralerioConInoD.Width - 1
-        BralerioConInoC.Left = BralerioConInoD.Left - BralerioConInoD.Width + 5
+        BralerioConInoC.Left = BralerioConInoD.Left - BralerioConInoC.Width - 5
         CheckPagesControl() : CheckInfoControl()
     End Sub
 
@@ -391,7 +391,10 @@ Partial Public Class DrareLor
         Select Case FileName.Contains("{XRS}{")
             Case True : SplitTemp = Split(FileName, "{XRS}{") : TempString = Replace(SplitTemp(1), "}", "")
                 XImg = XI_ResourceSystem.GetObject(TempString)
-        End Select : e.Graphics.DrawImage(XImg.ToBitmap(), XILeft + 5, XITop + 1, 16, 16)
+        End Select
+        Dim XBmp As Bitmap = XImg.ToBitmap()
+        e.Graphics.DrawImage(XBmp, XILeft + 5, XITop + 1, 16, 16)
+        XBmp.Dispose() : XImg.Dispose()
     End Sub
 
 End Class
