@@ -94,7 +94,9 @@ Partial Public Class DrareLor
             ' Bralerio Text and Font
             '----------------------
             XIHeadsText = XI_XITechnic(3)
+            Dim OldHeadsFont As SD.Font = XIHeadsFont
             XIHeadsFont = New SD.Font(XI_XITechnic(4), XI_XITechnic(5), CInt(XI_XITechnic(6)), SD.GraphicsUnit.Point)
+            If OldHeadsFont IsNot Nothing AndAlso OldHeadsFont IsNot XIHeadsFont Then OldHeadsFont.Dispose()
 
             '---------------------------
             ' Draw Head Not Color Selected But Alternating ColorPen is Used
