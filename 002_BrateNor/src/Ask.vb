@@ -153,7 +153,9 @@ Public Class Ask
         On Error Resume Next
         frmMain.XIListViewGuide.FolioEffect(sender, e, False, System.Drawing.Drawing2D.LinearGradientMode.Vertical, False, True, 30)
         frmMain.XIListViewGuide.FolioText(sender, e, Me.Text + "", 24, 7, Me.Font.Name, 8, FontStyle.Bold, Pens.WhiteSmoke, TextFormatFlags.Default)
-        e.Graphics.DrawIcon(My.Resources.XIN16x16, 7, 7)
+        Dim XIIcon As Icon = My.Resources.XIN16x16
+        e.Graphics.DrawIcon(XIIcon, 7, 7)
+        XIIcon.Dispose()
     End Sub
 
     Private Sub XI_AX_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles XI_AX.MouseDown
@@ -176,6 +178,7 @@ Public Class Ask
         frmMain.XIListViewGuide.FolioEffect(sender, e, False, System.Drawing.Drawing2D.LinearGradientMode.Vertical, False, True, 30)
         Dim TinctureB As New Pen(Color.FromArgb(sender.BackColor.R, sender.BackColor.G, sender.BackColor.B))
         frmMain.XIListViewGuide.FolioDrop(sender, e, sender.Width() - 50, -10, sender.Width() - 0, sender.Height() + 20, TinctureB, True)
+        TinctureB.Dispose()
     End Sub
 
     ''' <summary>
@@ -196,6 +199,7 @@ Public Class Ask
         On Error Resume Next
         Dim TinctureB As New Pen(Color.FromArgb(Me.BackColor.R, Me.BackColor.G, Me.BackColor.B))
         frmMain.XIListViewGuide.BodyHighLeft(sender, e, 24, TinctureB, 8, True, True)
+        TinctureB.Dispose()
     End Sub
 
     Private Sub YESMSG_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles YESMSG.MouseLeave
@@ -259,6 +263,7 @@ Public Class Ask
         Dim TinctureB As New Pen(Color.FromArgb(pbBralerio.BackColor.R - 20, pbBralerio.BackColor.G - 20, pbBralerio.BackColor.B - 20))
         frmMain.XIListViewGuide.FolioEffect(sender, e, True, System.Drawing.Drawing2D.LinearGradientMode.Vertical, True, True, 30)
         frmMain.XIListViewGuide.BodyWave(sender, e, 45, TinctureB, 3, True, True)
+        TinctureB.Dispose()
     End Sub
 
 #Region " - Enter Tab"
@@ -278,6 +283,7 @@ Public Class Ask
         Dim TinctureB As New Pen(Color.FromArgb(pbBralerio.BackColor.R - 20, pbBralerio.BackColor.G - 20, pbBralerio.BackColor.B - 20))
         frmMain.XIListViewGuide.FolioEffect(sender, e, True, System.Drawing.Drawing2D.LinearGradientMode.Vertical, True, True, 30)
         frmMain.XIListViewGuide.BodyWave(sender, e, 45, TinctureB, 3, True, True)
+        TinctureB.Dispose()
     End Sub
 
     Private Sub NOMSG_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles NOMSG.PreviewKeyDown
@@ -294,6 +300,7 @@ Public Class Ask
         Dim TinctureB As New Pen(Color.FromArgb(pbBralerio.BackColor.R - 20, pbBralerio.BackColor.G - 20, pbBralerio.BackColor.B - 20))
         frmMain.XIListViewGuide.FolioEffect(sender, e, True, System.Drawing.Drawing2D.LinearGradientMode.Vertical, True, True, 30)
         frmMain.XIListViewGuide.BodyWave(sender, e, 45, TinctureB, 3, True, True)
+        TinctureB.Dispose()
     End Sub
 
     Private Sub CANMSG_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles CANMSG.PreviewKeyDown
