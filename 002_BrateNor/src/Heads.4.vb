@@ -99,6 +99,7 @@ Partial Public Class Heads
         ' The area reaches 10 pixels above and below the strip and covers only its rightmost 50
         ' pixels.
         frmMain.XIListViewGuide.FolioDrop(sender, e, sender.Width - 50, -10, sender.Width - 0, CType(sender, Control).Height + 20, XIPEN, True)
+        XIPEN.Dispose()
     End Sub
     Private Sub XI_BX_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles XI_BX.MouseDown
         On Error Resume Next
@@ -109,14 +110,20 @@ Partial Public Class Heads
         frmMain.XIListViewGuide.XI_ZeviaMouse(Me, sender, e, False, False, 5, False)
     End Sub
     ''' <summary>
-    ''' Queues one delayed preview update. While the timer is running, later calls are dropped along
-    ''' with their code. For example, a width edit (2) followed within 100 ms by a row-height edit
-    ''' (1) runs only the heads rebuild.
+    ''' Queues one delayed preview update. While the timer is running, later calls with the same code
+    ''' are dropped. A call with a different code first applies the pending update, then queues its own.
     ''' </summary>
     Private Sub UpdateChanged(ByVal Code As Integer)
         On Error Resume Next
         Select Case TmUpdate.Enabled
             Case True
+                Select Case Code = XI_UpdateCode
+                    Case False
+                        TmUpdate_Tick(TmUpdate, EventArgs.Empty)
+                        XI_UpdateCode = Code
+                        TmUpdate.Interval = 100
+                        TmUpdate.Enabled = True
+                End Select
             Case Else
                 XI_UpdateCode = Code
                 TmUpdate.Interval = 100
