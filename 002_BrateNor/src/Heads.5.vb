@@ -106,6 +106,7 @@ Partial Public Class Heads
         Dim P As New Pen(Color.FromArgb(pbBralerio.BackColor.R - 20, pbBralerio.BackColor.G - 20, pbBralerio.BackColor.B - 20))
         frmMain.XIListViewGuide.FolioEffect(sender, e, True, LinearGradientMode.Vertical, True, True, 30)
         frmMain.XIListViewGuide.BodyWave(sender, e, 45, P, 3, True, True)
+        P.Dispose()
     End Sub
 
     Private Sub CANMSG_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -141,6 +142,7 @@ Partial Public Class Heads
         Dim P As New Pen(Color.FromArgb(pbBralerio.BackColor.R - 20, pbBralerio.BackColor.G - 20, pbBralerio.BackColor.B - 20))
         frmMain.XIListViewGuide.FolioEffect(sender, e, True, LinearGradientMode.Vertical, True, True, 30)
         frmMain.XIListViewGuide.BodyWave(sender, e, 45, P, 3, True, True)
+        P.Dispose()
     End Sub
 
     Private Sub TmFocus_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) _
