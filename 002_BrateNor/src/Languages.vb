@@ -414,9 +414,8 @@ Module Languages
         Select Case XI_LanguagesCurrent
             Case AutoShowString
                 ' LCID is an Integer and each Case compares it with a string literal, which Visual
-                ' Basic converts before comparing. Only these three identifiers pick a file; every
-                ' other culture, including other Norwegian LCIDs such as 1044, falls to
-                ' English.txt.
+                ' Basic converts before comparing. Only these four identifiers pick a file; every
+                ' other culture falls to English.txt.
                 Select Case Application.CurrentCulture.LCID
                     ' Each LCID maps to a fixed file name under the Languages folder; German is
                     ' read from "Deutsch.txt", not "German.txt".
@@ -429,7 +428,7 @@ Module Languages
                     Case Is = "1031" 'German
                         OpenLanguages(XI_LanguagesPath & "Deutsch.txt")
                         ShowLanguages()
-                    Case Is = "2068" 'Norwegian
+                    Case Is = "1044", Is = "2068" 'Norwegian
                         OpenLanguages(XI_LanguagesPath & "Norwegian.txt")
                         ShowLanguages()
                     Case Else
@@ -466,7 +465,7 @@ Module Languages
     ''' file. Line count and order are kept, and only spacing inside lines changes.
     ''' </summary>
     Sub CleanLanguagesString(ByVal FileName As String)
-        On Error Resume Next
+        On Error GoTo CleanFail
         Dim ColL As Microsoft.VisualBasic.Collection = New Collection
         ColL.Clear()
         ' Counts lines from 1 for the error message below.
@@ -476,8 +475,8 @@ Module Languages
             Case False
                 Exit Sub
         End Select
-        ' The wait cursor is restored at the end. On Error Resume Next lets execution reach that
-        ' line even after a read or write error.
+        ' The wait cursor is restored at the end, or by the handler at CleanFail after a read or
+        ' write error.
         Cursor.Current = Cursors.WaitCursor
         ' FreeFile returns an unused file number, which is kept as text and converted back with
         ' CInt at each use.
@@ -562,6 +561,10 @@ Module Languages
         FileClose(CInt(FF))
 
         Cursor.Current = Cursors.Default
+        Exit Sub
+CleanFail:
+        If FF IsNot Nothing Then FileClose(CInt(FF))
+        Cursor.Current = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -589,7 +592,9 @@ Module Languages
             While Not EOF(CInt(FF))
                 ' Keeps the window responsive while a large file is read.
                 Application.DoEvents()
+                Err.Clear()
                 Dim TestLine As String = LineInput(CInt(FF))
+                If Err.Number <> 0 Then Exit While
                 ' Only TestArray(1) is kept, so a translated text must not contain "=". For
                 ' example, "LV_01XI2=A=B" loads as "A". A matching key with no "=" leaves
                 ' TestArray with one element, and On Error Resume Next skips the failing
@@ -1027,6 +1032,183 @@ Module Languages
 
                             Case Is = "LX_80HA3"
                                 LX_80HA3 = TestArray(1)
+                            Case Is = "LX_81HA3"
+                                LX_81HA3 = TestArray(1)
+                            Case Is = "LX_82HA3"
+                                LX_82HA3 = TestArray(1)
+                            Case Is = "LX_83HA3"
+                                LX_83HA3 = TestArray(1)
+                            Case Is = "LX_84HA3"
+                                LX_84HA3 = TestArray(1)
+                            Case Is = "LX_85HA3"
+                                LX_85HA3 = TestArray(1)
+                            Case Is = "LX_86HA3"
+                                LX_86HA3 = TestArray(1)
+                            Case Is = "LX_87HA3"
+                                LX_87HA3 = TestArray(1)
+                            Case Is = "LX_88HA3"
+                                LX_88HA3 = TestArray(1)
+                            Case Is = "LX_89HA3"
+                                LX_89HA3 = TestArray(1)
+
+                            Case Is = "LX_81HA4"
+                                LX_81HA4 = TestArray(1)
+                            Case Is = "LX_82HA4"
+                                LX_82HA4 = TestArray(1)
+                            Case Is = "LX_83HA4"
+                                LX_83HA4 = TestArray(1)
+                            Case Is = "LX_84HA4"
+                                LX_84HA4 = TestArray(1)
+                            Case Is = "LX_85HA4"
+                                LX_85HA4 = TestArray(1)
+                            Case Is = "LX_86HA4"
+                                LX_86HA4 = TestArray(1)
+                            Case Is = "LX_87HA4"
+                                LX_87HA4 = TestArray(1)
+                            Case Is = "LX_88HA4"
+                                LX_88HA4 = TestArray(1)
+                            Case Is = "LX_89HA4"
+                                LX_89HA4 = TestArray(1)
+
+                            Case Is = "LX_81HA5"
+                                LX_81HA5 = TestArray(1)
+                            Case Is = "LX_82HA5"
+                                LX_82HA5 = TestArray(1)
+                            Case Is = "LX_83HA5"
+                                LX_83HA5 = TestArray(1)
+                            Case Is = "LX_84HA5"
+                                LX_84HA5 = TestArray(1)
+                            Case Is = "LX_85HA5"
+                                LX_85HA5 = TestArray(1)
+                            Case Is = "LX_86HA5"
+                                LX_86HA5 = TestArray(1)
+                            Case Is = "LX_87HA5"
+                                LX_87HA5 = TestArray(1)
+                            Case Is = "LX_88HA5"
+                                LX_88HA5 = TestArray(1)
+                            Case Is = "LX_89HA5"
+                                LX_89HA5 = TestArray(1)
+
+                            Case Is = "LX_80HA1"
+                                LX_80HA1 = TestArray(1)
+                            Case Is = "LX_81HA1"
+                                LX_81HA1 = TestArray(1)
+                            Case Is = "LX_82HA1"
+                                LX_82HA1 = TestArray(1)
+                            Case Is = "LX_83HA1"
+                                LX_83HA1 = TestArray(1)
+                            Case Is = "LX_84HA1"
+                                LX_84HA1 = TestArray(1)
+                            Case Is = "LX_85HA1"
+                                LX_85HA1 = TestArray(1)
+                            Case Is = "LX_86HA1"
+                                LX_86HA1 = TestArray(1)
+                            Case Is = "LX_87HA1"
+                                LX_87HA1 = TestArray(1)
+                            Case Is = "LX_88HA1"
+                                LX_88HA1 = TestArray(1)
+
+                            Case Is = "LX_80HA2"
+                                LX_80HA2 = TestArray(1)
+                            Case Is = "LX_81HA2"
+                                LX_81HA2 = TestArray(1)
+                            Case Is = "LX_82HA2"
+                                LX_82HA2 = TestArray(1)
+                            Case Is = "LX_83HA2"
+                                LX_83HA2 = TestArray(1)
+                            Case Is = "LX_84HA2"
+                                LX_84HA2 = TestArray(1)
+                            Case Is = "LX_85HA2"
+                                LX_85HA2 = TestArray(1)
+                            Case Is = "LX_86HA2"
+                                LX_86HA2 = TestArray(1)
+                            Case Is = "LX_87HA2"
+                                LX_87HA2 = TestArray(1)
+                            Case Is = "LX_88HA2"
+                                LX_88HA2 = TestArray(1)
+
+                            Case Is = "LX_80HA7"
+                                LX_80HA7 = TestArray(1)
+                            Case Is = "LX_81HA7"
+                                LX_81HA7 = TestArray(1)
+                            Case Is = "LX_82HA7"
+                                LX_82HA7 = TestArray(1)
+                            Case Is = "LX_83HA7"
+                                LX_83HA7 = TestArray(1)
+                            Case Is = "LX_84HA7"
+                                LX_84HA7 = TestArray(1)
+                            Case Is = "LX_85HA7"
+                                LX_85HA7 = TestArray(1)
+                            Case Is = "LX_86HA7"
+                                LX_86HA7 = TestArray(1)
+                            Case Is = "LX_87HA7"
+                                LX_87HA7 = TestArray(1)
+                            Case Is = "LX_88HA7"
+                                LX_88HA7 = TestArray(1)
+
+                            Case Is = "LX_80HA8"
+                                LX_80HA8 = TestArray(1)
+                            Case Is = "LX_81HA8"
+                                LX_81HA8 = TestArray(1)
+                            Case Is = "LX_82HA8"
+                                LX_82HA8 = TestArray(1)
+                            Case Is = "LX_83HA8"
+                                LX_83HA8 = TestArray(1)
+                            Case Is = "LX_84HA8"
+                                LX_84HA8 = TestArray(1)
+                            Case Is = "LX_85HA8"
+                                LX_85HA8 = TestArray(1)
+                            Case Is = "LX_86HA8"
+                                LX_86HA8 = TestArray(1)
+                            Case Is = "LX_87HA8"
+                                LX_87HA8 = TestArray(1)
+                            Case Is = "LX_88HA8"
+                                LX_88HA8 = TestArray(1)
+
+                            Case Is = "LX_80HA9"
+                                LX_80HA9 = TestArray(1)
+                            Case Is = "LX_81HA9"
+                                LX_81HA9 = TestArray(1)
+                            Case Is = "LX_82HA9"
+                                LX_82HA9 = TestArray(1)
+                            Case Is = "LX_83HA9"
+                                LX_83HA9 = TestArray(1)
+                            Case Is = "LX_84HA9"
+                                LX_84HA9 = TestArray(1)
+                            Case Is = "LX_85HA9"
+                                LX_85HA9 = TestArray(1)
+                            Case Is = "LX_86HA9"
+                                LX_86HA9 = TestArray(1)
+                            Case Is = "LX_87HA9"
+                                LX_87HA9 = TestArray(1)
+                            Case Is = "LX_88HA9"
+                                LX_88HA9 = TestArray(1)
+
+                            Case Is = "LX_80HS1"
+                                LX_80HS1 = TestArray(1)
+                            Case Is = "LX_81HS1"
+                                LX_81HS1 = TestArray(1)
+                            Case Is = "LX_82HS1"
+                                LX_82HS1 = TestArray(1)
+                            Case Is = "LX_83HS1"
+                                LX_83HS1 = TestArray(1)
+                            Case Is = "LX_84HS1"
+                                LX_84HS1 = TestArray(1)
+                            Case Is = "LX_85HS1"
+                                LX_85HS1 = TestArray(1)
+                            Case Is = "LX_86HS1"
+                                LX_86HS1 = TestArray(1)
+                            Case Is = "LX_87HS1"
+                                LX_87HS1 = TestArray(1)
+                            Case Is = "LX_88HS1"
+                                LX_88HS1 = TestArray(1)
+
+                            Case Is = "LX_80HC0"
+                                LX_80HC0 = TestArray(1)
+                            Case Is = "LX_80HC1"
+                                LX_80HC1 = TestArray(1)
+                            Case Is = "LX_81HA6"
+                                LX_81HA6 = TestArray(1)
 
                             Case Is = "LX_60OP0"
                                 LX_60OP0 = TestArray(1)
