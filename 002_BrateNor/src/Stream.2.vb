@@ -24,6 +24,7 @@ Partial Module Stream
                     Exit For
             End Select
         Next
+        fonts.Dispose()
         ' When the font is missing, XI_14FO1 falls back to Arial and the four XI_57FT/XI_58FT values are
         ' reset to False and 0. When it is found, XI_14FO1 and those values stay as they are.
         Select Case found
