@@ -12,15 +12,8 @@ Partial Module Stream
         On Error Resume Next
         Dim isFile As String
         Dim FileContent As String = ""
-        ' The old target is deleted before anything new is written, so its previous content is
-        ' gone even if a later step stops.
-        Select Case File.Exists(FileName)
-            Case True
-                File.Delete(FileName)
-            Case False
-        End Select
-        ' The temporary file from an earlier Direct save stays on disk until this point, because
-        ' nothing after the encryption deletes it.
+        ' The temporary file of an earlier Direct save whose target was not written stays on disk
+        ' until this point.
         Select Case File.Exists(XITempFile)
             Case True
                 File.Delete(XITempFile)
@@ -37,7 +30,12 @@ Partial Module Stream
         End Select
         SetNewSettings()
         isFile = FreeFile()
+        Err.Clear()
         FileOpen(isFile, FileContent, OpenMode.Output)
+        If Err.Number <> 0 Then
+            Cursor.Current = Cursors.Default
+            Exit Sub
+        End If
         ' The file opens with a blank line and a title line that belong to no section.
         Print(isFile, vbCrLf)
         Print(isFile, "BrateNor - Templates for DrareLor" & vbCrLf)
@@ -279,7 +277,20 @@ Partial Module Stream
         ' Only Direct encrypts. A Templates save leaves FileName as readable text.
         Select Case Code
             Case "Direct"
-                XI_Encrypt(XITempKey, FileName)
+                ' The old target is deleted only after the temporary file is written. XI_Encrypt
+                ' removes the temporary file only once FileName is written, so a temporary file
+                ' still there means the target was not replaced and the change is not saved.
+                Err.Clear()
+                Select Case File.Exists(FileName)
+                    Case True
+                        File.Delete(FileName)
+                    Case False
+                End Select
+                If Err.Number = 0 Then XI_Encrypt(XITempKey, FileName)
+                If File.Exists(XITempFile) Then
+                    Cursor.Current = Cursors.Default
+                    Exit Sub
+                End If
             Case Else
         End Select
         Cursor.Current = Cursors.Default
