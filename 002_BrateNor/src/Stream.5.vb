@@ -35,6 +35,13 @@ Partial Module Stream
                 TF = XITempFile
         End Select
 
+        ' A file that can't be opened (locked or unreadable) is left before anything changes, so
+        ' the current design, the shown path and the release-build flag stay as they are.
+        FileNo = FreeFile()
+        Err.Clear()
+        FileOpen(FileNo, TF, OpenMode.Input)
+        If Err.Number <> 0 Then Exit Sub
+
         ' The release-build flag is always cleared on load, whichever case it was in.
         Select Case XI_ReleaseBuild
             Case False
@@ -58,10 +65,6 @@ Partial Module Stream
 
 
         Application.DoEvents()
-
-        FileNo = FreeFile()
-
-        FileOpen(FileNo, TF, OpenMode.Input)
 
         ' Each line has the form key=value, or key=v1=v2=... for multi-field keys. Because the
         ' line is split on "=", a value can never contain "=" itself.
