@@ -5,9 +5,9 @@ Partial Module Stream
     ''' The non-designer part of the class is written elsewhere.
     ''' </summary>
     Public Sub SaveDesigner(ByVal FileName As String, ByVal SetControlName As String)
-        ' A failing step here does not stop the routine: execution moves on to the next statement,
-        ' so the caller gets no error if the delete, open or writes fail.
-        On Error Resume Next
+        ' A failing step here stops the routine: the file number is released and the error is
+        ' passed on to the caller if the delete, open or writes fail.
+        On Error GoTo SaveFailed
         Dim F As String
         ' Removes any earlier file so the output holds only this template.
         If System.IO.File.Exists(FileName) Then
@@ -145,6 +145,12 @@ Partial Module Stream
 
         ' Flushes the written text and frees the file number for reuse.
         FileClose(F)
+        Exit Sub
+
+SaveFailed:
+        Dim Failure As Exception = Err.GetException()
+        If F <> "" Then FileClose(F)
+        Throw Failure
 
     End Sub
 
