@@ -37,6 +37,7 @@ Partial Module Stream
         Select Case GoodFile
             Case Is = False
                 ColRecent.Remove(ProjFile)
+                RecentCount = -1
                 ShowRecent()
             ' XI_NOTFOUND holds True, so this branch runs whenever the file exists.
             Case Is = XI_NOTFOUND
@@ -180,8 +181,8 @@ Partial Module Stream
                 Exit Sub
             Case Else
         End Select
+        Dim fileReader As String = ""
         Try
-            Dim fileReader As String
             Dim sLine As String
             fileReader = FreeFile()
             FileOpen(fileReader, FileName, OpenMode.Input)
@@ -205,6 +206,7 @@ Partial Module Stream
             End With
             FileClose(fileReader)
         Catch xLoadRecent As Exception
+            If fileReader <> "" Then FileClose(fileReader)
         End Try
         ShowRecent()
     End Sub
