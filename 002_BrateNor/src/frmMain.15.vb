@@ -332,7 +332,8 @@ Partial Public Class frmMain
     Public Sub LoadTemplates()
         On Error Resume Next
 
-        ' The template view is not made visible again here. ShowTemplates sets it visible.
+        ' The template view is made visible again at the end only when it is already in the panel.
+        ' Otherwise ShowTemplates sets it visible.
         XIListViewTemplates.Visible = False
 
         Dim File() As String
@@ -389,6 +390,8 @@ Partial Public Class frmMain
             .XI_RowsBuild(SortOrder.None, 2, True)
             .XI_PageSearch("", 2, 1, True, True, 0)
         End With
+
+        If plBralerio.Controls.Contains(XIListViewTemplates) Then XIListViewTemplates.Visible = True
     End Sub
 
 End Class

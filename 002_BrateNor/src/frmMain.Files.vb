@@ -80,9 +80,8 @@ Partial Public Class frmMain
         Select Case Strings.Right(UCase(FileName), 3)
             Case UCase(".xi")
                 SaveAsTemplates(FileName, "Templates")
-                ' The templates list is read from the Templates folder; LoadTemplates hides it.
+                ' The templates list is read from the Templates folder.
                 LoadTemplates()
-                XIListViewTemplates.Visible = True
             Case UCase(".xc")
                 SaveAsTemplates(FileName, "Direct")
         End Select
