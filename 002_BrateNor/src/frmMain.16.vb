@@ -219,6 +219,7 @@ Partial Public Class frmMain
         ' colour carries.
         Dim TFP As New System.Drawing.Pen(Color.FromArgb(sender.ForeColor.R, sender.ForeColor.G, sender.ForeColor.B))
         XIListViewGuide.FolioText(sender, e, sender.Text, 2, 3, "Segoe Condensed", 8, FontStyle.Bold, TFP, TextFormatFlags.HorizontalCenter)
+        TFP.Dispose()
         '
     End Sub
     'Provides access to shared expression strings(s)...
@@ -228,6 +229,7 @@ Partial Public Class frmMain
         XIListViewGuide.BodyShape(sender, e, 8, Pens.WhiteSmoke, 1, True, True)
         Dim TFP As New System.Drawing.Pen(Color.FromArgb(sender.ForeColor.R, sender.ForeColor.G, sender.ForeColor.B))
         XIListViewGuide.FolioText(sender, e, sender.Text, 2, 3, "Segoe Condensed", 8, FontStyle.Bold, TFP, TextFormatFlags.HorizontalCenter)
+        TFP.Dispose()
         '
     End Sub
     'Package, Skin and theme system update for XILiveView inheritance...
