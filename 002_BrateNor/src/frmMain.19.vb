@@ -342,12 +342,14 @@ Partial Public Class frmMain
     Private Sub XISetBuildVal(ByVal BuildCode As String, ByVal CodeVal As Integer)
         On Error Resume Next
 
-        ' Clearing all four flags first means only the latest call's flags reach the next timer
-        ' tick. An earlier call's flags are dropped if it came within the 100 ms window.
-        XIUpdateBuild = False
-        XIUpdateHeads = False
-        XIUpdateRows = False
-        XIUpdateRating = False
+        ' The four flags are cleared only when no tick is pending, so an earlier call's flags
+        ' within the 100 ms window still reach the next timer tick.
+        If Not TmUpdate.Enabled Then
+            XIUpdateBuild = False
+            XIUpdateHeads = False
+            XIUpdateRows = False
+            XIUpdateRating = False
+        End If
 
         Select Case BuildCode
 
