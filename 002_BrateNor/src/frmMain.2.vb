@@ -40,8 +40,8 @@ Partial Public Class frmMain
     Public XIIndependent As Boolean = True
 
     ''' <summary>
-    ''' Each Pen wraps a GDI+ handle, and the Dispose override here disposes only the components
-    ''' container.
+    ''' Each Pen wraps a GDI+ handle, which the Dispose override here releases along with the
+    ''' components container.
     ''' </summary>
     Public CAA As New Pen(Color.FromArgb(135, 137, 157))
     Public CAB As New Pen(Color.FromArgb(85, 87, 105))
@@ -189,6 +189,12 @@ Partial Public Class frmMain
             ' finalization, because managed objects may already be finalized by then.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
+            End If
+            If disposing Then
+                For Each p As Pen In New Pen() {CAA, CAB, CAD, CAE, MMA, MBA, MBB, MBC, QAS, CXA, SSC, BBX, BBF, BBQ, COU, AOU, BOU, DOU, XOU}
+                    If p IsNot Nothing Then p.Dispose()
+                Next
+                If XIFontType IsNot Nothing Then XIFontType.Dispose()
             End If
         Finally
             MyBase.Dispose(disposing)
