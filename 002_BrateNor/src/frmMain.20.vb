@@ -10,13 +10,8 @@ Partial Public Class frmMain
         ' stops the timer restart below.
         On Error Resume Next
 
-        ' Clearing the flags on every call means that, when several codes change within the 300 ms
-        ' window, only the last call's flags reach the tick; earlier refreshes are dropped unless
-        ' the last code needs the same one.
-        XIUpdateBuild = False
-        XIUpdateHeads = False
-        XIUpdateRows = False
-        XIUpdateRating = False
+        ' The flags are cleared by the tick once it has run, so when several codes change within
+        ' the 300 ms window, every refresh they need reaches the tick.
         Select Case StumbleBassy
             'MUST SET XI STYLE BREAKER BUILD CODES HERE
             Case 1
@@ -139,6 +134,10 @@ Partial Public Class frmMain
             Case True
                 XIPreviewRowsCreate()
         End Select
+        XIUpdateBuild = False
+        XIUpdateHeads = False
+        XIUpdateRows = False
+        XIUpdateRating = False
         ' Focus always returns to the code list, whichever previews were rebuilt.
         XIListViewBuild.XI_FocusForce = False
         XIListViewSomething.XI_FocusForce = True
@@ -183,14 +182,18 @@ Partial Public Class frmMain
         ' The right edge sits 1 px inside the panel, while the bottom edge falls below it and is
         ' clipped, so only the top, left and right lines show.
         e.Graphics.DrawRectangle(XIBorder, 0, 0, sender.Width - 1, sender.Height + 1)
+        XIBorder.Dispose()
     End Sub
 
     Private Sub plSearch_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles plSearch.Paint
         On Error Resume Next
         ' The pen uses the text box's back colour made fully opaque, since FromArgb with three
         ' channels ignores alpha.
-        XIListViewGuide.FolioCase(sender, e, txtSearch.Left, txtSearch.Top, txtSearch.Width, txtSearch.Height, New Pen(Color.FromArgb(txtSearch.BackColor.R, txtSearch.BackColor.G, txtSearch.BackColor.B)), SSC)
+        Dim XIEdge As New Pen(Color.FromArgb(txtSearch.BackColor.R, txtSearch.BackColor.G, txtSearch.BackColor.B))
+        XIListViewGuide.FolioCase(sender, e, txtSearch.Left, txtSearch.Top, txtSearch.Width, txtSearch.Height, XIEdge, SSC)
+        XIEdge.Dispose()
         Dim XIOrb As New Pen(Color.FromArgb(pbSearch.BackColor.R, pbSearch.BackColor.G, pbSearch.BackColor.B))
+        XIOrb.Dispose()
     End Sub
 
 #End Region
