@@ -140,6 +140,7 @@ Partial Public Class frmMain
         ' For example, index 3 shows as "3.".
         LMM.Text = CStr(XI_COLINDEX) & "."
         COL_MIX.BackColor = NewPen.Color
+        NewPen.Dispose()
         ' This index-to-swatch mapping must match GetColorFrom, or a swatch that is written would
         ' be read back from a different control.
         Select Case XI_COLINDEX
