@@ -312,9 +312,11 @@ Partial Public Class frmMain
         VNF_TXT = Replace(VNF_TXT, "  ", " ")
 
         ' Under On Error Resume Next, a part that is missing or not a number leaves its channel at
-        ' 0. So "12, 40" pastes as 12, 40, 0, and plain text that passes the empty check pastes as
-        ' black.
+        ' -1. So "12, 40" or plain text fails the range check below and nothing is pasted.
         XI_Format = Split(VNF_TXT, ", ")
+        XR = -1
+        XGR = -1
+        XBR = -1
         XR = CInt(XI_Format(0))
         XGR = CInt(XI_Format(1))
         XBR = CInt(XI_Format(2))
