@@ -407,6 +407,7 @@ Partial Public Class frmMain
 
         Dim LBD As New Pen(Color.FromArgb(145, 147, 157))
         e.Graphics.DrawLine(LBD, 0, 4, 0, 14)
+        LBD.Dispose()
 
     End Sub
     Private Sub LDO_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles LDO.Paint
@@ -415,6 +416,7 @@ Partial Public Class frmMain
 
         Dim LBD As New Pen(Color.FromArgb(145, 147, 157))
         e.Graphics.DrawLine(LBD, 0, 4, 0, 14)
+        LBD.Dispose()
 
     End Sub
 
