@@ -117,6 +117,7 @@ Partial Public Class frmMain
         ' The pen takes the bar's back colour without its alpha, so it is always opaque.
         Dim XIColors As New Pen(Color.FromArgb(sender.BackColor.R, sender.BackColor.G, sender.BackColor.B))
         XIListViewGuide.FolioDrop(sender, e, sender.Width - 100, -10, sender.Width - 50, sender.Height + 20, XIColors, True)
+        XIColors.Dispose()
     End Sub
 
     Private Sub pbPreview_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles pbPreview.MouseMove
@@ -186,6 +187,7 @@ Partial Public Class frmMain
         XIListViewGuide.FolioCase(sender, e, TEE.Left, TEE.Top, TEE.Width, TEE.Height, BXG, SSC)
         XIListViewGuide.FolioCase(sender, e, TFE.Left, TFE.Top, TFE.Width, TFE.Height, BXG, SSC)
         XIListViewGuide.FolioCase(sender, e, TLN.Left, TLN.Top, TLN.Width, TLN.Height, BXG, SSC)
+        BXG.Dispose()
     End Sub
 
     Private Sub pbInfo_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles pbInfo.Paint
@@ -199,5 +201,6 @@ Partial Public Class frmMain
         XIListViewGuide.FolioCase(sender, e, TKE.Left, TKE.Top, TKE.Width, TKE.Height, BXG, SSC)
         XIListViewGuide.FolioCase(sender, e, TLE.Left, TLE.Top, TLE.Width, TLE.Height, BXG, SSC)
         XIListViewGuide.FolioCase(sender, e, TLM.Left, TLM.Top, TLM.Width, TLM.Height, BXG, SSC)
+        BXG.Dispose()
     End Sub
 End Class
