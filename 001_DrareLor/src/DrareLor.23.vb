@@ -40,7 +40,7 @@ Partial Public Class DrareLor
 
 
         'SHADOW [Pen color]
-        Dim Pen As Pen = New Pen(Color.FromArgb(Obj.BackColor.R + 4, Obj.BackColor.G + 4, Obj.BackColor.B + 4), XIShadowWidth)
+        Dim Pen As Pen = New Pen(Color.FromArgb(Math.Min(CInt(Obj.BackColor.R) + 4, 255), Math.Min(CInt(Obj.BackColor.G) + 4, 255), Math.Min(CInt(Obj.BackColor.B) + 4, 255)), XIShadowWidth)
 
         Select Case CStr(XIShadowColor.Color.R & ", " & XIShadowColor.Color.G & ", " & XIShadowColor.Color.B)
             Case ""

@@ -14,8 +14,8 @@ Partial Public Class DrareLor
     ''' control fits.
     ''' </summary>
     Public Sub BodyWave(ByVal Obj As Object, ByVal e As System.Windows.Forms.PaintEventArgs, Optional ByVal XICurveSize As Integer = 45, Optional ByVal XIShadowColor As Pen = Nothing, Optional ByVal XIShadowWidth As Integer = 3, Optional ByVal XISmoothly As Boolean = False, Optional ByVal XIShadow As Boolean = True)
-        ' Every failing statement is skipped without raising. So a missing member, a Nothing pen
-        ' or a background channel above 251 drops only that step.
+        ' Every failing statement is skipped without raising. So a missing member or a Nothing pen
+        ' drops only that step.
         On Error Resume Next
 
         ' The mode stays set on e.Graphics for the rest of this paint pass.
@@ -48,7 +48,7 @@ Partial Public Class DrareLor
 
 
         'Define a sombra do objeto (Perfect Bug)
-        Dim objPen As New Pen(Color.FromArgb((Obj.BackColor.R + 4), (Obj.BackColor.G + 4), (Obj.BackColor.B + 4)), XIShadowWidth)
+        Dim objPen As New Pen(Color.FromArgb(Math.Min(CInt(Obj.BackColor.R) + 4, 255), Math.Min(CInt(Obj.BackColor.G) + 4, 255), Math.Min(CInt(Obj.BackColor.B) + 4, 255)), XIShadowWidth)
 
         'Verifica se uma cor de Sombra foi definida para o objeto
         Dim XIShadowCor As String = XIShadowColor.Color.R & ", " & XIShadowColor.Color.G & ", " & XIShadowColor.Color.B
@@ -119,7 +119,7 @@ Partial Public Class DrareLor
         graphPath.Dispose()
 
         'Define a sombra do objeto (Perfect Bug)
-        Dim objPen As New Pen(Color.FromArgb((Obj.BackColor.R + 4), (Obj.BackColor.G + 4), (Obj.BackColor.B + 4)), XIShadowWidth)
+        Dim objPen As New Pen(Color.FromArgb(Math.Min(CInt(Obj.BackColor.R) + 4, 255), Math.Min(CInt(Obj.BackColor.G) + 4, 255), Math.Min(CInt(Obj.BackColor.B) + 4, 255)), XIShadowWidth)
 
         'Verifica se uma cor de Sombra foi definida para o objeto
         Dim XIShadowCor As String = XIShadowColor.Color.R & ", " & XIShadowColor.Color.G & ", " & XIShadowColor.Color.B

@@ -41,7 +41,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 
 		' The default border is the back colour lifted by 4 per channel, e.g. 240,240,240 gives
 		' 244,244,244.
-		Dim shadowPEN As New Pen(Color.FromArgb(Obj.BackColor.R + 4, Obj.BackColor.G + 4, Obj.BackColor.B + 4), XIShadowWidth)
+		Dim shadowPEN As New Pen(Color.FromArgb(Math.Min(CInt(Obj.BackColor.R) + 4, 255), Math.Min(CInt(Obj.BackColor.G) + 4, 255), Math.Min(CInt(Obj.BackColor.B) + 4, 255)), XIShadowWidth)
 		Select Case XIShadowColor.Color.R & ", " & XIShadowColor.Color.G & ", " & XIShadowColor.Color.B
 			Case ""
 			Case Else
@@ -98,7 +98,7 @@ Partial Public Class DrareLor : Inherits System.Windows.Forms.UserControl
 		Obj.Region = New Region(GP)
 		GP.Dispose()
 
-		Dim shadowPEN As New Pen(Color.FromArgb(Obj.BackColor.R + 4, Obj.BackColor.G + 4, Obj.BackColor.B + 4), XIShadowWidth)
+		Dim shadowPEN As New Pen(Color.FromArgb(Math.Min(CInt(Obj.BackColor.R) + 4, 255), Math.Min(CInt(Obj.BackColor.G) + 4, 255), Math.Min(CInt(Obj.BackColor.B) + 4, 255)), XIShadowWidth)
 		Select Case XIShadowColor.Color.R & ", " & XIShadowColor.Color.G & ", " & XIShadowColor.Color.B
 			Case ""
 			Case Else

@@ -47,12 +47,10 @@ Partial Public Class DrareLor
         Dim myColor As String = ""
         Dim loe As Integer, soe As Integer
         Dim gPath1 As System.Drawing.Drawing2D.GraphicsPath
-        ' Each channel is raised by 4, so a background of 240, 240, 240 gives 244, 244, 244.
-        ' FromArgb accepts only 0 to 255, so a channel above 251 raises an error, and On Error
-        ' Resume Next passes over it.
-        Dim Pen3 As New System.Drawing.Pen(System.Drawing.Color.FromArgb(Obj.BackColor.R + 4,
-                                                                          Obj.BackColor.G + 4,
-                                                                          Obj.BackColor.B + 4), XIShadowWidth)
+        ' Each channel is raised by 4, up to 255, so a background of 240, 240, 240 gives 244, 244, 244.
+        Dim Pen3 As New System.Drawing.Pen(System.Drawing.Color.FromArgb(Math.Min(CInt(Obj.BackColor.R) + 4, 255),
+                                                                          Math.Min(CInt(Obj.BackColor.G) + 4, 255),
+                                                                          Math.Min(CInt(Obj.BackColor.B) + 4, 255)), XIShadowWidth)
         ' When XIShadowColor is Nothing, reading its Color raises an error that is skipped.
         ' myColor then stays empty and Pen3 keeps the background-based colour. A real pen always
         ' gives text such as "0, 0, 0", so the empty case is reached only through that skipped
@@ -144,9 +142,9 @@ Partial Public Class DrareLor
         Dim myColor As String = ""
         Dim loe As Integer, soe As Integer
         Dim gPath1 As System.Drawing.Drawing2D.GraphicsPath
-        Dim Pen3 As New System.Drawing.Pen(System.Drawing.Color.FromArgb(Obj.BackColor.R + 4,
-                                                                          Obj.BackColor.G + 4,
-                                                                          Obj.BackColor.B + 4), XIShadowWidth)
+        Dim Pen3 As New System.Drawing.Pen(System.Drawing.Color.FromArgb(Math.Min(CInt(Obj.BackColor.R) + 4, 255),
+                                                                          Math.Min(CInt(Obj.BackColor.G) + 4, 255),
+                                                                          Math.Min(CInt(Obj.BackColor.B) + 4, 255)), XIShadowWidth)
         myColor = CStr(XIShadowColor.Color.R) + ", " + CStr(XIShadowColor.Color.G) + ", " + CStr(XIShadowColor.Color.B)
         Select Case myColor
             Case "" ' nesklada tam XIShadowColor hodnotu nedotici
@@ -191,7 +189,7 @@ Partial Public Class DrareLor
             e.Graphics.SmoothingMode = SmoothingMode.HighQuality
         End If
         Dim myColor As String = ""
-        Dim Pen0 As New System.Drawing.Pen(System.Drawing.Color.FromArgb(Obj.BackColor.R + 4, Obj.BackColor.G + 4, Obj.BackColor.B + 4), XIShadowWidth)
+        Dim Pen0 As New System.Drawing.Pen(System.Drawing.Color.FromArgb(Math.Min(CInt(Obj.BackColor.R) + 4, 255), Math.Min(CInt(Obj.BackColor.G) + 4, 255), Math.Min(CInt(Obj.BackColor.B) + 4, 255)), XIShadowWidth)
         myColor = CStr(XIShadowColor.Color.R) + ", " + CStr(XIShadowColor.Color.G) + ", " + CStr(XIShadowColor.Color.B)
         Select Case myColor
             Case "" ' nesklada tam XIShadowColor hodnotu nedotici
