@@ -72,7 +72,9 @@ Partial Public Class Heads
         ' Appending "" turns a Nothing caption into an empty string. The text starts at x 24, just
         ' right of the 16x16 icon drawn at x 7 (7 + 16 = 23).
         frmMain.XIListViewGuide.FolioText(sender, e, Me.Text & "", 24, 7, Me.Font.Name, 8, FontStyle.Bold, Pens.WhiteSmoke, TextFormatFlags.Default)
-        e.Graphics.DrawIcon(My.Resources.XIN16x16, 7, 7)
+        Dim XIIcon As Icon = My.Resources.XIN16x16
+        e.Graphics.DrawIcon(XIIcon, 7, 7)
+        XIIcon.Dispose()
     End Sub
     Private Sub XI_AX_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles XI_AX.MouseDown
 
