@@ -7,7 +7,8 @@ Partial Public Class frmMain
     ''' written beside it, and a project file in the same folder gets the control's entries.
     ''' </summary>
     Public Sub XISaveFileTry()
-        ' A failing step is skipped and the next one runs, as in SaveAsTemplates and SaveDesigner.
+        ' A failing step is skipped and the next one runs, but a file that can't be written ends
+        ' the save, as in SaveAsTemplates and SaveDesigner.
         On Error Resume Next
         Dim FileName As String = LIX.Text
         Dim ControlName As String
@@ -46,9 +47,13 @@ Partial Public Class frmMain
         ControlName = System.IO.Path.GetFileNameWithoutExtension(FileName)
         ' The editor boxes are copied into the settings first, as SaveAsTemplates does.
         SetNewSettings()
+        ' A file that can't be replaced (locked, read-only or in a missing folder) leaves the
+        ' design unsaved, as does a designer part that SaveDesigner can't write.
+        Err.Clear()
         If System.IO.File.Exists(FileName) Then System.IO.File.Delete(FileName)
         F = FreeFile()
         FileOpen(F, FileName, OpenMode.Output)
+        If Err.Number <> 0 Then Windows.Forms.Cursor.Current = Cursors.Default : Exit Sub
         Print(F, "Public Class " & Replace(ControlName, " ", "_") & vbNewLine)
         Print(F, vbNewLine)
         ' The Panel and PictureBox designer parts call MyClass.New() and leave Sub New() to this part.
@@ -279,7 +284,9 @@ Partial Public Class frmMain
         End Select
         FileClose(F)
 
+        Err.Clear()
         SaveDesigner(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(FileName), ControlName & ".Designer.vb"), ControlName)
+        If Err.Number <> 0 Then Windows.Forms.Cursor.Current = Cursors.Default : Exit Sub
 
         ' The project file is found as OpenSubType finds it: the last one in the folder is kept.
         ' OpenProjectFile adds the control's entries as the Options check boxes say, and refuses
