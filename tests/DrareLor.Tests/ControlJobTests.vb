@@ -187,6 +187,42 @@ Public Class ControlJobTests
         Host.Close()
     End Sub
 
+    <Fact>
+    Public Sub AClickOnThePopupMenusSeparatorSelectsNothing()
+        Dim Host As New ListHost
+        Dim List = Host.AddList("Menu", DockStyle.Fill, Fruits, Menu:=True)
+        For Each Item As String In {"Open", "-", "Delete"}
+            List.XI_MenuCreate(Item & vbTab)
+        Next
+        List.XI_MenuBuild()
+        ClickRow(List, 1, MouseButtons.Right)
+        Dim Menu = Child(List, "BeldaNixMenu")
+        ' y 25 is on the second item, the separator.
+        Raise(Menu, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 20, 25, 0))
+        Raise(Menu, "OnClick", EventArgs.Empty)
+        Pump(500)
+        Assert.DoesNotContain(Host.Reports, Function(R) R.StartsWith("Menu|XIMenuClick|"))
+        Assert.True(Menu.Visible)
+        Host.Close()
+    End Sub
+
+    ''' <summary>
+    ''' BrateNor's windows call BodyModul from their Paint handler to clip themselves to rounded corners.
+    ''' </summary>
+    <Fact>
+    Public Sub BodyModulInAPaintHandlerRoundsTheBottomCornersToo()
+        Dim Host As New ListHost With {.FormBorderStyle = FormBorderStyle.None, .Width = 300, .Height = 200}
+        Dim List = Host.AddEmptyList()
+        AddHandler Host.Paint, Sub(Sender, e) List.BodyModul(Sender, e, True, False, Pens.Gray, 5, True, False)
+        Host.Refresh()
+        Assert.True(PumpUntil(Function() Host.Region IsNot Nothing))
+        Assert.True(Host.Region.IsVisible(150, 199))
+        Assert.False(Host.Region.IsVisible(0, 0))
+        Assert.False(Host.Region.IsVisible(0, 199))
+        Assert.False(Host.Region.IsVisible(299, 199))
+        Host.Close()
+    End Sub
+
 End Class
 
 ''' <summary>

@@ -7,7 +7,7 @@ Public Class ListTests
 
     Private Shared ReadOnly Fruits() As String = {"pear" & vbTab & "3", "apple" & vbTab & "5", "plum" & vbTab & "1", "fig" & vbTab & "4", "kiwi" & vbTab & "2"}
 
-    Private Shared Function HostList() As DrareLor.DrareLor
+    Private Shared Function HostList(Optional ByVal CheckBox As Integer = 0) As DrareLor.DrareLor
         Dim Host As New Form With {.Width = 640, .Height = 480}
         Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
         Host.Controls.Add(List)
@@ -21,7 +21,7 @@ Public Class ListTests
             .XI_HeadsBuild()
             .XI_RowsClear()
             For Each Row As String In Fruits
-                .XI_RowsCreate(Row)
+                .XI_RowsCreate(Row, XIRowCheckBox:=CheckBox)
             Next
             .XI_RowsBuild(SortOrder.None)
         End With
@@ -78,6 +78,27 @@ Public Class ListTests
         List.XI_RowRemove()
         Assert.Equal(4, List.XI_RowsCount)
         Assert.Equal({"pear", "plum", "fig", "kiwi"}, Enumerable.Range(1, 4).Select(Function(I) FirstCell(List, I)))
+    End Sub
+
+    <Fact>
+    Public Sub SelectingARowOnTheFirstPageFromTheSecondOpensTheFirst()
+        Dim List = HostList()
+        List.XI_PageGoNext()
+        List.XI_RowSelect(2)
+        Assert.Equal(1, List.XI_PageCurrent)
+        Assert.Equal(2, List.XI_RowSelected)
+    End Sub
+
+    <Fact>
+    Public Sub CheckingTheLastRowOfAPageTwiceKeepsItsTextAndUnchecksIt()
+        Dim List = HostList(CheckBox:=1)
+        Dim Text As String = List.XI_RowTextGet(3)
+        List.XI_RowSelect(3)
+        List.XI_RowCheckSet()
+        Assert.Equal(Text, List.XI_RowCheckGet(3))
+        List.XI_RowCheckSet()
+        Assert.Null(List.XI_RowCheckGet(3))
+        Assert.Equal(Text, List.XI_RowTextGet(3))
     End Sub
 
 End Class

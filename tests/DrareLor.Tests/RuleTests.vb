@@ -192,4 +192,44 @@ Public Class RuleTests
         Assert.True(Bmp.GetPixel(5, 42).G < Bmp.GetPixel(5, 58).G)
     End Sub
 
+
+    ' Paints a child control of the list, as Windows Forms does, onto paper of one colour.
+    Private Shared Function Painted(ByVal Ctl As Control, ByVal Paper As Color) As Bitmap
+        Dim Picture As New Bitmap(Ctl.Width, Ctl.Height)
+        Dim Paint As Graphics = Graphics.FromImage(Picture)
+        Paint.Clear(Paper)
+        Raise(Ctl, "OnPaint", New PaintEventArgs(Paint, New Rectangle(0, 0, Ctl.Width, Ctl.Height)))
+        Return Picture
+    End Function
+
+    <Fact>
+    Public Sub AWhitePageButtonWithFadingControlsIsStillFilled()
+        Dim Host As New ListHost
+        Dim List = Host.AddEmptyList()
+        List.XI_ThemesBasic(BubbleControls:=True)
+        List.XI_SystemBasic("CoolCube", 20, 3)
+        List.XI_HeadsCreate(0, 200, "Fruit")
+        List.XI_HeadsBuild()
+        For Each Row As String In Fruits
+            List.XI_RowsCreate(Row)
+        Next
+        List.XI_RowsBuild(SortOrder.None)
+        List.XI_ColorMarrow = New Pen(Color.White)
+        ' The point lies inside the round button, above its arrow.
+        Assert.NotEqual(Color.Magenta.ToArgb(), Painted(Child(List, "BralerioConPaeA"), Color.Magenta).GetPixel(11, 4).ToArgb())
+        Host.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ADashedImageGridLeavesTheListsOwnGridSolid()
+        Dim Host As New ListHost
+        Dim List = Host.AddList("Grid", DockStyle.Fill, Fruits)
+        List.XI_ImageBackground("", ImageLayout.None, XIGridSpread:=True, XIActivateImage:=False)
+        List.XI_ImageBackground("", ImageLayout.None, XIGridSpread:=False, XIActivateImage:=False)
+        ' The top edge of the first row is drawn in the grid colour from end to end.
+        Dim Picture = Painted(Child(List, "BralerioItems"), Color.Magenta)
+        Assert.All(Enumerable.Range(0, 60), Sub(X) Assert.Equal(List.XI_ColorGrid.Color.ToArgb(), Picture.GetPixel(X, 0).ToArgb()))
+        Host.Close()
+    End Sub
+
 End Class

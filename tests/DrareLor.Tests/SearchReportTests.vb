@@ -36,4 +36,26 @@ Public Class SearchReportTests
         Form.Close()
     End Sub
 
+    <Fact>
+    Public Sub ABackwardSearchFromTheSecondPageSelectsAMatchOnTheFirst()
+        Dim Form As New Host With {.Width = 640, .Height = 480}
+        Dim List As New DrareLor.DrareLor With {.Dock = DockStyle.Fill}
+        Form.Controls.Add(List)
+        Form.Show()
+        With List
+            .XI_SystemBasic("CoolCube", 20, 3)
+            .XI_HeadsCreate(.XI_HeadStatic, 200, "Fruit")
+            .XI_HeadsBuild()
+            For Each Row As String In {"pear", "fig", "plum", "lime", "kiwi"}
+                .XI_RowsCreate(Row)
+            Next
+            .XI_RowsBuild(SortOrder.None)
+        End With
+        Application.DoEvents()
+        Assert.Equal(1, List.XI_PageSearch("fig", "All", 2, False, False))
+        Assert.Equal(1, List.XI_PageCurrent)
+        Assert.Equal(2, List.XI_RowSelected)
+        Form.Close()
+    End Sub
+
 End Class
