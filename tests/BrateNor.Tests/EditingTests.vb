@@ -113,6 +113,33 @@ Public Class EditingTests
                    End Sub)
     End Sub
 
+    ' A row of the build option list as the list reports it: value in column 1, code in column 3.
+    Private Shared Function OptionRow(ByVal Code As String, ByVal Value As Object) As String
+        Return "" & vbTab & CStr(Value) & vbTab & "" & vbTab & Code & vbTab & ""
+    End Function
+
+    <Fact>
+    Public Sub TwoBuildOptionsChangedBeforeTheRefreshBothReachThePreview()
+        OnUiThread(Sub()
+                       Dim Main = OpenDesign()
+                       Dim Columns As String = Main.TGE.Text
+                       ' A heads rebuild with 12 columns asked makes more than 5; the box itself rebuilds only for 1 to 9.
+                       Main.TGE.Text = "5" : Main.TGE.Text = "12"
+                       ' A code that needs the heads rebuilt, then a value that needs only the build, at once.
+                       Main.XIListViewCommand("XIListViewSomething", Nothing, "XICheckBox", OptionRow("22MG1", ""), 0, CStr(Stream.XI_22MG1))
+                       Main.XIListViewCommand("XIListViewSomething", Nothing, "XIRowEdit", OptionRow("57FT3", Stream.XI_57FT1), 0, "")
+                       PumpUntil(Function() Not Main.TmUpdate.Enabled, 3)
+                       Assert.NotEqual(5, Main.XIListViewBuild.XI_HeadsCount)
+                       ' The other way round: a value that needs the heads, then a code that needs only the build.
+                       Main.TGE.Text = "5" : Main.TGE.Text = "12"
+                       Main.XIListViewCommand("XIListViewSomething", Nothing, "XIRowEdit", OptionRow("87KH9", Stream.XI_87KH8), 0, "")
+                       Main.XIListViewCommand("XIListViewSomething", Nothing, "XICheckBox", OptionRow("24DS1", ""), 0, CStr(Stream.XI_24DS1))
+                       PumpUntil(Function() Not Main.TmUpdate.Enabled, 3)
+                       Assert.NotEqual(5, Main.XIListViewBuild.XI_HeadsCount)
+                       Main.TGE.Text = Columns
+                   End Sub)
+    End Sub
+
     <Fact>
     Public Sub EffectAndLayoutBoxesRebuildThePreviewOnlyForValuesInTheirRange()
         OnUiThread(Sub()
@@ -158,6 +185,23 @@ Public Class EditingTests
                        Assert.Equal(Stream.XI_20DS1, Main.ApplicationBackColorToolStripMenuItem.Checked)
                        Main.ApplicationBackColorToolStripMenuItem.PerformClick()
                        Assert.Equal(Before, Stream.XI_20DS1)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PastingTextThatIsNoColourLeavesTheSelectedSlotAsItWas()
+        OnUiThread(Sub()
+                       Dim Main = OpenDesign()
+                       GetType(Control).GetMethod("OnMouseDown", Hidden).Invoke(Main.COL_IMAGE02A, {New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0)})
+                       My.Computer.Clipboard.SetText("90, 91, 92")
+                       Main.PasteColorToolStripMenuItem.PerformClick()
+                       Assert.Equal(Color.FromArgb(90, 91, 92).ToArgb(), Main.COL_IMAGE02A.BackColor.ToArgb())
+                       My.Computer.Clipboard.SetText("no colour")
+                       Main.PasteColorToolStripMenuItem.PerformClick()
+                       Assert.Equal(Color.FromArgb(90, 91, 92).ToArgb(), Main.COL_IMAGE02A.BackColor.ToArgb())
+                       My.Computer.Clipboard.SetText("12, 40")
+                       Main.PasteColorToolStripMenuItem.PerformClick()
+                       Assert.Equal(Color.FromArgb(90, 91, 92).ToArgb(), Main.COL_IMAGE02A.BackColor.ToArgb())
                    End Sub)
     End Sub
 

@@ -153,6 +153,45 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub SaveIntoAMissingFolderLeavesTheChangeUnsaved()
+        OnUiThread(Sub()
+                       With AppForms.frmMain
+                           Dim Missing = Path.Combine(Folder, "Missing")
+                           If Directory.Exists(Missing) Then Directory.Delete(Missing, True)
+                           For Each Name In {"Lost.xi", "Lost.xc"}
+                               BrateNor.Stream.XI_SaveChange = True
+                               .XISaveAsFile(Path.Combine(Missing, Name))
+                               Assert.True(BrateNor.Stream.XI_SaveChange, Name)
+                           Next
+                           BrateNor.Stream.XI_SaveChange = True
+                           .LIX.Text = Path.Combine(Missing, "Lost.vb") : .XISaveFileTry()
+                           Assert.True(BrateNor.Stream.XI_SaveChange)
+                           Assert.False(BrateNor.Stream.ColRecent.Contains(.LIX.Text))
+                           BrateNor.Stream.XI_SaveChange = False
+                       End With
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenOfALockedTemplateKeepsTheDesignAndTheProgramOpensTheNext()
+        OnUiThread(Sub()
+                       With AppForms.frmMain
+                           Dim Files = {Path.Combine(Folder, "Locked.xi"), Path.Combine(Folder, "NextOpen.vb")}
+                           BrateNor.Stream.XI_57AS8 = "CubeStone" : BrateNor.Stream.SaveAsTemplates(Files(0), "Templates")
+                           BrateNor.Stream.XI_57AS8 = "CubeLine" : .LIX.Text = Files(1) : .XISaveFileTry()
+                           BrateNor.Stream.XI_57AS8 = "Kept"
+                           PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
+                           Using Lock As New FileStream(Files(0), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                               .XIOpenFile(Files(0))
+                           End Using
+                           Assert.Equal("Kept", BrateNor.Stream.XI_57AS8)
+                           .XIOpenFile(Files(1))
+                           Assert.Equal("CubeLine", BrateNor.Stream.XI_57AS8)
+                       End With
+                   End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveIntoAProjectFolderAddsTheControlToItsProjectFile()
         OnUiThread(Sub()
                        Dim Project = Path.Combine(Folder, "MyApp")
@@ -193,7 +232,7 @@ Public Class FileTests
                            PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
                            .XIListViewCommand("XIListViewTemplates", Nothing, "XIDoubleClick", Row, 1, "")
                            Assert.Equal("CubeStone", BrateNor.Stream.XI_57AS8)
-                           File.Delete(FileName) : .LoadTemplates() : .XIListViewTemplates.Visible = True
+                           File.Delete(FileName) : .LoadTemplates()
                        End With
                    End Sub)
     End Sub

@@ -102,6 +102,21 @@ Public Class HeadsTests
     End Sub
 
     <Fact>
+    Public Sub RowTextStyleRightAfterAWidthEditStillRebuildsTheRows()
+        OnUiThread(Sub()
+                       WithHeadsOpen(AddressOf OpenByMenu,
+                                     Sub()
+                                         Dim Width As String = AppForms.Heads.TAHW.Text
+                                         Dim Style As String = If(AppForms.Heads.TARS.Text = "2", "3", "2")
+                                         AppForms.Heads.TAHW.Text = CStr(Val(Width) + 1)
+                                         AppForms.Heads.TARS.Text = Style
+                                         Assert.True(PumpUntil(Function() Split(AppForms.frmMain.XIListViewBuild.XI_RowTextGet(1, True), "-{XIG}-")(2) = Style, 5))
+                                         AppForms.Heads.TAHW.Text = Width
+                                     End Sub)
+                   End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GridWidthUpdatesThePreview()
         OnUiThread(Sub()
                        WithHeadsOpen(AddressOf OpenByMenu,

@@ -63,4 +63,17 @@ Public Class StartTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ALockedLanguageFileLeavesTheTextsAndStartGoesOn()
+        OnUiThread(Sub()
+                       Dim FileName As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "BrateNorStart")).FullName, "Locked.txt")
+                       File.WriteAllText(FileName, "LM_01ME2=Ny" & vbLf)
+                       Dim Before As String = AppForms.frmMain.LAM.Text
+                       Using Lock As New FileStream(FileName, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                           BrateNor.Languages.OpenLanguages(FileName)
+                       End Using
+                       Assert.Equal(Before, AppForms.frmMain.LAM.Text)
+                   End Sub)
+    End Sub
+
 End Class
