@@ -489,11 +489,10 @@ Partial Public Class DrareLor
         On Error Resume Next
         With e.Graphics
             .SmoothingMode = SmoothingMode.HighQuality
-            Dim BackColorA As New Pen(Color.FromArgb(236, 236, 236))
+            Dim BackColorA As Pen
             ' The hover colour is XI_ColorMarrow lightened by 10 on each channel; a channel above
             ' 245 is capped at 255.
             Dim BackColorB As New Pen(Color.FromArgb(Math.Min(XI_ColorMarrow.Color.R + 10, 255), Math.Min(XI_ColorMarrow.Color.G + 10, 255), Math.Min(XI_ColorMarrow.Color.B + 10, 255)))
-            BackColorA.Dispose()
             Select Case MouseSlideName
                 Case sender.Name
                     BackColorA = BackColorB

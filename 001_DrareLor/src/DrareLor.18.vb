@@ -7,14 +7,13 @@ Partial Public Class DrareLor
     Private Sub BralerioConPaeB_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles BralerioConPaeB.Paint
         On Error Resume Next
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
-        Dim BralerioConPaeGradient As Pen = New Pen(Color.FromArgb(236, 236, 236))
+        Dim BralerioConPaeGradient As Pen
         ' The hover colour raises each channel of XI_ColorMarrow by 10, so (200, 100, 50) becomes
         ' (210, 110, 60). A channel above 245 is capped at 255.
         Dim PaeGradientSaw As Pen = New Pen(Color.FromArgb(Math.Min(XI_ColorMarrow.Color.R + 10, 255), Math.Min(XI_ColorMarrow.Color.G + 10, 255), Math.Min(XI_ColorMarrow.Color.B + 10, 255)))
 
         ' The button whose name matches MouseSlideName is the one under the mouse, and it is drawn
         ' in the lighter hover colour. The other buttons use XI_ColorMarrow.
-        BralerioConPaeGradient.Dispose()
         Select Case MouseSlideName
             Case CType(sender, Object).Name
                 BralerioConPaeGradient = PaeGradientSaw
@@ -50,10 +49,9 @@ Partial Public Class DrareLor
     Private Sub BralerioConPaeD_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles BralerioConPaeD.Paint
         On Error Resume Next
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
-        Dim BralerioConPaeGradient As Pen = New Pen(Color.FromArgb(236, 236, 236))
+        Dim BralerioConPaeGradient As Pen
         Dim PaeGradientSaw As Pen = New Pen(Color.FromArgb(Math.Min(XI_ColorMarrow.Color.R + 10, 255), Math.Min(XI_ColorMarrow.Color.G + 10, 255), Math.Min(XI_ColorMarrow.Color.B + 10, 255)))
 
-        BralerioConPaeGradient.Dispose()
         Select Case MouseSlideName
             Case CType(sender, Object).Name
                 BralerioConPaeGradient = PaeGradientSaw
@@ -92,10 +90,9 @@ Partial Public Class DrareLor
     Private Sub BralerioConPaeC_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles BralerioConPaeC.Paint
         On Error Resume Next
         e.Graphics.SmoothingMode = SmoothingMode.HighQuality
-        Dim BralerioConPaeGradient As Pen = New Pen(Color.FromArgb(236, 236, 236))
+        Dim BralerioConPaeGradient As Pen
         Dim PaeGradientSaw As Pen = New Pen(Color.FromArgb(Math.Min(XI_ColorMarrow.Color.R + 10, 255), Math.Min(XI_ColorMarrow.Color.G + 10, 255), Math.Min(XI_ColorMarrow.Color.B + 10, 255)))
 
-        BralerioConPaeGradient.Dispose()
         Select Case MouseSlideName
             Case CType(sender, Object).Name
                 BralerioConPaeGradient = PaeGradientSaw
