@@ -58,7 +58,7 @@ Partial Public Class DrareLor
                         ' leave 0 to 255 makes FromArgb throw, and the pen stays as passed in.
                         ' FromArgb with three channels always gives an opaque colour, so any alpha
                         ' on the incoming pen is dropped from here on.
-                        XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + XI_ThemesAdjust, CType(XIBackColor.Color.G, Integer) + XI_ThemesAdjust, CType(XIBackColor.Color.B, Integer) + XI_ThemesAdjust))
+                        XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R + XI_ThemesAdjust, XIBackColor.Color.G + XI_ThemesAdjust, XIBackColor.Color.B + XI_ThemesAdjust))
                 End Select
 
         End Select
@@ -75,7 +75,7 @@ Partial Public Class DrareLor
                             Case Else
                                 ' Odd header columns take XI_ColorAthena's red, green and blue as
                                 ' a new opaque pen.
-                                XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Byte), CType(XI_ColorAthena.Color.G, Byte), CType(XI_ColorAthena.Color.B, Byte)))
+                                XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R, XI_ColorAthena.Color.G, XI_ColorAthena.Color.B))
                         End Select
                     Case False
                         Select Case Selected
@@ -84,7 +84,7 @@ Partial Public Class DrareLor
                                     Case 0
                                         ' Selected cells in even columns darken unevenly, by (6,
                                         ' 7, 5); selected cells in odd columns keep their colour.
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 6, CType(XIBackColor.Color.G, Integer) - 7, CType(XIBackColor.Color.B, Integer) - 5))
+                                        XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 6, XIBackColor.Color.G - 7, XIBackColor.Color.B - 5))
                                     Case Else
                                 End Select
                             Case False
@@ -93,7 +93,7 @@ Partial Public Class DrareLor
                                     Case Else
                                         ' Unselected odd columns use XI_ColorAthena lifted by 5 on
                                         ' each channel.
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 5, CType(XI_ColorAthena.Color.G, Integer) + 5, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 5, XI_ColorAthena.Color.G + 5, XI_ColorAthena.Color.B + 5))
                                 End Select
                         End Select
                 End Select
@@ -109,12 +109,12 @@ Partial Public Class DrareLor
                     Case False
                         Select Case Selected
                             Case False
-                                XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 5, CType(XI_ColorAthena.Color.G, Integer) + 5, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                                XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 5, XI_ColorAthena.Color.G + 5, XI_ColorAthena.Color.B + 5))
                             Case True
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 2, CType(XIBackColor.Color.G, Integer) + 2, CType(XIBackColor.Color.B, Integer) + 2))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R + 2, XIBackColor.Color.G + 2, XIBackColor.Color.B + 2))
                         End Select
                     Case True
-                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 4, CType(XI_ColorAthena.Color.G, Integer) + 4, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 4, XI_ColorAthena.Color.G + 4, XI_ColorAthena.Color.B + 5))
                 End Select
             ' Level 2 bands unselected body cells by column: even columns Athena - 5, odd columns
             ' Athena + (4, 4, 5). Headers are flat.
@@ -125,15 +125,15 @@ Partial Public Class DrareLor
                             Case False
                                 Select Case ColumnIndex Mod 2
                                     Case 0
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) - 5, CType(XI_ColorAthena.Color.G, Integer) - 5, CType(XI_ColorAthena.Color.B, Integer) - 5))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R - 5, XI_ColorAthena.Color.G - 5, XI_ColorAthena.Color.B - 5))
                                     Case Else
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 4, CType(XI_ColorAthena.Color.G, Integer) + 4, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 4, XI_ColorAthena.Color.G + 4, XI_ColorAthena.Color.B + 5))
                                 End Select
                             Case True
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 2, CType(XIBackColor.Color.G, Integer) + 2, CType(XIBackColor.Color.B, Integer) + 2))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R + 2, XIBackColor.Color.G + 2, XIBackColor.Color.B + 2))
                         End Select
                     Case True
-                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 4, CType(XI_ColorAthena.Color.G, Integer) + 4, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 4, XI_ColorAthena.Color.G + 4, XI_ColorAthena.Color.B + 5))
                 End Select
             ' Level 3 bands the headers the same way as the body cells.
             Case 3
@@ -143,19 +143,19 @@ Partial Public Class DrareLor
                             Case False
                                 Select Case ColumnIndex Mod 2
                                     Case 0
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) - 5, CType(XI_ColorAthena.Color.G, Integer) - 5, CType(XI_ColorAthena.Color.B, Integer) - 5))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R - 5, XI_ColorAthena.Color.G - 5, XI_ColorAthena.Color.B - 5))
                                     Case Else
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 4, CType(XI_ColorAthena.Color.G, Integer) + 4, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 4, XI_ColorAthena.Color.G + 4, XI_ColorAthena.Color.B + 5))
                                 End Select
                             Case True
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 2, CType(XIBackColor.Color.G, Integer) + 2, CType(XIBackColor.Color.B, Integer) + 2))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R + 2, XIBackColor.Color.G + 2, XIBackColor.Color.B + 2))
                         End Select
                     Case True
                         Select Case ColumnIndex Mod 2
                             Case 0
-                                XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) - 5, CType(XI_ColorAthena.Color.G, Integer) - 5, CType(XI_ColorAthena.Color.B, Integer) - 5))
+                                XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R - 5, XI_ColorAthena.Color.G - 5, XI_ColorAthena.Color.B - 5))
                             Case Else
-                                XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 4, CType(XI_ColorAthena.Color.G, Integer) + 4, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                                XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 4, XI_ColorAthena.Color.G + 4, XI_ColorAthena.Color.B + 5))
                         End Select
                 End Select
             ' Level 4 bands body cells like level 2 but leaves headers unchanged.
@@ -166,12 +166,12 @@ Partial Public Class DrareLor
                             Case False
                                 Select Case ColumnIndex Mod 2
                                     Case 0
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) - 5, CType(XI_ColorAthena.Color.G, Integer) - 5, CType(XI_ColorAthena.Color.B, Integer) - 5))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R - 5, XI_ColorAthena.Color.G - 5, XI_ColorAthena.Color.B - 5))
                                     Case Else
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 4, CType(XI_ColorAthena.Color.G, Integer) + 4, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 4, XI_ColorAthena.Color.G + 4, XI_ColorAthena.Color.B + 5))
                                 End Select
                             Case True
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 2, CType(XIBackColor.Color.G, Integer) + 2, CType(XIBackColor.Color.B, Integer) + 2))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R + 2, XIBackColor.Color.G + 2, XIBackColor.Color.B + 2))
                         End Select
                     Case True
 
@@ -183,9 +183,9 @@ Partial Public Class DrareLor
                     Case True
                         Select Case ColumnIndex Mod 2
                             Case 0
-                                XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) - 5, CType(XI_ColorAthena.Color.G, Integer) - 5, CType(XI_ColorAthena.Color.B, Integer) - 5))
+                                XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R - 5, XI_ColorAthena.Color.G - 5, XI_ColorAthena.Color.B - 5))
                             Case Else
-                                XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 4, CType(XI_ColorAthena.Color.G, Integer) + 4, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                                XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 4, XI_ColorAthena.Color.G + 4, XI_ColorAthena.Color.B + 5))
                         End Select
                 End Select
         End Select
@@ -196,17 +196,17 @@ Partial Public Class DrareLor
         ' XI_GridWidth, IconColor (44, 44, 44), the alternate (32, 32, 32), the alpha shade (34,
         ' 34, 34) and the area colour (40, 40, 40). XISelectedColor is the grid colour less 25 on
         ' each channel.
-        CompactWrite = New Pen(Color.FromArgb(CType(XI_ColorGround.Color.R, Integer) + 14, CType(XI_ColorGround.Color.G, Integer) + 13, CType(XI_ColorGround.Color.B, Integer) + 16), XI_GridWidth)
-        IconColor = New Pen(Color.FromArgb(CType(XI_ColorGround.Color.R, Integer) + 14, CType(XI_ColorGround.Color.G, Integer) + 14, CType(XI_ColorGround.Color.B, Integer) + 14))
+        CompactWrite = New Pen(Color.FromArgb(XI_ColorGround.Color.R + 14, XI_ColorGround.Color.G + 13, XI_ColorGround.Color.B + 16), XI_GridWidth)
+        IconColor = New Pen(Color.FromArgb(XI_ColorGround.Color.R + 14, XI_ColorGround.Color.G + 14, XI_ColorGround.Color.B + 14))
         ' XIshadowColorAlternate is the pen many modes fill unselected body cells with. The
         ' banding below swaps it for XIShadowalphacolor on shaded rows, so those modes show ground
         ' + 2 against ground + 4 rather than the shaded back colour.
-        XIshadowColorAlternate = New Pen(Color.FromArgb(CType(XI_ColorGround.Color.R, Integer) + 2, CType(XI_ColorGround.Color.G, Integer) + 2, CType(XI_ColorGround.Color.B, Integer) + 2))
+        XIshadowColorAlternate = New Pen(Color.FromArgb(XI_ColorGround.Color.R + 2, XI_ColorGround.Color.G + 2, XI_ColorGround.Color.B + 2))
         Dim GroundAlternate As Pen = XIshadowColorAlternate
-        XIShadowcolor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 5, CType(XIBackColor.Color.G, Integer) - 5, CType(XIBackColor.Color.B, Integer) - 5))
-        XIShadowalphacolor = New Pen(Color.FromArgb(CType(XI_ColorGround.Color.R, Integer) + 4, CType(XI_ColorGround.Color.G, Integer) + 4, CType(XI_ColorGround.Color.B, Integer) + 4))
-        XISelectedColor = New Pen(Color.FromArgb(CType(XI_ColorGrid.Color.R, Integer) - 25, CType(XI_ColorGrid.Color.G, Integer) - 25, CType(XI_ColorGrid.Color.B, Integer) - 25))
-        XIAreaColor = New Pen(Color.FromArgb(CType(XI_ColorGround.Color.R, Integer) + 10, CType(XI_ColorGround.Color.G, Integer) + 10, CType(XI_ColorGround.Color.B, Integer) + 10))
+        XIShadowcolor = New Pen(Color.FromArgb(XIBackColor.Color.R - 5, XIBackColor.Color.G - 5, XIBackColor.Color.B - 5))
+        XIShadowalphacolor = New Pen(Color.FromArgb(XI_ColorGround.Color.R + 4, XI_ColorGround.Color.G + 4, XI_ColorGround.Color.B + 4))
+        XISelectedColor = New Pen(Color.FromArgb(XI_ColorGrid.Color.R - 25, XI_ColorGrid.Color.G - 25, XI_ColorGrid.Color.B - 25))
+        XIAreaColor = New Pen(Color.FromArgb(XI_ColorGround.Color.R + 10, XI_ColorGround.Color.G + 10, XI_ColorGround.Color.B + 10))
 
         ' SimulateColor starts True for every cell. The banding sets it False on rows that keep
         ' the plain colour in views 1 to 9 and on rows given a fixed tone in views 10 to 15; it
@@ -222,7 +222,7 @@ Partial Public Class DrareLor
                         ' leave unselected headers alone here.
                         Select Case XI_ArenaBlockView
                             Case 12, 13, 14, 15
-                                XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) + 5, CType(XI_ColorAthena.Color.G, Integer) + 5, CType(XI_ColorAthena.Color.B, Integer) + 5))
+                                XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R + 5, XI_ColorAthena.Color.G + 5, XI_ColorAthena.Color.B + 5))
                         End Select
                     Case False
                         ' XI_ArenaBlockView sets the row banding for unselected body cells. In
@@ -339,9 +339,9 @@ Partial Public Class DrareLor
                                 ' and XIShadow (95, 95, 96). View 10 runs XIMild, XIMild, XIBlue,
                                 ' XIBlue, XIShadow, XIShadow.
                                 Dim XIMild, XIBlue, XIShadow As Pen
-                                XIMild = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 2, CType(XIBackColor.Color.G, Integer) - 2, CType(XIBackColor.Color.B, Integer) - 2))
-                                XIBlue = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 8, CType(XIBackColor.Color.G, Integer) - 8, CType(XIBackColor.Color.B, Integer) - 8))
-                                XIShadow = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 5, CType(XIBackColor.Color.G, Integer) - 5, CType(XIBackColor.Color.B, Integer) - 4))
+                                XIMild = New Pen(Color.FromArgb(XIBackColor.Color.R - 2, XIBackColor.Color.G - 2, XIBackColor.Color.B - 2))
+                                XIBlue = New Pen(Color.FromArgb(XIBackColor.Color.R - 8, XIBackColor.Color.G - 8, XIBackColor.Color.B - 8))
+                                XIShadow = New Pen(Color.FromArgb(XIBackColor.Color.R - 5, XIBackColor.Color.G - 5, XIBackColor.Color.B - 4))
                                 Select Case (RowIndex Mod 6)
                                     Case 0
                                         XIBackColor = XIMild
@@ -364,9 +364,9 @@ Partial Public Class DrareLor
                                 ' XIMild, XIBlue, XIBlue; only the last pair keeps SimulateColor
                                 ' True and switches the alternate pen.
                                 Dim XIMild, XIBlue, XIShadow As Pen
-                                XIMild = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 2, CType(XIBackColor.Color.G, Integer) - 2, CType(XIBackColor.Color.B, Integer) - 2))
-                                XIBlue = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 8, CType(XIBackColor.Color.G, Integer) - 8, CType(XIBackColor.Color.B, Integer) - 8))
-                                XIShadow = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 5, CType(XIBackColor.Color.G, Integer) - 5, CType(XIBackColor.Color.B, Integer) - 4))
+                                XIMild = New Pen(Color.FromArgb(XIBackColor.Color.R - 2, XIBackColor.Color.G - 2, XIBackColor.Color.B - 2))
+                                XIBlue = New Pen(Color.FromArgb(XIBackColor.Color.R - 8, XIBackColor.Color.G - 8, XIBackColor.Color.B - 8))
+                                XIShadow = New Pen(Color.FromArgb(XIBackColor.Color.R - 5, XIBackColor.Color.G - 5, XIBackColor.Color.B - 4))
                                 Select Case (RowIndex Mod 6)
                                     Case 0
                                         XIBackColor = XIShadow
@@ -465,7 +465,7 @@ Partial Public Class DrareLor
                                         Select Case (ColumnIndex Mod 2)
                                             Case 0
                                             Case Else
-                                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 15, CType(XIBackColor.Color.G, Integer) + 15, CType(XIBackColor.Color.B, Integer) + 10))
+                                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R + 15, XIBackColor.Color.G + 15, XIBackColor.Color.B + 10))
                                         End Select
                                 End Select
                             Case True
@@ -504,7 +504,7 @@ Partial Public Class DrareLor
                             Case False
                                 Select Case Selected
                                     Case False
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Integer) - 20, CType(XI_ColorAthena.Color.G, Integer) - 20, CType(XI_ColorAthena.Color.B, Integer) - 20))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R - 20, XI_ColorAthena.Color.G - 20, XI_ColorAthena.Color.B - 20))
                                         XIshadowColorAlternate = XIBackColor
                                 End Select
                         End Select
@@ -523,7 +523,7 @@ Partial Public Class DrareLor
                         Select Case Selected
                             Case False
                                 ' View 16 gives every unselected body row that colour.
-                                XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Byte), CType(XI_ColorAthena.Color.G, Byte), CType(XI_ColorAthena.Color.B, Byte)))
+                                XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R, XI_ColorAthena.Color.G, XI_ColorAthena.Color.B))
                                 XIshadowColorAlternate = XIBackColor
                         End Select
                 End Select
@@ -535,7 +535,7 @@ Partial Public Class DrareLor
                                 ' View 17 colours the even rows only.
                                 Select Case (RowIndex Mod 2)
                                     Case 0
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Byte), CType(XI_ColorAthena.Color.G, Byte), CType(XI_ColorAthena.Color.B, Byte)))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R, XI_ColorAthena.Color.G, XI_ColorAthena.Color.B))
                                         XIshadowColorAlternate = XIBackColor
                                 End Select
                         End Select
@@ -551,7 +551,7 @@ Partial Public Class DrareLor
                                     Case 0
 
                                     Case 1, 2
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Byte), CType(XI_ColorAthena.Color.G, Byte), CType(XI_ColorAthena.Color.B, Byte)))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R, XI_ColorAthena.Color.G, XI_ColorAthena.Color.B))
                                         XIshadowColorAlternate = XIBackColor
                                     Case Else
                                 End Select
@@ -568,7 +568,7 @@ Partial Public Class DrareLor
                                     Case 0
 
                                     Case 3, 4, 5, 6
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Byte), CType(XI_ColorAthena.Color.G, Byte), CType(XI_ColorAthena.Color.B, Byte)))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R, XI_ColorAthena.Color.G, XI_ColorAthena.Color.B))
                                         XIshadowColorAlternate = XIBackColor
                                     Case Else
                                 End Select
@@ -584,7 +584,7 @@ Partial Public Class DrareLor
                                     Case 0
 
                                     Case 4, 5, 6, 7, 8
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Byte), CType(XI_ColorAthena.Color.G, Byte), CType(XI_ColorAthena.Color.B, Byte)))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R, XI_ColorAthena.Color.G, XI_ColorAthena.Color.B))
                                         XIshadowColorAlternate = XIBackColor
                                     Case Else
                                 End Select
@@ -600,7 +600,7 @@ Partial Public Class DrareLor
                                     Case 0
 
                                     Case 5, 6, 7, 8, 9, 10
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Byte), CType(XI_ColorAthena.Color.G, Byte), CType(XI_ColorAthena.Color.B, Byte)))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R, XI_ColorAthena.Color.G, XI_ColorAthena.Color.B))
                                         XIshadowColorAlternate = XIBackColor
                                     Case Else
                                 End Select
@@ -616,7 +616,7 @@ Partial Public Class DrareLor
                                     Case 0
 
                                     Case 6, 7, 8, 9, 10, 11, 12
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAthena.Color.R, Byte), CType(XI_ColorAthena.Color.G, Byte), CType(XI_ColorAthena.Color.B, Byte)))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAthena.Color.R, XI_ColorAthena.Color.G, XI_ColorAthena.Color.B))
                                         XIshadowColorAlternate = XIBackColor
                                     Case Else
                                 End Select
@@ -657,17 +657,17 @@ Partial Public Class DrareLor
                         ' cell becomes (110, 110, 110).
                         Select Case XI_MotionCount
                             Case 0
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 2, CType(XIBackColor.Color.G, Integer) - 2, CType(XIBackColor.Color.B, Integer) - 2))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 2, XIBackColor.Color.G - 2, XIBackColor.Color.B - 2))
                             Case 1
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 5, CType(XIBackColor.Color.G, Integer) - 5, CType(XIBackColor.Color.B, Integer) - 5))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 5, XIBackColor.Color.G - 5, XIBackColor.Color.B - 5))
                             Case 2
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 8, CType(XIBackColor.Color.G, Integer) - 8, CType(XIBackColor.Color.B, Integer) - 8))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 8, XIBackColor.Color.G - 8, XIBackColor.Color.B - 8))
                             Case 3
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 10, CType(XIBackColor.Color.G, Integer) - 10, CType(XIBackColor.Color.B, Integer) - 10))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 10, XIBackColor.Color.G - 10, XIBackColor.Color.B - 10))
                             Case 4
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 8, CType(XIBackColor.Color.G, Integer) - 8, CType(XIBackColor.Color.B, Integer) - 8))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 8, XIBackColor.Color.G - 8, XIBackColor.Color.B - 8))
                             Case 5
-                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 5, CType(XIBackColor.Color.G, Integer) - 5, CType(XIBackColor.Color.B, Integer) - 5))
+                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 5, XIBackColor.Color.G - 5, XIBackColor.Color.B - 5))
                             Case Else
                         End Select
                 End Select
@@ -726,9 +726,9 @@ Partial Public Class DrareLor
                             Case HeadMouseMoveIndex
                                 Select Case XI_AstonActivate
                                     Case False
-                                        XIBackColor = New Pen(Color.FromArgb(CType(RowsHighlightColor.Color.R, Integer) + 0, CType(RowsHighlightColor.Color.G, Integer) + 0, CType(RowsHighlightColor.Color.B, Integer) + 3))
+                                        XIBackColor = New Pen(Color.FromArgb(RowsHighlightColor.Color.R + 0, RowsHighlightColor.Color.G + 0, RowsHighlightColor.Color.B + 3))
                                     Case True
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XI_ColorAstonHead.Color.R, Integer) + 8, CType(XI_ColorAstonHead.Color.G, Integer) + 8, CType(XI_ColorAstonHead.Color.B, Integer) + 8))
+                                        XIBackColor = New Pen(Color.FromArgb(XI_ColorAstonHead.Color.R + 8, XI_ColorAstonHead.Color.G + 8, XI_ColorAstonHead.Color.B + 8))
                                 End Select
                         End Select
                 End Select
@@ -800,17 +800,17 @@ Partial Public Class DrareLor
                                                         ' 100).
                                                         Select Case RowIndex Mod 6
                                                             Case 0
-                                                                XI_ColorRating = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 0, CType(XIBackColor.Color.G, Integer) - 2, CType(XIBackColor.Color.B, Integer) + 5))
+                                                                XI_ColorRating = New Pen(Color.FromArgb(XIBackColor.Color.R + 0, XIBackColor.Color.G - 2, XIBackColor.Color.B + 5))
                                                             Case 1
-                                                                XI_ColorRating = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 0, CType(XIBackColor.Color.G, Integer) - 2, CType(XIBackColor.Color.B, Integer) + 5))
+                                                                XI_ColorRating = New Pen(Color.FromArgb(XIBackColor.Color.R + 0, XIBackColor.Color.G - 2, XIBackColor.Color.B + 5))
                                                             Case 2
-                                                                XI_ColorRating = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 2, CType(XIBackColor.Color.G, Integer) + 5, CType(XIBackColor.Color.B, Integer) + 0))
+                                                                XI_ColorRating = New Pen(Color.FromArgb(XIBackColor.Color.R - 2, XIBackColor.Color.G + 5, XIBackColor.Color.B + 0))
                                                             Case 3
-                                                                XI_ColorRating = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 2, CType(XIBackColor.Color.G, Integer) + 5, CType(XIBackColor.Color.B, Integer) + 0))
+                                                                XI_ColorRating = New Pen(Color.FromArgb(XIBackColor.Color.R - 2, XIBackColor.Color.G + 5, XIBackColor.Color.B + 0))
                                                             Case 4
-                                                                XI_ColorRating = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 5, CType(XIBackColor.Color.G, Integer) - 3, CType(XIBackColor.Color.B, Integer) + 2))
+                                                                XI_ColorRating = New Pen(Color.FromArgb(XIBackColor.Color.R + 5, XIBackColor.Color.G - 3, XIBackColor.Color.B + 2))
                                                             Case Else
-                                                                XI_ColorRating = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 5, CType(XIBackColor.Color.G, Integer) - 3, CType(XIBackColor.Color.B, Integer) + 2))
+                                                                XI_ColorRating = New Pen(Color.FromArgb(XIBackColor.Color.R + 5, XIBackColor.Color.G - 3, XIBackColor.Color.B + 2))
                                                         End Select
                                                     Case True
 
@@ -824,7 +824,7 @@ Partial Public Class DrareLor
                                 Select Case Selected
                                     Case False
                                     Case True
-                                        XI_ColorRating = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Byte), CType(XIBackColor.Color.G, Byte), CType(XIBackColor.Color.B, Byte)))
+                                        XI_ColorRating = New Pen(Color.FromArgb(XIBackColor.Color.R, XIBackColor.Color.G, XIBackColor.Color.B))
                                 End Select
                             Case True
                         End Select
@@ -845,7 +845,7 @@ Partial Public Class DrareLor
         ' XIGridColor is fixed here from the final colour plus 3, before a Mode swaps in the
         ' alternate pen, so the inner grid line follows the computed colour and not the fill that
         ' is actually painted.
-        XIGridColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 3, CType(XIBackColor.Color.G, Integer) + 3, CType(XIBackColor.Color.B, Integer) + 3))
+        XIGridColor = New Pen(Color.FromArgb(XIBackColor.Color.R + 3, XIBackColor.Color.G + 3, XIBackColor.Color.B + 3))
         ' XI_DuneImage overrides whatever Mode the caller asked for.
         Select Case XI_DuneImage
             Case True
@@ -1146,13 +1146,13 @@ Partial Public Class DrareLor
                                         ' tinted colour.
                                         Select Case RowIndex Mod 3
                                             Case 0
-                                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 8, CType(XIBackColor.Color.G, Integer) - 8, CType(XIBackColor.Color.B, Integer) - 8))
+                                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 8, XIBackColor.Color.G - 8, XIBackColor.Color.B - 8))
                                                 e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                             Case 1
-                                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 8, CType(XIBackColor.Color.G, Integer) - 8, CType(XIBackColor.Color.B, Integer) - 8))
+                                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 8, XIBackColor.Color.G - 8, XIBackColor.Color.B - 8))
                                                 e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                             Case 2
-                                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 4, CType(XIBackColor.Color.G, Integer) + 4, CType(XIBackColor.Color.B, Integer) + 4))
+                                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R + 4, XIBackColor.Color.G + 4, XIBackColor.Color.B + 4))
                                                 e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                             Case Else
                                         End Select
@@ -1163,7 +1163,7 @@ Partial Public Class DrareLor
                                             Case 1
 
                                             Case 2
-                                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) + 4, CType(XIBackColor.Color.G, Integer) + 4, CType(XIBackColor.Color.B, Integer) + 4))
+                                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R + 4, XIBackColor.Color.G + 4, XIBackColor.Color.B + 4))
                                                 e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                             Case Else
                                         End Select
@@ -1202,15 +1202,15 @@ Partial Public Class DrareLor
                                     Case 1
                                         Select Case RowIndex Mod 5
                                             Case 0
-                                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 4, CType(XIBackColor.Color.G, Integer) - 4, CType(XIBackColor.Color.B, Integer) - 4))
+                                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 4, XIBackColor.Color.G - 4, XIBackColor.Color.B - 4))
                                                 e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                                 CheckGetRowColor.Color = XIBackColor.Color
                                             Case 1
-                                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 0, CType(XIBackColor.Color.G, Integer) - 0, CType(XIBackColor.Color.B, Integer) - 0))
+                                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 0, XIBackColor.Color.G - 0, XIBackColor.Color.B - 0))
                                                 e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                                 CheckGetRowColor.Color = XIBackColor.Color
                                             Case 2
-                                                XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 6, CType(XIBackColor.Color.G, Integer) - 6, CType(XIBackColor.Color.B, Integer) - 6))
+                                                XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 6, XIBackColor.Color.G - 6, XIBackColor.Color.B - 6))
                                                 e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                                 CheckGetRowColor.Color = XIBackColor.Color
                                             Case Else
@@ -1246,15 +1246,15 @@ Partial Public Class DrareLor
                                 ' the odd ones.
                                 Select Case RowIndex Mod 5
                                     Case 0
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 4, CType(XIBackColor.Color.G, Integer) - 4, CType(XIBackColor.Color.B, Integer) - 4))
+                                        XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 4, XIBackColor.Color.G - 4, XIBackColor.Color.B - 4))
                                         e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                         CheckGetRowColor.Color = XIBackColor.Color
                                     Case 1
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 0, CType(XIBackColor.Color.G, Integer) - 0, CType(XIBackColor.Color.B, Integer) - 0))
+                                        XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 0, XIBackColor.Color.G - 0, XIBackColor.Color.B - 0))
                                         e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                         CheckGetRowColor.Color = XIBackColor.Color
                                     Case 2
-                                        XIBackColor = New Pen(Color.FromArgb(CType(XIBackColor.Color.R, Integer) - 6, CType(XIBackColor.Color.G, Integer) - 6, CType(XIBackColor.Color.B, Integer) - 6))
+                                        XIBackColor = New Pen(Color.FromArgb(XIBackColor.Color.R - 6, XIBackColor.Color.G - 6, XIBackColor.Color.B - 6))
                                         e.Graphics.FillRectangle(XIBackColor.Brush, Left - 0, Top, Width - 1, Height)
                                         CheckGetRowColor.Color = XIBackColor.Color
                                     Case Else
@@ -1571,7 +1571,7 @@ Partial Public Class DrareLor
                         ' PowerGrid outlines with the grid colour less 25 at XI_GridWidth. A grid
                         ' channel below 25 makes the XISelectedColor line fail, and this outline
                         ' is then skipped as well.
-                        XINormalLine = New Pen(Color.FromArgb(CType(XISelectedColor.Color.R, Byte), CType(XISelectedColor.Color.G, Byte), CType(XISelectedColor.Color.B, Byte)), XI_GridWidth)
+                        XINormalLine = New Pen(Color.FromArgb(XISelectedColor.Color.R, XISelectedColor.Color.G, XISelectedColor.Color.B), XI_GridWidth)
                         Select Case ColumnHead
                             Case True
                                 e.Graphics.DrawRectangle(XINormalLine, Left, Top, Width - 1, Height)
@@ -1774,7 +1774,7 @@ Partial Public Class DrareLor
                 Dim ClubWaves As Pen
                 ' The ring pen is the grid colour at 2 pixels. Rings go first, then the fills over
                 ' them, then the top and bottom edges, so only the outer part of each ring shows.
-                ClubWaves = New Pen(Color.FromArgb(CType(XI_ColorGrid.Color.R, Byte), CType(XI_ColorGrid.Color.G, Byte), CType(XI_ColorGrid.Color.B, Byte)), 2)
+                ClubWaves = New Pen(Color.FromArgb(XI_ColorGrid.Color.R, XI_ColorGrid.Color.G, XI_ColorGrid.Color.B), 2)
                 XI_PlusMinus = 6
                 Select Case ColumnHead
                     Case False
@@ -1812,7 +1812,7 @@ Partial Public Class DrareLor
                 ClubWaves.Dispose()
             Case "TopicsWaves"
                 Dim MoneyWaveGrid As Pen
-                MoneyWaveGrid = New Pen(Color.FromArgb(CType(XI_ColorGrid.Color.R, Byte), CType(XI_ColorGrid.Color.G, Byte), CType(XI_ColorGrid.Color.B, Byte)), 2)
+                MoneyWaveGrid = New Pen(Color.FromArgb(XI_ColorGrid.Color.R, XI_ColorGrid.Color.G, XI_ColorGrid.Color.B), 2)
                 XI_PlusMinus = 6
                 Select Case ColumnHead
                     Case False
