@@ -197,12 +197,12 @@ Public Class ControlJobTests
         List.XI_MenuBuild()
         ClickRow(List, 1, MouseButtons.Right)
         Dim Menu = Child(List, "BeldaNixMenu")
+        Assert.True(Menu.Visible)
         ' y 25 is on the second item, the separator.
         Raise(Menu, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 20, 25, 0))
         Raise(Menu, "OnClick", EventArgs.Empty)
         Pump(500)
         Assert.DoesNotContain(Host.Reports, Function(R) R.StartsWith("Menu|XIMenuClick|"))
-        Assert.True(Menu.Visible)
         Host.Close()
     End Sub
 
