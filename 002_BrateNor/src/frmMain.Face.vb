@@ -1,7 +1,7 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    ' The header labels light as LFM...LIM do (frmMain.9.vb).
+    ' The header labels light as LFM...LIM do (frmMain.ListViewSetup.vb).
     Private Sub LAM_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LAM.MouseMove, LBM.MouseMove, LCM.MouseMove, LDM.MouseMove, LEM.MouseMove
         On Error Resume Next
         Select Case CType(sender.BackColor, Color)
