@@ -342,14 +342,8 @@ Partial Public Class frmMain
     Private Sub XISetBuildVal(ByVal BuildCode As String, ByVal CodeVal As Integer)
         On Error Resume Next
 
-        ' The four flags are cleared only when no tick is pending, so an earlier call's flags
-        ' within the 100 ms window still reach the next timer tick.
-        If Not TmUpdate.Enabled Then
-            XIUpdateBuild = False
-            XIUpdateHeads = False
-            XIUpdateRows = False
-            XIUpdateRating = False
-        End If
+        ' The flags are cleared by TmUpdate_Tick once it has run, so an earlier call's flags
+        ' within the 100 ms window still reach the next tick.
 
         Select Case BuildCode
 
