@@ -87,7 +87,7 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    ' Asks to save an unsaved change as the lists do; False when the user cancels.
+    ' Asks to save an unsaved change as the lists do; False when the user cancels or the save fails.
     Private Function XISaveAskFirst() As Boolean
         On Error Resume Next
         XISaveAskFirst = True
@@ -95,7 +95,7 @@ Partial Public Class frmMain
             Case True
                 XI_Question("Save Project...", Languages.LV_04XI1 & "...", "", Languages.LV_01XI2, Languages.LV_01XI3, Languages.LV_01XI1)
                 Select Case Ask.XI_YESMSG
-                    Case XI_TRUE : XISaveFileTry()
+                    Case XI_TRUE : XISaveFileTry() : XISaveAskFirst = Not XI_SaveChange
                 End Select
                 Select Case Ask.XI_CANMSG
                     Case XI_TRUE : XISaveAskFirst = False

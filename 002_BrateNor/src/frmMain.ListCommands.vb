@@ -540,15 +540,16 @@ Partial Public Class frmMain
                         Select Case XIPrimaryCode
                             Case "XIDoubleClick"
                                 ' When XI_SaveChange is True the user is asked first. Yes saves
-                                ' and carries on, Cancel leaves before anything is loaded, and No
-                                ' carries on without saving. The outcome of XISaveFileTry is not
-                                ' checked, so loading goes ahead once it returns.
+                                ' and carries on, or leaves when the save failed or was cancelled;
+                                ' Cancel leaves before anything is loaded, and No carries on
+                                ' without saving.
                                 Select Case XI_SaveChange
                                     Case True
                                         XI_Question("Save Project...", Languages.LV_04XI1 & "...", "", Languages.LV_01XI2, Languages.LV_01XI3, Languages.LV_01XI1)
                                         Select Case Ask.XI_YESMSG
                                             Case XI_TRUE
                                                 XISaveFileTry()
+                                                If XI_SaveChange Then Exit Sub
                                             Case Else
                                                 'Do Nothing Here...
                                         End Select
@@ -645,6 +646,7 @@ Partial Public Class frmMain
                                         Select Case Ask.XI_YESMSG
                                             Case XI_TRUE
                                                 XISaveFileTry()
+                                                If XI_SaveChange Then Exit Sub
                                             Case Else
                                                 'Do Nothing Here...
                                         End Select
@@ -713,6 +715,7 @@ Partial Public Class frmMain
                                         Select Case Ask.XI_YESMSG
                                             Case XI_TRUE
                                                 XISaveFileTry()
+                                                If XI_SaveChange Then Exit Sub
                                             Case Else
                                                 'Do Nothing Here...
                                         End Select
@@ -816,6 +819,7 @@ Partial Public Class frmMain
                                         Select Case Ask.XI_YESMSG
                                             Case XI_TRUE
                                                 XISaveFileTry()
+                                                If XI_SaveChange Then Exit Sub
                                             Case Else
                                                 'Do Nothing Here...
                                         End Select
@@ -872,6 +876,7 @@ Partial Public Class frmMain
                                         Select Case Ask.XI_YESMSG
                                             Case XI_TRUE
                                                 XISaveFileTry()
+                                                If XI_SaveChange Then Exit Sub
                                             Case Else
                                                 'Do Nothing Here...
                                         End Select

@@ -565,6 +565,7 @@ Partial Public Class frmMain
                 Select Case Ask.XI_YESMSG
                     Case 1
                         XISaveFileTry()
+                        If XI_SaveChange Then Exit Sub
 
                 End Select
                 Select Case Ask.XI_CANMSG
