@@ -8,8 +8,8 @@ Partial Module Stream
     Friend Sub OpenSubType(ByVal FileName As String, ByVal Code As String)
 
         ' Every failing statement is skipped and the next one runs. A line that doesn't fit the
-        ' expected shape, or a value CInt or CBool can't convert, is passed over. The parse
-        ' variables then keep whatever an earlier line left in them.
+        ' expected shape, or a value CInt or CBool can't convert, is passed over: a line whose
+        ' value can't be parsed leaves no value, so its setting keeps what it had.
         On Error Resume Next
 
         Dim File As String
@@ -51,9 +51,12 @@ Partial Module Stream
         Next
         If Not System.IO.File.Exists(GetProjectFile) Then GetProjectFile = ""
         ' FreeFile returns a file number not in use. It is kept as a string and converted back for
-        ' each call.
+        ' each call. A file that can't be opened (locked or unreadable) is left before anything
+        ' changes, as XI_LoadTemplates leaves it.
         File = CStr(FreeFile())
+        Err.Clear()
         FileOpen(CInt(File), FileName, OpenMode.Input)
+        If Err.Number <> 0 Then Exit Sub
         ' The first pass only looks for the marker text anywhere in the file and stops at the
         ' first hit. Nothing is loaded until it has been found.
         Do While Not EOF(CInt(File))
@@ -97,6 +100,7 @@ Partial Module Stream
         FileOpen(CInt(File), FileName, OpenMode.Input)
         Do While Not EOF(CInt(File))
             FileData = LineInput(CInt(File))
+            Err.Clear() : sKey = "" : sRGB = Nothing
             ' Worked example for a settings line: Public XI_11AS8 As Boolean = "True" 'note. The
             ' key is the text between "XI_" and " As ", here 11AS8. The value is the first
             ' double-quoted text after " = " and before any apostrophe, here True. The value must
@@ -116,6 +120,7 @@ Partial Module Stream
             sPar = Split(sQuoted, """")
             sQuoted = sPar(1)
             sPar = Split(sQuoted, """")
+            If Err.Number <> 0 Then sPar = Nothing
             ' The region start line sets bData before the key lookup in the same pass, so lookup
             ' is active from that line on.
             Select Case FileData.Contains("#Region ""BeldaNix Statement.""")
