@@ -104,6 +104,10 @@ Public Class FileTests
                            Answered("CANMSG", Sub() Use(.LBM))
                            Assert.Equal(1, Asked)
                            Assert.Equal("Changed", BrateNor.Stream.XI_57AS8)
+                           ' So does Yes with a save that fails (its folder is missing).
+                           .LIX.Text = Path.Combine(Folder, "NoFolder", "Lost.vb")
+                           Answered("YESMSG", Sub() Use(.LBM), Files(0))
+                           Assert.Equal("Changed", BrateNor.Stream.XI_57AS8)
                            BrateNor.Stream.XI_SaveChange = False
                            Dim Ways = New Object() {.LBM, Keys.Control Or Keys.O, .OpenToolStripMenuItem1}
                            ' A control source file opens only once the design before it is built (XI_ReleaseBuild).
@@ -181,12 +185,20 @@ Public Class FileTests
                            BrateNor.Stream.XI_57AS8 = "CubeLine" : .LIX.Text = Files(1) : .XISaveFileTry()
                            BrateNor.Stream.XI_57AS8 = "Kept"
                            PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
-                           Using Lock As New FileStream(Files(0), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
-                               .XIOpenFile(Files(0))
-                           End Using
-                           Assert.Equal("Kept", BrateNor.Stream.XI_57AS8)
+                           For Each Locked In Files
+                               Using Lock As New FileStream(Locked, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                                   .XIOpenFile(Locked)
+                               End Using
+                               Assert.Equal("Kept", BrateNor.Stream.XI_57AS8)
+                           Next
                            .XIOpenFile(Files(1))
                            Assert.Equal("CubeLine", BrateNor.Stream.XI_57AS8)
+                           ' A line with no value leaves its setting as it was, not at the value of the line before.
+                           File.WriteAllLines(Files(1), File.ReadAllLines(Files(1)).Select(Function(L) If(L.Contains("XI_57AS8 "), "    Public XI_57AS8 As String", L)))
+                           BrateNor.Stream.XI_57AS8 = "Kept"
+                           PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
+                           .XIOpenFile(Files(1))
+                           Assert.Equal("Kept", BrateNor.Stream.XI_57AS8)
                        End With
                    End Sub)
     End Sub
@@ -244,9 +256,14 @@ Public Class FileTests
                            Dim Files = {Path.Combine(Folder, "KeyTest.xc"), Path.Combine(Folder, "TrayTest.xc")}
                            Array.ForEach(Files, AddressOf File.Delete)
                            BrateNor.Stream.XI_14UC0 = False
+                           ' The head icon (XIH16x16.ico beside the exe) goes on the second head.
+                           Using Icon = File.Create(Path.Combine(Application.StartupPath, "XIH16x16.ico"))
+                               SystemIcons.Application.Save(Icon)
+                           End Using
+                           Dim IconHead = .TKE.Text : .TKE.Text = "2"
                            Answered("NOMSG", Sub() Use(Keys.Control Or Keys.Shift Or Keys.S), Files(0))
                            Answered("NOMSG", Sub() Use(.SaveAsToolStripMenuItem1), Files(1))
-                           BrateNor.Stream.XI_14UC0 = True
+                           BrateNor.Stream.XI_14UC0 = True : .TKE.Text = IconHead
                            For Each FileName In Files
                                Assert.False(File.ReadAllText(FileName).Contains("BrateNor - Templates"))
                                Dim Host As New Form
@@ -254,6 +271,8 @@ Public Class FileTests
                                Host.Controls.Add(List)
                                List.XI_DirectBuildLoad(FileName)
                                Assert.False(List.XI_PageCyklus)
+                               Dim Heads = CType(GetType(DrareLor.DrareLor).GetField("ColumnColl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(List), Collection)
+                               Assert.Equal({False, True}, Heads.Cast(Of String).Take(2).Select(Function(Head) Head.Contains("XIH16x16")))
                                Host.Dispose()
                            Next
                        End With
@@ -271,6 +290,11 @@ Public Class FileTests
                            Dim Row = Enumerable.Range(1, .XIListViewRecent.XI_RowsCount).Select(Function(I) CStr(.XIListViewRecent.XI_RowTextGet(I))).Single(Function(R) R.Contains(FileName))
                            BrateNor.Stream.XI_57AS8 = "Changed"
                            PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
+                           ' Yes to the save question, with a save that fails (its folder is missing), keeps the design.
+                           .LIX.Text = Path.Combine(Folder, "NoFolder", "Lost.vb") : BrateNor.Stream.XI_SaveChange = True
+                           Answered("YESMSG", Sub() .XIListViewCommand("XIListViewRecent", Nothing, "XIDoubleClick", Row, 1, ""))
+                           Assert.Equal("Changed", BrateNor.Stream.XI_57AS8)
+                           BrateNor.Stream.XI_SaveChange = False
                            .XIListViewCommand("XIListViewRecent", Nothing, "XIDoubleClick", Row, 1, "")
                            Assert.Equal("CubeLine", BrateNor.Stream.XI_57AS8)
                            PumpUntil(Function() BrateNor.Stream.XI_ReleaseBuild, 5)
