@@ -466,17 +466,17 @@ Punk7924:
             Case True
                 For Each Value As String In RowOrchid
                     FORCounter += 1
-                    ' FORCounter restarts at 0 each time it reaches XI_RowsShows, so it ends as
-                    ' the position within the page and RowsTillPage as the 0-based page. E.g. with
-                    ' 10 rows per page and the match 23rd: two wraps, FORCounter 3,
-                    ' XI_PageGoTo(3).
+                    Select Case Value.ToString
+                        Case MemText : Exit For
+                    End Select
+                    ' FORCounter restarts at 0 each time it reaches XI_RowsShows without a match,
+                    ' so it ends as the position within the page and RowsTillPage as the 0-based
+                    ' page. E.g. with 10 rows per page and the match 23rd: two wraps, FORCounter 3,
+                    ' XI_PageGoTo(3); the match 10th stays FORCounter 10 on page 1.
                     Select Case CInt(FORCounter Mod XI_RowsShows)
                         Case 0
                             RowsTillPage += 1
                             FORCounter = 0
-                    End Select
-                    Select Case Value.ToString
-                        Case MemText : Exit For
                     End Select
                 Next
                 ' Moves to the page holding the row before the selection is set on it.

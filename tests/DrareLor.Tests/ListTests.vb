@@ -90,6 +90,21 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub AHeadClickKeepsTheSelectedRowWhereTheSortPutsIt()
+        Dim List = HostList()
+        List.XI_RowSelect(5)
+        Dim Heads = Child(List, "BralerioHeads")
+        Raise(Heads, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 50, 10, 0))
+        Raise(Heads, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 50, 10, 0))
+        ' The host's answer to XIHeadsClick, as BrateNor's: kiwi sorts third, the last row of page 1.
+        List.XI_RowsBuild(SortOrder.Ascending, 1, True)
+        List.XI_SortTrack(False)
+        Assert.Equal(1, List.XI_PageCurrent)
+        Assert.Equal(3, GetType(DrareLor.DrareLor).GetField("RowSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(List))
+        Assert.Equal("kiwi", FirstCell(List, 3))
+    End Sub
+
+    <Fact>
     Public Sub CheckingTheLastRowOfAPageTwiceKeepsItsTextAndUnchecksIt()
         Dim List = HostList(CheckBox:=1)
         Dim Text As String = List.XI_RowTextGet(3)
