@@ -175,13 +175,14 @@ Partial Public Class DrareLor
             Case 0
                 FileName = ""
         End Select
+        Dim HeadIcon As String = FileName
 
         With Me.XIListViewBuild
             .XI_HeadsClear(False)
 
             For I = 1 To XI_80HA3
                 Select Case I
-                    Case XI_70TT5
+                    Case XI_70TT5 : FileName = HeadIcon
                     Case Else : FileName = ""
                 End Select
 
@@ -303,7 +304,7 @@ Partial Public Class DrareLor
 
     Public Sub XI_FoxWebVisit(ByVal Website As String)
         On Error Resume Next
-        Select Case Website.Contains("http://")
+        Select Case Website.Contains("http://") Or Website.Contains("https://")
             Case False : Exit Sub
         End Select
 
@@ -431,7 +432,7 @@ Partial Public Class DrareLor
         New Single() {0, -1, 0, 0, 0}, _
         New Single() {0, 0, -1, 0, 0}, _
         New Single() {0, 0, 0, 1, 0}, _
-        New Single() {0, 0, 0, 0, 1}})
+        New Single() {1, 1, 1, 0, 1}})
         Return MatrixAdjust(img, cm)
     End Function
 

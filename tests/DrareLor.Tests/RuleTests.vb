@@ -179,6 +179,33 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub MatrixNegativeInvertsEachChannel()
+        Dim Picture As New Bitmap(4, 4)
+        Graphics.FromImage(Picture).Clear(Color.FromArgb(10, 20, 30))
+        Assert.True(New DrareLor.DrareLor().MatrixNegative(Picture))
+        Assert.Equal(Color.FromArgb(245, 235, 225).ToArgb(), Picture.GetPixel(1, 1).ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub WebVisitHandsAnHttpsAddressToTheBrowser()
+        ' A browser on the PATH that writes down the address it is given.
+        Dim Bin = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "Browser")).FullName
+        Dim Visited = IO.Path.Combine(Bin, "visited")
+        IO.File.Delete(Visited)
+        IO.File.WriteAllText(IO.Path.Combine(Bin, "EXPLORER"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & Visited & "'" & vbLf)
+        Process.Start("chmod", "+x " & IO.Path.Combine(Bin, "EXPLORER")).WaitForExit()
+        Dim Paths = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Bin & ":" & Paths)
+        Try
+            Call New DrareLor.DrareLor().XI_FoxWebVisit("https://www.beldanix.example/")
+            PumpUntil(Function() IO.File.Exists(Visited) AndAlso IO.File.ReadAllText(Visited) <> "")
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Paths)
+        End Try
+        Assert.Equal("https://www.beldanix.example/", IO.File.ReadAllText(Visited).Trim())
+    End Sub
+
+    <Fact>
     Public Sub MatrixReflectionAddsAFadingMirrorBelow()
         Dim Picture As New Bitmap(10, 40)
         Using Paint As Graphics = Graphics.FromImage(Picture)
